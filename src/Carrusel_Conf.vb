@@ -1,0 +1,127 @@
+''' <summary>
+''' Edits the display name and two remote addresses of the record db_car(car_act), then sends them
+''' to the server.
+''' </summary>
+Public Class Carrusel_Conf
+
+    Private Sub Carrusel_Conf_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        TextBox_Nombre.Text = db_car(car_act).Nombre_pantalla
+        Try
+            'reset
+            TextBox_MAC11.Text = Param.Desc
+            TextBox_MAC12.Text = Param.Desc
+            TextBox_MAC13.Text = Param.Desc
+            TextBox_MAC14.Text = Param.Desc
+            TextBox_MAC15.Text = Param.Desc
+
+            TextBox_MAC21.Text = Param.Desc
+            TextBox_MAC22.Text = Param.Desc
+            TextBox_MAC23.Text = Param.Desc
+            TextBox_MAC24.Text = Param.Desc
+            TextBox_MAC25.Text = Param.Desc
+
+            'setting
+            TextBox_MAC11.Text = db_car(car_act).Mac_remoto1_1.Substring(0, 4)
+            TextBox_MAC12.Text = db_car(car_act).Mac_remoto1_1.Substring(4, 4)
+            TextBox_MAC13.Text = db_car(car_act).Mac_remoto1_1.Substring(8, 4)
+            TextBox_MAC14.Text = db_car(car_act).Mac_remoto1_1.Substring(12, 4)
+            TextBox_MAC15.Text = db_car(car_act).Mac_remoto1_1.Substring(16, 4)
+
+            TextBox_MAC21.Text = db_car(car_act).Mac_remoto2_1.Substring(0, 4)
+            TextBox_MAC22.Text = db_car(car_act).Mac_remoto2_1.Substring(4, 4)
+            TextBox_MAC23.Text = db_car(car_act).Mac_remoto2_1.Substring(8, 4)
+            TextBox_MAC24.Text = db_car(car_act).Mac_remoto2_1.Substring(12, 4)
+            TextBox_MAC25.Text = db_car(car_act).Mac_remoto2_1.Substring(16, 4)
+
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub Button_Act_Click(sender As Object, e As EventArgs) Handles Button_Act.Click
+        Try
+            Dim mac1 = TextBox_MAC11.Text + TextBox_MAC12.Text + TextBox_MAC13.Text + TextBox_MAC14.Text + TextBox_MAC15.Text
+            Dim mac2 = TextBox_MAC21.Text + TextBox_MAC22.Text + TextBox_MAC23.Text + TextBox_MAC24.Text + TextBox_MAC25.Text
+            ' Nothing is validated or sent unless the trimmed name or either address differs from
+            ' the record.
+            If TextBox_Nombre.Text.Trim <> db_car(car_act).Nombre_pantalla Or mac1 <> db_car(car_act).Mac_remoto1_1 Or mac2 <> db_car(car_act).Mac_remoto2_1 Then
+                ' Only the total length is checked, so groups of uneven length that add up to 20
+                ' are accepted, as is Param.Desc.
+                If mac1.Length <> 20 And mac1 <> Param.Desc Then
+                    MsgBox(ERR_CAR7)
+                    Exit Sub
+                End If
+                If mac2.Length <> 20 And mac2 <> Param.Desc Then
+                    MsgBox(ERR_CAR8)
+                    Exit Sub
+                End If
+                ' The record is updated before the request, so it keeps the new values even if the
+                ' request fails or the server reports an error.
+                db_car(car_act).Nombre_pantalla = TextBox_Nombre.Text.Trim
+                db_car(car_act).Mac_remoto1_1 = mac1
+                db_car(car_act).Mac_remoto2_1 = mac2
+                Dim Hash As New Hash(HSELECTOR)
+                Dim clave As String = Net.WebUtility.UrlEncode(Hash.szHashString(CStr(db_car(car_act).id_equipo1)))
+                '1ro
+                Dim wc As New Net.WebClient
+                ' The name is URL-encoded; both addresses are sent as typed.
+                Dim szURL As String = CTV_VARS.IP_HTTP & clave & "&rem1=" & Net.WebUtility.UrlEncode(db_car(car_act).Nombre_pantalla) & "&rem2=" & db_car(car_act).Mac_remoto1_1 & "&rem3=" & db_car(car_act).Mac_remoto2_1 & Mac_Key & MAC_CTV.Replace(Mac_Add, Param.Desc)
+                Dim result As String = wc.DownloadString(szURL)
+                wc.Dispose()
+
+                If nodo(result, NOD_RES, Param.Desc) <> RES_OK Then
+                    MsgBox(ERR_CAR9 & result)
+                End If
+            End If
+
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        ' The form is hidden, not closed, so Load does not run again if this instance is shown
+        ' again.
+        Me.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' Focus moves on when a group reaches exactly 4 characters, including while Load fills the
+    ''' boxes.
+    ''' </summary>
+    Private Sub TextBox_MAC11_TextChanged(sender As Object, e As EventArgs) Handles TextBox_MAC11.TextChanged
+        If sender.Text.Length = 4 Then TextBox_MAC12.Focus()
+    End Sub
+
+    Private Sub TextBox_MAC12_TextChanged(sender As Object, e As EventArgs) Handles TextBox_MAC12.TextChanged
+        If sender.Text.Length = 4 Then TextBox_MAC13.Focus()
+    End Sub
+
+    Private Sub TextBox_MAC13_TextChanged(sender As Object, e As EventArgs) Handles TextBox_MAC13.TextChanged
+        If sender.Text.Length = 4 Then TextBox_MAC14.Focus()
+    End Sub
+
+    Private Sub TextBox_MAC14_TextChanged(sender As Object, e As EventArgs) Handles TextBox_MAC14.TextChanged
+        If sender.Text.Length = 4 Then TextBox_MAC15.Focus()
+    End Sub
+
+    Private Sub TextBox_MAC15_TextChanged(sender As Object, e As EventArgs) Handles TextBox_MAC15.TextChanged
+        If sender.Text.Length = 4 Then Button_Act.Focus()
+    End Sub
+
+    Private Sub TextBox_MAC21_TextChanged(sender As Object, e As EventArgs) Handles TextBox_MAC21.TextChanged
+        If sender.Text.Length = 4 Then TextBox_MAC22.Focus()
+    End Sub
+
+    Private Sub TextBox_MAC22_TextChanged(sender As Object, e As EventArgs) Handles TextBox_MAC22.TextChanged
+        If sender.Text.Length = 4 Then TextBox_MAC23.Focus()
+    End Sub
+
+    Private Sub TextBox_MAC23_TextChanged(sender As Object, e As EventArgs) Handles TextBox_MAC23.TextChanged
+        If sender.Text.Length = 4 Then TextBox_MAC24.Focus()
+    End Sub
+
+    Private Sub TextBox_MAC24_TextChanged(sender As Object, e As EventArgs) Handles TextBox_MAC24.TextChanged
+        If sender.Text.Length = 4 Then TextBox_MAC25.Focus()
+    End Sub
+
+    Private Sub TextBox_MAC25_TextChanged(sender As Object, e As EventArgs) Handles TextBox_MAC25.TextChanged
+        If sender.Text.Length = 4 Then Button_Act.Focus()
+    End Sub
+End Class

@@ -1,0 +1,124 @@
+''' <summary>
+''' Edits one control panel; the caller sets the public fields, shows the form and reads them back
+''' when stat is True.
+''' </summary>
+Public Class Panel_Control_Form
+
+    Public ID_Panel_Control As Integer, Mac, Modo, ID_Carpetas, Localizacion, Operacion As String
+    Public stat As Boolean
+
+    Private Sub Panel_Control_Form_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Ver_Datos()
+    End Sub
+
+    Sub Ver_Datos()
+        Try
+            TextBox_MAC11.Text = ""
+            TextBox_MAC12.Text = ""
+            TextBox_MAC13.Text = ""
+            TextBox_MAC14.Text = ""
+            TextBox_MAC15.Text = ""
+            ' A Mac shorter than 20 characters throws here; boxes before the failing one stay
+            ' filled and the rest stay empty.
+            TextBox_MAC11.Text = Mac.Substring(0, 4)
+            TextBox_MAC12.Text = Mac.Substring(4, 4)
+            TextBox_MAC13.Text = Mac.Substring(8, 4)
+            TextBox_MAC14.Text = Mac.Substring(12, 4)
+            TextBox_MAC15.Text = Mac.Substring(16, 4)
+        Catch ex As Exception
+
+        End Try
+
+        ' Any Modo other than 0 or 1 leaves the combo selection unchanged.
+        Select Case Modo
+            Case 0
+                ComboBox_Modo.SelectedItem = "Por Defecto"
+            Case 1
+                ComboBox_Modo.SelectedItem = "Personalizado"
+        End Select
+        TextBox_Nombre.Text = Localizacion
+
+
+        Dim Carpetas() As String = Split(ID_Carpetas, "/")
+        ListView_Carpetas.Items.Clear()
+        ListView_Carpetas.CheckBoxes = True
+        ListView_Carpetas.View = View.Details
+        ListView_Carpetas.Columns.Clear()
+        ListView_Carpetas.Columns.Add("", 40)
+        ' Zero width keeps the ID column hidden.
+        ListView_Carpetas.Columns.Add("ID_Carpeta", 0)
+        ListView_Carpetas.Columns.Add("Carpeta", 200)
+
+        For i = 1 To Menu_Principal_Form.Num_Carpetas
+
+            Dim Item As New ListViewItem
+
+            Item.SubItems.Add(Menu_Principal_Form.Carpeta(i).ID_Carpeta)
+            Item.SubItems.Add(Menu_Principal_Form.Carpeta(i).ID_Carpeta_Padre & " \ " & Menu_Principal_Form.Carpeta(i).Dir_Carpeta)
+
+            For Each c In Carpetas
+                If Val(c) = Menu_Principal_Form.Carpeta(i).ID_Carpeta Then
+                    Item.Checked = True
+                End If
+            Next
+            ListView_Carpetas.Items.Add(Item)
+        Next
+
+
+    End Sub
+
+    Private Sub Button_Act_Click(sender As Object, e As EventArgs) Handles Button_Act.Click
+        Mac = TextBox_MAC11.Text & TextBox_MAC12.Text & TextBox_MAC13.Text & TextBox_MAC14.Text & TextBox_MAC15.Text
+        Localizacion = TextBox_Nombre.Text
+        ' No selection also gives mode 1.
+        If ComboBox_Modo.SelectedItem = "Por Defecto" Then
+            Modo = 0
+        Else
+            Modo = 1
+        End If
+
+        ID_Carpetas = ""
+        For Each a As ListViewItem In ListView_Carpetas.Items
+            If a.Checked Then
+                ' Index + 1 assumes the rows stay in the same order as Carpeta(1..Num_Carpetas);
+                ' the result looks like "3/7/", with a trailing slash.
+                ID_Carpetas = ID_Carpetas & Menu_Principal_Form.Carpeta(a.Index + 1).ID_Carpeta & "/"
+            End If
+        Next
+        stat = True
+        ' Hiding keeps the fields alive for the caller.
+        Me.Hide()
+
+    End Sub
+
+    Private Sub TextBox_MAC11_TextChanged(sender As Object, e As EventArgs) Handles TextBox_MAC11.TextChanged
+        ' Four characters fill a box, so focus moves to the next one.
+        If sender.Text.Length = 4 Then
+            TextBox_MAC12.Focus()
+        End If
+    End Sub
+
+    Private Sub TextBox_MAC12_TextChanged(sender As Object, e As EventArgs) Handles TextBox_MAC12.TextChanged
+        If sender.Text.Length = 4 Then
+            TextBox_MAC13.Focus()
+        End If
+    End Sub
+
+    Private Sub TextBox_MAC13_TextChanged(sender As Object, e As EventArgs) Handles TextBox_MAC13.TextChanged
+        If sender.Text.Length = 4 Then
+            TextBox_MAC14.Focus()
+        End If
+    End Sub
+
+    Private Sub TextBox_MAC14_TextChanged(sender As Object, e As EventArgs) Handles TextBox_MAC14.TextChanged
+        If sender.Text.Length = 4 Then
+            TextBox_MAC15.Focus()
+        End If
+    End Sub
+
+    Private Sub TextBox_MAC15_TextChanged(sender As Object, e As EventArgs) Handles TextBox_MAC15.TextChanged
+        If sender.Text.Length = 4 Then
+            Button_Act.Focus()
+        End If
+    End Sub
+End Class
