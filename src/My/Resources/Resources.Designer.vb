@@ -44,5 +44,148 @@ Namespace My.Resources
                 resourceCulture = value
             End Set
         End Property
+        Friend ReadOnly Property Añadir_logo() As String
+            Get
+                Return ResourceManager.GetString("Añadir_logo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CONTROL() As String
+            Get
+                Return ResourceManager.GetString("CONTROL", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Configuracion_de_vídeo() As String
+            Get
+                Return ResourceManager.GetString("Configuracion_de_vídeo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Ctk00001() As String
+            Get
+                Return ResourceManager.GetString("Ctk00001", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Ctk00002() As String
+            Get
+                Return ResourceManager.GetString("Ctk00002", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Ctk00003() As String
+            Get
+                Return ResourceManager.GetString("Ctk00003", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Ctk00004() As String
+            Get
+                Return ResourceManager.GetString("Ctk00004", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Duración_Foto() As String
+            Get
+                Return ResourceManager.GetString("Duración_Foto", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Efecto_de_Transición() As String
+            Get
+                Return ResourceManager.GetString("Efecto_de_Transición", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Fuente_CTV() As String
+            Get
+                Return ResourceManager.GetString("Fuente_CTV", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Imagenes_Jpg() As String
+            Get
+                Return ResourceManager.GetString("Imagenes_Jpg", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Línea_Pelicula_Redimensionar() As String
+            Get
+                Return ResourceManager.GetString("Línea_Pelicula_Redimensionar", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Línea_Segundos_Video() As String
+            Get
+                Return ResourceManager.GetString("Línea_Segundos_Video", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Línea_Texto_Color_Fondo() As String
+            Get
+                Return ResourceManager.GetString("Línea_Texto_Color_Fondo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Línea_Video_Efecto() As String
+            Get
+                Return ResourceManager.GetString("Línea_Video_Efecto", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Línea_Video_Logo() As String
+            Get
+                Return ResourceManager.GetString("Línea_Video_Logo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Nombre_de_logo() As String
+            Get
+                Return ResourceManager.GetString("Nombre_de_logo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Opciones_de_Vídeo() As String
+            Get
+                Return ResourceManager.GetString("Opciones_de_Vídeo", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Primero_Añada_un_logo_en_el_botón_Logos() As String
+            Get
+                Return ResourceManager.GetString("Primero_Añada_un_logo_en_el_botón_Logos", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Redimensionar_Tamaño_Original() As String
+            Get
+                Return ResourceManager.GetString("Redimensionar_Tamaño_Original", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Subcarpeta_Proyecto_conf() As String
+            Get
+                Return ResourceManager.GetString("Subcarpeta_Proyecto_conf", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Terminar_Mayús() As String
+            Get
+                Return ResourceManager.GetString("Terminar_Mayús", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Texto_No() As String
+            Get
+                Return ResourceManager.GetString("Texto_No", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Texto_Si() As String
+            Get
+                Return ResourceManager.GetString("Texto_Si", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace

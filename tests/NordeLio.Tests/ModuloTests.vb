@@ -1,0 +1,20 @@
+Public Class ModuloTests
+
+    <Fact>
+    Sub Tag_Built_Is_Read_Back_And_Missing_Tag_Gives_Default()
+        Dim Texto As String = 태그생성("Nombre", "Pantalla 1") & 태그생성("Modo", "2")
+        Assert.Equal("Pantalla 1", 태그값(Texto, "Nombre"))
+        Assert.Equal("2", 태그값(Texto, "MODO"))
+        Assert.Equal("nada", 태그값(Texto, "Falta", "nada"))
+    End Sub
+
+    <Fact>
+    Sub Cipher_Decrypts_What_It_Encrypts()
+        Dim Cifrador As New 공용모듈.암호화도구(암호키)
+        Dim Cifrado As String = Cifrador.암호화("usuario|12|carpeta")
+        Assert.NotEqual("usuario|12|carpeta", Cifrado)
+        Assert.Equal("usuario|12|carpeta", Cifrador.복호화(Cifrado))
+        Assert.Equal(Cifrado, 암호화("usuario|12|carpeta"))
+    End Sub
+
+End Class

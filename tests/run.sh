@@ -1,0 +1,15 @@
+#!/usr/bin/env bash
+# Builds NordeLio and its tests, then runs the tests under Mono and Xvfb.
+# Installs what it needs first (Debian packages; NuGet restore happens in the build).
+set -euo pipefail
+cd "$(dirname "$0")/.."
+bash tools/install.sh
+dotnet build tests/NordeLio.Tests/NordeLio.Tests.vbproj -nologo -v:q
+RUNNER=$(dotnet msbuild tests/NordeLio.Tests/NordeLio.Tests.vbproj -t:RunnerPath -nologo | tail -1 | xargs)
+cd tests/NordeLio.Tests/bin/Debug
+set +e
+MONO_IOMAP=all xvfb-run -a mono "$RUNNER" NordeLio.Tests.dll -parallel none -noappdomain 2>&1 | tee /tmp/nordelio-tests.log
+rc=${PIPESTATUS[0]}
+set -e
+awk '/Total:/ { gsub(",", ""); for (i = 1; i <= NF; i++) { if ($i == "Total:") t = $(i+1); if ($i == "Failed:") f = $(i+1); if ($i == "Errors:") e = $(i+1) } print t - f - e " passed, " f + e " failed" }' /tmp/nordelio-tests.log
+exit $rc
