@@ -43,6 +43,17 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        <Global.System.Configuration.UserScopedSettingAttribute(),
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8750/")>
+        Public Property Servidor() As String
+            Get
+                Return CType(Me("Servidor"), String)
+            End Get
+            Set
+                Me("Servidor") = value
+            End Set
+        End Property
     End Class
 End Namespace
 

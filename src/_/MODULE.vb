@@ -51,44 +51,44 @@ Module 공용모듈
 
     Public 문자열1 As String
     Public 문자열2 As String
-    Public 정수1 As Integer
-    Public 사용자ID As String
-    Public 정수2 As Integer
-    Public 선택서버 As Integer
-    Public 문서폴더 As String
+    Public id_carpetas As Integer
+    Public ID_USUARIO As String
+    Public Cuenta_PlayListTotal As Integer
+    Public Cliente_Visualizado_id As Integer
+    Public DirPath As String
     Public 전송중 As Boolean
-    Public 정수3 As Integer
+    Public PlayList_Layout As Integer
     Public 문자열3 As String
     Public 문자열4 As String
     Public 문자열5 As String
-    Public 항목개수 As Integer
+    Public Tabla_paneles_guardieros_num As Integer
     Public 정수4 As Integer
     Public 정수5 As Integer
     Public 문자열6 As String
     Public 정수6 As Integer
     Public 정수7 As Integer
     Public 문자열7 As String = a.p.켢()
-    Public 서버목록(999) As 공용모듈.서버정보
+    Public Carpetas(999) As 공용모듈.서버정보
     Public 값객체 As Object = 0
-    Public 항목목록(999) As 공용모듈.항목정보
+    Public Tabla_paneles_guardieros(999) As 공용모듈.항목정보
     Public 폴더목록(999) As 공용모듈.폴더정보
-    Public 자료목록(999) As 공용모듈.자료정보
+    Public PlayList_Ficha(999) As 공용모듈.자료정보
     Public 페이지목록(999) As 공용모듈.페이지설정
     Public 파일목록(9999) As 공용모듈.파일정보
-    Public 암호키 As String = a.p.켌켾()
+    Public Clave_QueryString As String = a.p.켌켾()
 
     Public Structure 서버정보
-        Public 정수1 As Integer
-        Public 코드 As String
-        Public 정수2 As Integer
-        Public 문자1 As String
-        Public 문자2 As String
-        Public 문자3 As String
+        Public Carpeta_ID As Integer
+        Public Carpeta_Nombre As String
+        Public Cuenta_PlayListTotal As Integer
+        Public Carpeta_Localizador As String
+        Public Carpeta_Modo As String
+        Public Carpeta_ST As String
         Public 문자4 As String
-        Public 문자5 As String
-        Public 유형 As String
+        Public Carpeta_Operacion As String
+        Public Carpeta_Orientacion As String
         Public 문자6 As String
-        Public 정수3 As Integer
+        Public PlayList_Layout As Integer
         Public 정수4 As Integer
         Public 정수5 As Integer
         Public 정수6 As Integer
@@ -102,37 +102,37 @@ Module 공용모듈
     End Structure
 
     Public Structure 자료정보
-        Public 문자1 As String
-        Public 문자2 As String
-        Public 문자3 As String
-        Public 문자4 As String
-        Public 그림 As PictureBox
-        Public 문자5 As String
-        Public 문자6 As String
-        Public 문자7 As String
-        Public 문자8 As String
-        Public 문자9 As String
-        Public 문자10 As String
-        Public 문자11 As String
-        Public 문자12 As String
-        Public 문자13 As String
-        Public 문자14 As String
-        Public 문자15 As String
-        Public 문자16 As String
-        Public 문자17 As String
-        Public 문자18 As String
-        Public 문자19 As String
-        Public 문자20 As String
-        Public 문자21 As String
-        Public 문자22 As String
-        Public 문자23 As String
-        Public 문자24 As String
-        Public 문자25 As String
-        Public 문자26 As String
-        Public 문자27 As String
-        Public 문자28 As String
-        Public 문자29 As String
-        Public 플래그 As Boolean
+        Public Nombre_Fichero As String
+        Public Predeterminada As String
+        Public Tipo_Fichero As String
+        Public Layout As String
+        Public PictureBox As PictureBox
+        Public Time As String
+        Public FadeIn As String
+        Public FadeOut As String
+        Public VelFadeIn As String
+        Public Vel_Fade_Out As String
+        Public RollDown As String
+        Public RollUp As String
+        Public RollRight As String
+        Public BoxRandon As String
+        Public BoxRandonCuad_Siz As String
+        Public TxtImg_Texto As String
+        Public TxtImg_Time As String
+        Public TxtImg_Color_Letra As String
+        Public TxtImg_fuente_size As String
+        Public TxtImg_nombre_fuente As String
+        Public TxtImg_Color_Relleno As String
+        Public TxtImg_Color_Ven_Derecha As String
+        Public TxtImg_Color_Ven_Izda As String
+        Public TxtImg_Color_Ven_Arriba As String
+        Public TxtImg_Color_Ven_Abajo As String
+        Public TxtImg_Velocidad As String
+        Public TxtImg_Layout As String
+        Public TxtImg_Extra1 As String
+        Public TxtImg_Extra2 As String
+        Public TxtImg_Extra3 As String
+        Public Borrado As Boolean
     End Structure
 
     Public Structure 파일정보
@@ -152,13 +152,13 @@ Module 공용모듈
     End Structure
 
     Public Structure 항목정보
-        Public 이름 As String
-        Public 값1 As String
-        Public 값2 As String
-        Public 값3 As String
-        Public 값4 As String
-        Public 값5 As String
-        Public 값6 As String
+        Public ID As String
+        Public Nombre As String
+        Public Zona As String
+        Public Maps As String
+        Public Direccion As String
+        Public Poblacion As String
+        Public Logo As String
     End Structure
 
 
@@ -256,7 +256,7 @@ Module 공용모듈
             If 폴더 <> a.p.켢() Then
                 폴더 &= a.p.컕()
             End If
-            Dim 파일 As FileStream = File.OpenRead(문서폴더 & a.p.컕() & CStr(선택서버) & a.p.컕() & 폴더 & 파일명)
+            Dim 파일 As FileStream = File.OpenRead(DirPath & a.p.컕() & CStr(Cliente_Visualizado_id) & a.p.컕() & 폴더 & 파일명)
             내용.Add(New StreamContent(파일), 파일명, 파일명)
             Dim 주소 As String = a.p.켖컙()
             Dim 응답문자열 As String
@@ -283,12 +283,12 @@ Module 공용모듈
 
     Public Async Sub 파일전송(ByVal 구분 As String, ByVal 폴더 As String, ByVal 파일명 As String)
         Try
-            Dim 암호기 As New 공용모듈.암호화도구(암호키)
-            Dim 토큰 As String = WebUtility.UrlEncode(암호기.암호화(사용자ID & a.p.컕() & 구분 & a.p.컕() & 폴더))
+            Dim 암호기 As New 공용모듈.암호화도구(Clave_QueryString)
+            Dim 토큰 As String = WebUtility.UrlEncode(암호기.암호화(ID_USUARIO & a.p.컕() & 구분 & a.p.컕() & 폴더))
             Dim 클라이언트 As New HttpClient
             Dim 내용 As New MultipartFormDataContent
             내용.Add(New StringContent(토큰), a.p.켒())
-            Dim 파일 As FileStream = File.OpenRead(문서폴더 & a.p.컕() & CStr(선택서버) & a.p.컕() & 폴더 & a.p.컕() & 파일명)
+            Dim 파일 As FileStream = File.OpenRead(DirPath & a.p.컕() & CStr(Cliente_Visualizado_id) & a.p.컕() & 폴더 & a.p.컕() & 파일명)
             내용.Add(New StreamContent(파일), 파일명, 파일명)
             Dim 주소 As String = a.p.켖컋()
             Dim 응답 As HttpResponseMessage = Await 클라이언트.PostAsync(주소, 내용)
@@ -360,8 +360,8 @@ Module 공용모듈
     Public Sub 자료동기화(ByVal 구분 As String, ByVal 서버 As Integer)
         Dim 실패 As Boolean = False
         Try
-            Dim 원격경로 As String = a.p.켺커() & 사용자ID & a.p.켺켂() & 서버목록(서버).코드 & a.p.켺켂() & 구분 & a.p.켺켂()
-            Dim 로컬경로 As String = 문서폴더 & a.p.컕() & CStr(서버) & a.p.컕() & 구분 & a.p.컕()
+            Dim 원격경로 As String = a.p.켺커() & ID_USUARIO & a.p.켺켂() & Carpetas(서버).Carpeta_Nombre & a.p.켺켂() & 구분 & a.p.켺켂()
+            Dim 로컬경로 As String = DirPath & a.p.컕() & CStr(서버) & a.p.컕() & 구분 & a.p.컕()
 
             파일다운로드(원격경로, 로컬경로, a.p.켺켥(), True)
 
@@ -498,7 +498,7 @@ Module 공용모듈
     End Function
 
     Public Function 암호화(ByVal 평문 As String) As String
-        Dim 암호기 As New 공용모듈.암호화도구(암호키)
+        Dim 암호기 As New 공용모듈.암호화도구(Clave_QueryString)
         Return 암호기.암호화(평문)
     End Function
     Public Function 키형식(ByVal 키 As String) As String
@@ -527,7 +527,7 @@ Module 공용모듈
 
     Public Sub 외부변환(ByVal 원본 As String, ByVal 대상 As String)
 
-        Dim 시작정보 As ProcessStartInfo = New ProcessStartInfo With {.FileName = 문서폴더 & a.p.켳컋()}
+        Dim 시작정보 As ProcessStartInfo = New ProcessStartInfo With {.FileName = DirPath & a.p.켳컋()}
 
 
         시작정보.Arguments = a.p.켳켰() & 원본 & a.p.켳켶() & 대상
@@ -541,11 +541,11 @@ Module 공용모듈
 
 
     Public Sub 문서변환(ByVal 원본 As String, ByVal 대상 As String)
-        Dim 설정 As String = File.ReadAllText(문서폴더 & a.p.컕() & CStr(선택서버) & a.p.켳컔())
+        Dim 설정 As String = File.ReadAllText(DirPath & a.p.컕() & CStr(Cliente_Visualizado_id) & a.p.켳컔())
         Dim 옵션값 As String = 태그문자열값(설정, a.p.켳켁())
         Dim 구분값 As String = 태그문자열값(설정, a.p.켳켤())
         Dim 추가옵션 As String = a.p.켢()
-        Select Case 서버목록(선택서버).유형
+        Select Case Carpetas(Cliente_Visualizado_id).Carpeta_Orientacion
             Case a.p.켁()
                 추가옵션 = a.p.켳켱()
                 If 구분값 = a.p.켻() Then
@@ -560,7 +560,7 @@ Module 공용모듈
 
 
         Dim 인수 As String = a.p.켳켻() & 원본 & a.p.켳켠() & 추가옵션 & a.p.켳켕() & 옵션값 & a.p.켳켠() & 대상
-        Dim 시작정보 As ProcessStartInfo = New ProcessStartInfo With {.FileName = 문서폴더 & a.p.켳컋(), .Arguments = 인수, .CreateNoWindow = True, .UseShellExecute = False}
+        Dim 시작정보 As ProcessStartInfo = New ProcessStartInfo With {.FileName = DirPath & a.p.켳컋(), .Arguments = 인수, .CreateNoWindow = True, .UseShellExecute = False}
         Dim 변환프로세스 As New Process With {.StartInfo = 시작정보}
         변환프로세스.Start()
         변환프로세스.WaitForExit()
@@ -572,7 +572,7 @@ Module 공용모듈
 
     Public Sub 이미지변환(ByVal 원본 As Object, ByVal 대상 As Object)
         Dim 추가옵션 As String = a.p.켢()
-        Select Case 서버목록(선택서버).유형
+        Select Case Carpetas(Cliente_Visualizado_id).Carpeta_Orientacion
             Case a.p.켁()
                 추가옵션 &= a.p.켳켇()
             Case a.p.켤()
@@ -582,7 +582,7 @@ Module 공용모듈
 
         Dim 인수 As String = a.p.켳켰() & 원본 & a.p.켳켠() & 추가옵션 & a.p.켳콁() & 대상
 
-        Dim 시작정보 As ProcessStartInfo = New ProcessStartInfo With {.FileName = 문서폴더 & a.p.켳컋(), .Arguments = 인수, .CreateNoWindow = True, .UseShellExecute = False}
+        Dim 시작정보 As ProcessStartInfo = New ProcessStartInfo With {.FileName = DirPath & a.p.켳컋(), .Arguments = 인수, .CreateNoWindow = True, .UseShellExecute = False}
         Dim 변환프로세스 As New Process With {.StartInfo = 시작정보}
         변환프로세스.Start()
         변환프로세스.WaitForExit()
@@ -603,8 +603,8 @@ Module 공용모듈
 
     Public Function 항목번호찾기(ByVal 이름 As String) As Integer
         Dim 결과 As Integer = 0
-        For 위치 As Integer = 1 To 항목개수
-            If 항목목록(위치).이름 = 이름 Then
+        For 위치 As Integer = 1 To Tabla_paneles_guardieros_num
+            If Tabla_paneles_guardieros(위치).ID = 이름 Then
                 결과 = 위치
                 Exit For
             End If
@@ -612,6 +612,46 @@ Module 공용모듈
         Return 결과
     End Function
 
+
+    ' Color <-> "RRGGBB" (six hex digits, no #), the form the playlist and config files keep.
+    Public Function Conv_Color(ByVal Color As Color) As String
+        Return Color.R.ToString("X2") & Color.G.ToString("X2") & Color.B.ToString("X2")
+    End Function
+
+    Public Function Conv_Color(ByVal Codigo As String) As Color
+        Try
+            Return Color.FromArgb(255, Convert.ToInt32(Codigo.Substring(0, 2), 16), Convert.ToInt32(Codigo.Substring(2, 2), 16), Convert.ToInt32(Codigo.Substring(4, 2), 16))
+        Catch ex As Exception
+            Return Color.Empty
+        End Try
+    End Function
+
+    ' A name as it may go to the server and into a path: letters, digits, spaces, - and _.
+    Public Function Limpiar_Texto(ByVal Texto As String) As String
+        Dim Resultado As New StringBuilder
+        For Each Letra As Char In If(Texto, "")
+            If Char.IsLetterOrDigit(Letra) OrElse Letra = " "c OrElse Letra = "-"c OrElse Letra = "_"c Then Resultado.Append(Letra)
+        Next
+        Return Resultado.ToString.Trim
+    End Function
+
+    ' Sends a file of the shown folder (DirPath\<folder index>\<section>\<file>) to the server,
+    ' for the folder's screen named Carpeta. Esperar: wait for the answer.
+    Public Sub Crear_Visor(ByVal Carpeta As String, ByVal Seccion As String, ByVal Archivo As String, ByVal Esperar As Boolean)
+        Dim Ruta As String = Path.Combine(DirPath, CStr(Cliente_Visualizado_id), Seccion, Archivo)
+        Dim Direccion As String = My.Settings.Servidor & "subir?carpeta=" & WebUtility.UrlEncode(Carpeta) & "&seccion=" & WebUtility.UrlEncode(Seccion) & "&usuario=" & WebUtility.UrlEncode(ID_USUARIO)
+        Try
+            Dim Cliente As New WebClient
+            If Esperar Then
+                Cliente.UploadFile(Direccion, Ruta)
+                Cliente.Dispose()
+            Else
+                Cliente.UploadFileAsync(New Uri(Direccion), Ruta)
+            End If
+        Catch ex As Exception
+            MsgBox(Archivo & ": " & ex.Message)
+        End Try
+    End Sub
 
 End Module
 End Namespace

@@ -10,7 +10,7 @@ Public Class ModuloTests
 
     <Fact>
     Sub Cipher_Decrypts_What_It_Encrypts()
-        Dim Cifrador As New 공용모듈.암호화도구(암호키)
+        Dim Cifrador As New 공용모듈.암호화도구(Clave_QueryString)
         Dim Cifrado As String = Cifrador.암호화("usuario|12|carpeta")
         Assert.NotEqual("usuario|12|carpeta", Cifrado)
         Assert.Equal("usuario|12|carpeta", Cifrador.복호화(Cifrado))
