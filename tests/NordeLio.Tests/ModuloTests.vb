@@ -17,4 +17,16 @@ Public Class ModuloTests
         Assert.Equal(Cifrado, 암호화("usuario|12|carpeta"))
     End Sub
 
+    <Fact>
+    Sub Colour_Goes_To_Six_Hex_Digits_And_Back()
+        Assert.Equal("FF8000", Conv_Color(Color.FromArgb(255, 128, 0)))
+        Assert.Equal(Color.FromArgb(255, 18, 52, 86).ToArgb, Conv_Color("123456").ToArgb)
+        Assert.Equal(Color.Empty, Conv_Color("zz"))
+    End Sub
+
+    <Fact>
+    Sub Folder_Name_Keeps_Letters_Digits_Spaces_Dashes()
+        Assert.Equal("Farmacia Pérez-2_b", Limpiar_Texto(" Farmacia Pérez-2_b/../'; "))
+    End Sub
+
 End Class
