@@ -8,9 +8,9 @@ Public Class Inicio
         '
         DirPath = "<DIRECTORIO_BASE>"
         '
-        Preparar_Directorio(DirPath)
-        Preparar_Directorio(DirPath & "<CARPETA_PNG>")
-        Preparar_Directorio(DirPath & "<CARPETA_AUX>")
+        폴더생성(DirPath)
+        폴더생성(DirPath & "<CARPETA_PNG>")
+        폴더생성(DirPath & "<CARPETA_AUX>")
         '
 
 
@@ -47,7 +47,7 @@ Public Class Inicio
 
         ' usuario recortado
         Try
-            VENDOR = Leer_URL("<URL_VERSION>")
+            VENDOR = 웹문자열("<URL_VERSION>")
             VENDOR = VENDOR.Trim.Replace(vbCr, "")
         Catch ex As Exception
         End Try
@@ -124,7 +124,7 @@ Public Class Inicio
                     Label1.Text = Serial
                     Label2.Text = DirectCast(Win32Object("VolumeName"), String)
                     '
-                    If Val(getHashtag(Leer_URL("<URL_LICENCIA>" & USE_ID), "<VALOR>", "")) > 0 Then
+                    If Val(태그값(웹문자열("<URL_LICENCIA>" & USE_ID), "<VALOR>", "")) > 0 Then
                         '
                         Exit For
                     End If
@@ -142,7 +142,7 @@ Public Class Inicio
 
 
         '
-        PictureBox_QR.Image = QRCODE_20(USE_ID)
+        PictureBox_QR.Image = QR코드생성(USE_ID)
         '
         '
 
@@ -152,9 +152,9 @@ Public Class Inicio
         '
         Do While Dias_de_Licencia = 0
             ' Desbloqueo Maestro 1.2.2
-            Data_Licencia = Leer_URL("<URL_LICENCIA>" & ID_Licencia)
+            Data_Licencia = 웹문자열("<URL_LICENCIA>" & ID_Licencia)
             '
-            Dias_de_Licencia = CInt(Val(getHashtag(Data_Licencia, "<VALOR>", "")))
+            Dias_de_Licencia = CInt(Val(태그값(Data_Licencia, "<VALOR>", "")))
 
             If Dias_de_Licencia = 0 Then
                 Label_Sincronizar.Text = "ERROR#1. No se pudo verificar la conexión a Internet o su usuario de licencia.Reintentando..."
@@ -176,35 +176,35 @@ Public Class Inicio
             Label_Sincronizar.Text = ""
 
 
-            Valor_Licencia = getHashtag(Data_Licencia, "<ANT>", "")
+            Valor_Licencia = 태그값(Data_Licencia, "<ANT>", "")
             If Valor_Licencia = "" Then
                 MsgBox("ERROR#2. No se pudo verificar la conexión a Internet o su usuario de licencia")
                 End
             End If
 
-            VIDEOS_TODOS = CInt(getHashtag(Data_Licencia, "<HOY>", ""))
+            VIDEOS_TODOS = CInt(태그값(Data_Licencia, "<HOY>", ""))
             Login_Index = 0
             '
             Dim Lineas() As String
-            Lineas = Split(getHashtag(Data_Licencia, "<VIDEOS>", ""), vbCr)
+            Lineas = Split(태그값(Data_Licencia, "<VIDEOS>", ""), vbCr)
             '
             For Each _VALOR In Lineas
-                Dim Xindex As String = getHashtag(_VALOR, "<INDEX>", "")
+                Dim Xindex As String = 태그값(_VALOR, "<INDEX>", "")
                 '
                 If Val(Xindex) Then
                     '
                     Login_Index += 1
                     Login_List(Login_Index).Index = CInt(Xindex)
-                    Login_List(Login_Index).Nombre = getHashtag(_VALOR, "<NOMBRE>", "")
-                    Login_List(Login_Index).VID_ARCHIVO = getHashtag(_VALOR, "<ARCHIVO>", "")
-                    Login_List(Login_Index).Image_Tamano = getHashtag(_VALOR, "<VIDEO_SIZE>", "")
-                    Login_List(Login_Index).Image_Tiempo = getHashtag(_VALOR, "<VIDEO_TIEMPO>", "")
-                    Login_List(Login_Index).Image_Animacion = getHashtag(_VALOR, "<ANIMACION>", "")
-                    Login_List(Login_Index).VID_FECHA_FIN = getHashtag(_VALOR, "<VIDEO_FECHA_FIN>", "")
+                    Login_List(Login_Index).Nombre = 태그값(_VALOR, "<NOMBRE>", "")
+                    Login_List(Login_Index).VID_ARCHIVO = 태그값(_VALOR, "<ARCHIVO>", "")
+                    Login_List(Login_Index).Image_Tamano = 태그값(_VALOR, "<VIDEO_SIZE>", "")
+                    Login_List(Login_Index).Image_Tiempo = 태그값(_VALOR, "<VIDEO_TIEMPO>", "")
+                    Login_List(Login_Index).Image_Animacion = 태그값(_VALOR, "<ANIMACION>", "")
+                    Login_List(Login_Index).VID_FECHA_FIN = 태그값(_VALOR, "<VIDEO_FECHA_FIN>", "")
                     '
-                    Preparar_Directorio(DirPath & "<CARPETA_VIDEOS>" & Login_Index)
-                    Preparar_Directorio(DirPath & "<CARPETA_VIDEOS>" & Login_Index & "<SUBCARPETA>")
-                    Preparar_Directorio(DirPath & "<CARPETA_VIDEOS>" & Login_Index & "<CARPETA_PNG>")
+                    폴더생성(DirPath & "<CARPETA_VIDEOS>" & Login_Index)
+                    폴더생성(DirPath & "<CARPETA_VIDEOS>" & Login_Index & "<SUBCARPETA>")
+                    폴더생성(DirPath & "<CARPETA_VIDEOS>" & Login_Index & "<CARPETA_PNG>")
                     '
                     Label_Sincronizar.Text = "ACTUALIZAR: " & Login_List(Login_Index).Nombre
                     Label_Sincronizar.Refresh()
@@ -218,7 +218,7 @@ Public Class Inicio
             '
             LIS_ELEMENTO = 0
             '
-            Lineas = Split(Leer_URL("<URL_PNG>"), vbCr)
+            Lineas = Split(웹문자열("<URL_PNG>"), vbCr)
             For Each _linea In Lineas
                 '
                 If _linea <> "" Then
@@ -226,9 +226,9 @@ Public Class Inicio
                     Dim PNG_NOMBRE As String
                     Dim Contenidos() As String
 
-                    Xarchivo_PNG = getHashtag(_linea, "<WEB>", "")
-                    PNG_NOMBRE = getHashtag(_linea, "<ANIMACION>", "")
-                    Contenidos = getHashtag(_linea, "<CONTENIDO>", "").Split(vbCr)
+                    Xarchivo_PNG = 태그값(_linea, "<WEB>", "")
+                    PNG_NOMBRE = 태그값(_linea, "<ANIMACION>", "")
+                    Contenidos = 태그값(_linea, "<CONTENIDO>", "").Split(vbCr)
 
                     For Each _VALOR_PNG In Contenidos
                         Dim Xqr As String = _VALOR_PNG.Replace("<SALTO>", "")
@@ -309,7 +309,7 @@ Public Class Inicio
             '
             Me.Hide()
             '
-            Inicio_Back.ShowDialog()
+            Panel_Opciones.ShowDialog()
             '
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -323,7 +323,7 @@ Public Class Inicio
         Dim Lineas() As String
         Dim _linea As String
         '
-        Lineas = Split(Leer_URL("<URL_SERVIDOR>" & Orientacion & "<VIDEOS_WEB>"), vbCr)
+        Lineas = Split(웹문자열("<URL_SERVIDOR>" & Orientacion & "<VIDEOS_WEB>"), vbCr)
         '
         For Each _linea In Lineas
 
@@ -331,9 +331,9 @@ Public Class Inicio
             Dim data_videos_web() As String
             Dim _VALOR_D_VIDEO As String
 
-            OTRA_WEB_URL = getHashtag(_linea, "<WEB>", "")
+            OTRA_WEB_URL = 태그값(_linea, "<WEB>", "")
 
-            data_videos_web = getHashtag(_linea, "<CONTENIDO>", "").Split(vbCr)
+            data_videos_web = 태그값(_linea, "<CONTENIDO>", "").Split(vbCr)
 
             For Each _VALOR_D_VIDEO In data_videos_web
                 LIS_ELEMENTO = LIS_ELEMENTO + 1
@@ -353,7 +353,7 @@ Public Class Inicio
     Private Sub Boton_Alta_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Boton_Alta.Click
 
         '
-        Alta_Licencia.ShowDialog()
+        Inicio_Alta.ShowDialog()
         '
     End Sub
 End Class

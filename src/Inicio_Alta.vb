@@ -21,17 +21,17 @@ Public Class Inicio_Alta
             End If
 
             Dim HTML As New Text.StringBuilder
-            HTML.Append(Linea_Codificar_L(My.Strings.Etiqueta_Codigo, Id_Equipo))
-            HTML.Append(Linea_Codificar_L(My.Strings.Etiqueta_Nombre, Nombre))
-            HTML.Append(Linea_Codificar_L(My.Strings.Etiqueta_Email, TextBox_Email.Text))
+            HTML.Append(태그생성(My.Strings.Etiqueta_Codigo, ID_Licencia))
+            HTML.Append(태그생성(My.Strings.Etiqueta_Nombre, Nombre))
+            HTML.Append(태그생성(My.Strings.Etiqueta_Email, TextBox_Email.Text))
 
             ' The masked message is URL-encoded and appended to the server address, so the request
             ' data travels in the address itself.
-            Dim Resultado As String = CStr(HTTP_POST(My.Strings.Servidor_Email & System.Net.WebUtility.UrlEncode(Enmascarar_Mensaje(HTML.ToString))))
+            Dim Resultado As String = CStr(문자열다운로드(My.Strings.Servidor_Email & System.Net.WebUtility.UrlEncode(암호화(HTML.ToString))))
             ' Any text other than Valor_Nulo between the error markers is treated as a server
             ' error and shown instead of the success message.
-            If CadenaPartir(Resultado, My.Strings.Siglas_Error, My.Strings.Siglas_Error_Final) <> My.Strings.Valor_Nulo Then
-                MsgBox(CadenaPartir(Resultado, My.Strings.Siglas_Error, My.Strings.Siglas_Error_Final)) 'Si hay error muestra detalle
+            If 문자열추출(Resultado, My.Strings.Siglas_Error, My.Strings.Siglas_Error_Final) <> My.Strings.Valor_Nulo Then
+                MsgBox(문자열추출(Resultado, My.Strings.Siglas_Error, My.Strings.Siglas_Error_Final)) 'Si hay error muestra detalle
             Else
                 MsgBox(My.Strings.u_Alta_Enviada) 'Alta enviada correctamente
             End If

@@ -76,6 +76,9 @@ Module 공용모듈
     Public 페이지목록(999) As 공용모듈.페이지설정
     Public 파일목록(9999) As 공용모듈.파일정보
     Public Clave_QueryString As String = a.p.켌켾()
+    ' This machine's id, the 20 digits Inicio builds from the disk serial, and its dashed form.
+    Public ID_Licencia As String
+    Public Serial As String
 
     Public Structure 서버정보
         Public Carpeta_ID As Integer
