@@ -1,10 +1,13 @@
 #!/usr/bin/env bash
-# Builds NordeLio and starts it under Mono on a virtual display (Xvfb).
+# Builds NordeLio and starts it under Mono on a virtual display (Xvfb), in the run folder run/.
+# The run folder holds the version server's answer: a file named <URL_VERSION> whose text is
+# <VERSION> (WebClient reads a non-URL address as a file of the working folder). Nothing there
+# answers the licence, so the start stays on its retry screen.
 set -euo pipefail
 cd "$(dirname "$0")/.."
 bash tools/install.sh
 dotnet build src/NordeLio.vbproj -nologo -v:q
-if ! grep -q 'OnCreateMainForm' src/My/MyApplication.Designer.vb || grep -q 'MyApplication.Designer.vb' src/NordeLio.vbproj; then
-  echo "Built. The start screen (Inicio) is not in the build yet: nothing to start."
-  exit 0
-fi
+mkdir -p run
+printf '%s' '<VERSION>' > 'run/<URL_VERSION>'
+cd run
+MONO_IOMAP=all exec xvfb-run -a mono ../src/bin/Debug/NordeLio.exe
