@@ -49,15 +49,15 @@ Public Class Panel_Control_Form
         ListView_Carpetas.Columns.Add("ID_Carpeta", 0)
         ListView_Carpetas.Columns.Add("Carpeta", 200)
 
-        For i = 1 To Menu_Principal_Form.Num_Carpetas
+        For i = 1 To 공용모듈.id_carpetas
 
             Dim Item As New ListViewItem
 
-            Item.SubItems.Add(Menu_Principal_Form.Carpeta(i).ID_Carpeta)
-            Item.SubItems.Add(Menu_Principal_Form.Carpeta(i).ID_Carpeta_Padre & " \ " & Menu_Principal_Form.Carpeta(i).Dir_Carpeta)
+            Item.SubItems.Add(공용모듈.Carpetas(i).Carpeta_ID)
+            Item.SubItems.Add(공용모듈.Carpetas(i).Carpeta_Nombre & " \ " & 공용모듈.Carpetas(i).Carpeta_Localizador)
 
             For Each c In Carpetas
-                If Val(c) = Menu_Principal_Form.Carpeta(i).ID_Carpeta Then
+                If Val(c) = 공용모듈.Carpetas(i).Carpeta_ID Then
                     Item.Checked = True
                 End If
             Next
@@ -80,9 +80,9 @@ Public Class Panel_Control_Form
         ID_Carpetas = ""
         For Each a As ListViewItem In ListView_Carpetas.Items
             If a.Checked Then
-                ' Index + 1 assumes the rows stay in the same order as Carpeta(1..Num_Carpetas);
+                ' Index + 1 assumes the rows stay in the same order as Carpetas(1..id_carpetas);
                 ' the result looks like "3/7/", with a trailing slash.
-                ID_Carpetas = ID_Carpetas & Menu_Principal_Form.Carpeta(a.Index + 1).ID_Carpeta & "/"
+                ID_Carpetas = ID_Carpetas & Carpetas(a.Index + 1).Carpeta_ID & "/"
             End If
         Next
         stat = True

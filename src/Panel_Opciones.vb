@@ -96,9 +96,9 @@ Public Class Panel_Opciones
                             Carpetas_Visibles = Carpetas_Visibles + 1
                             Dim item As New ListViewItem
                             item.Tag = i
-                            Dim Guardiero_id As Integer = ID_Guardiero(Carpetas(i).Carpeta_Operacion)
-                            item.Text = Guardiero(Guardiero_id).nombre
-                            item.SubItems.Add(Guardiero(Guardiero_id).localizador)
+                            Dim Guardiero_id As Integer = 항목번호찾기(Carpetas(i).Carpeta_Operacion)
+                            item.Text = Tabla_paneles_guardieros(Guardiero_id).Nombre
+                            item.SubItems.Add(Tabla_paneles_guardieros(Guardiero_id).Zona)
                             ListView_Carpetas.Items.Add(item)
                         End If
                 End Select
@@ -186,13 +186,13 @@ Public Class Panel_Opciones
 
         Select Case Carpetas(Cliente_Visualizado_id).Carpeta_Modo
             Case Web
-                Panel_Teclado.ShowDialog()
+                Carrusel_Conf.ShowDialog()
                 ' This half-second pause runs on the UI thread, so the form does not respond until
                 ' Refresh.
                 Threading.Thread.Sleep(500)
                 WebBrowser_Carrusel.Refresh()
             Case Carrusel_com_HTML
-                Panel_Mostrar_HTML.ShowDialog()
+                Carrusel.ShowDialog()
         End Select
 
 
@@ -218,11 +218,11 @@ Public Class Panel_Opciones
     Private Sub Doc_Carrusel_Click(sender As Object, e As HtmlElementEventArgs) Handles doc_carrusel.Click
         Select Case Carpetas(Cliente_Visualizado_id).Carpeta_Modo
             Case Web
-                Panel_Teclado.ShowDialog()
+                Carrusel_Conf.ShowDialog()
                 Threading.Thread.Sleep(500)
                 WebBrowser_Carrusel.Refresh()
             Case Carrusel_com_HTML
-                Panel_Mostrar_HTML.ShowDialog()
+                Carrusel.ShowDialog()
         End Select
     End Sub
 
@@ -234,7 +234,7 @@ Public Class Panel_Opciones
         Panel_Carpetas.Localizador = No_Activa
         Panel_Carpetas.Operacion = añadir
         Panel_Carpetas.ShowDialog()
-        Dim Carpeta_nombre As String = textFiltrado(Panel_Carpetas.Carpeta_nombre)
+        Dim Carpeta_nombre As String = Limpiar_Texto(Panel_Carpetas.Carpeta_nombre)
         If Carpeta_nombre <> No_Activa AndAlso Panel_Carpetas.stat = True Then
             For i = 1 To id_carpetas
                 ' Duplicate names are compared without regard to case.
@@ -245,25 +245,25 @@ Public Class Panel_Opciones
             Next
 
             Dim datos As New Text.StringBuilder
-            datos.Append(Encriptar_Split(DB_Configurador, Configurador))
-            datos.Append(Encriptar_Split(DB_Operacion, Operacion_Modificar_Carpeta))
-            datos.Append(Encriptar_Split(DB_Codigo_Configurador, Codigo_Configurador))
-            datos.Append(Encriptar_Split(DB_Carpeta_Nombre, Carpeta_nombre))
-            datos.Append(Encriptar_Split(DB_Carpeta_Local, Panel_Carpetas.Localizador))
-            Dim resultado_conexion As String = Cadena_Buscar(Decodificar(ws_url & System.Net.WebUtility.UrlEncode(Encriptar_QueryString(datos.ToString))), ValorVACIO, No_Activa)
+            datos.Append(태그생성(DB_Configurador, Configurador))
+            datos.Append(태그생성(DB_Operacion, Operacion_Modificar_Carpeta))
+            datos.Append(태그생성(DB_Codigo_Configurador, Codigo_Configurador))
+            datos.Append(태그생성(DB_Carpeta_Nombre, Carpeta_nombre))
+            datos.Append(태그생성(DB_Carpeta_Local, Panel_Carpetas.Localizador))
+            Dim resultado_conexion As String = 태그값(웹문자열(ws_url & System.Net.WebUtility.UrlEncode(암호화(datos.ToString))), ValorVACIO, No_Activa)
             ' Any answer other than ValorOK stops here, before the local list is touched.
             If resultado_conexion <> ValorOK Then
                 MsgBox(Conexion_Error)
                 Exit Sub
             End If
 
-            Dim dataconfig As String = Decodificar(ws_url_tablas & Tablas_Configurador)
+            Dim dataconfig As String = 웹문자열(ws_url_tablas & Tablas_Configurador)
             id_carpetas = 0
             ' The folder list is rebuilt from scratch. Entries whose ID is zero or not numeric are
             ' skipped, because Val returns 0 for them and that converts to False.
-            Dim tablas() As String = Split(Cadena_Buscar(dataconfig, Operacion_Modificar_Carpeta, No_Activa), Searcher_Split)
+            Dim tablas() As String = Split(태그값(dataconfig, Operacion_Modificar_Carpeta, No_Activa), Searcher_Split)
             For Each tabla As String In tablas
-                Dim numero As String = Cadena_Buscar(tabla, Searcher_ID, No_Activa)
+                Dim numero As String = 태그값(tabla, Searcher_ID, No_Activa)
                 If Val(numero) Then
                     id_carpetas = id_carpetas + 1
 
@@ -271,11 +271,11 @@ Public Class Panel_Opciones
                     ' slot keep whatever that index held before, even if the server order moved
                     ' folders to other slots.
                     Carpetas(id_carpetas).Carpeta_ID = CInt(numero)
-                    Carpetas(id_carpetas).Carpeta_Nombre = Cadena_Buscar(tabla, Searcher_Carpeta_Nombre, No_Activa)
-                    Carpetas(id_carpetas).Carpeta_Localizador = Cadena_Buscar(tabla, DB_Carpeta_Local, No_Activa)
+                    Carpetas(id_carpetas).Carpeta_Nombre = 태그값(tabla, Searcher_Carpeta_Nombre, No_Activa)
+                    Carpetas(id_carpetas).Carpeta_Localizador = 태그값(tabla, DB_Carpeta_Local, No_Activa)
 
-                    Grabar(Ruta_app & Carpetas_app & id_carpetas)
-                    Grabar(Ruta_app & Carpetas_app & id_carpetas & Subcarpeta_app)
+                    폴더생성(Ruta_app & Carpetas_app & id_carpetas)
+                    폴더생성(Ruta_app & Carpetas_app & id_carpetas & Subcarpeta_app)
                     ' The running count is passed on every pass, so the last call carries the
                     ' final total.
                     Grabar(Config_IDcarpeta, id_carpetas)
@@ -297,7 +297,7 @@ Public Class Panel_Opciones
     End Sub
 
     Private Sub Boton_Mis_Datos_Click(sender As Object, e As EventArgs) Handles Boton_Mis_Datos.Click
-        Panel_Configurador.ShowDialog()
+        Mis_Datos_Panel.ShowDialog()
     End Sub
 
 
@@ -306,7 +306,7 @@ Public Class Panel_Opciones
     End Sub
 
     Private Sub Boton_Paneles_Click(sender As Object, e As EventArgs) Handles Boton_Paneles.Click
-        Panel_Lista_servidores.ShowDialog()
+        Paneles_Control.ShowDialog()
     End Sub
 
     Private Sub Boton_Opcion_1_Load(sender As Object, e As EventArgs) Handles Boton_Opcion_1.Load
@@ -349,7 +349,7 @@ Public Class Panel_Opciones
 
                     Panel_Carpetas.Operacion = Modificar
                     Panel_Carpetas.ShowDialog()
-                    Dim Carpeta_nombre As String = textFiltrado(Panel_Carpetas.Carpeta_nombre)
+                    Dim Carpeta_nombre As String = Limpiar_Texto(Panel_Carpetas.Carpeta_nombre)
                     If Panel_Carpetas.stat = True Then
                         For i = 1 To id_carpetas
                             ' The folder being edited is excluded, so keeping its own name is not
@@ -363,46 +363,46 @@ Public Class Panel_Opciones
                         Next
 
                         Dim datos As New Text.StringBuilder
-                        datos.Append(Encriptar_Split(DB_Configurador, Modificar))
-                        datos.Append(Encriptar_Split(DB_Operacion, Operacion_Modificar_Carpeta))
-                        datos.Append(Encriptar_Split(DB_Codigo_Configurador, Codigo_Configurador))
-                        datos.Append(Encriptar_Split(DB_Carpeta_Nombre, Carpeta_nombre))
-                        datos.Append(Encriptar_Split(DB_Carpeta_Local, Panel_Carpetas.Localizador))
-                        datos.Append(Encriptar_Split(DB_Tag_id_Carpeta, Carpetas(Cliente_Visualizado_id).Carpeta_ID))
-                        datos.Append(Encriptar_Split(DB_Carpeta_Modo, Panel_Carpetas.Modo))
-                        datos.Append(Encriptar_Split(DB_Carpeta_Estado, Panel_Carpetas.ST))
-                        datos.Append(Encriptar_Split(DB_Carpeta_Orientacion, Panel_Carpetas.Orientacion))
-                        datos.Append(Encriptar_Split(DB_Carpeta_Guardiero_ID, Panel_Carpetas.Guardiero_ID))
+                        datos.Append(태그생성(DB_Configurador, Modificar))
+                        datos.Append(태그생성(DB_Operacion, Operacion_Modificar_Carpeta))
+                        datos.Append(태그생성(DB_Codigo_Configurador, Codigo_Configurador))
+                        datos.Append(태그생성(DB_Carpeta_Nombre, Carpeta_nombre))
+                        datos.Append(태그생성(DB_Carpeta_Local, Panel_Carpetas.Localizador))
+                        datos.Append(태그생성(DB_Tag_id_Carpeta, Carpetas(Cliente_Visualizado_id).Carpeta_ID))
+                        datos.Append(태그생성(DB_Carpeta_Modo, Panel_Carpetas.Modo))
+                        datos.Append(태그생성(DB_Carpeta_Estado, Panel_Carpetas.ST))
+                        datos.Append(태그생성(DB_Carpeta_Orientacion, Panel_Carpetas.Orientacion))
+                        datos.Append(태그생성(DB_Carpeta_Guardiero_ID, Panel_Carpetas.Guardiero_ID))
 
-                        ' The edit request is encrypted with Encriptador and Clave_QueryString,
-                        ' while Añadir_carpeta uses Encriptar_QueryString.
-                        Dim cifrado As New Encriptador(Clave_QueryString)
-                        Dim consulta As String = cifrado.Encriptar(datos.ToString)
-                        Dim resultado_conexion As String = Cadena_Buscar(Decodificar(ws_url & System.Net.WebUtility.UrlEncode(consulta)), ValorVACIO, No_Activa)
+                        ' The edit request is encrypted with 암호화도구 and Clave_QueryString, the
+                        ' same key that 암호화 uses in Añadir_carpeta.
+                        Dim cifrado As New 공용모듈.암호화도구(Clave_QueryString)
+                        Dim consulta As String = cifrado.암호화(datos.ToString)
+                        Dim resultado_conexion As String = 태그값(웹문자열(ws_url & System.Net.WebUtility.UrlEncode(consulta)), ValorVACIO, No_Activa)
                         If resultado_conexion <> ValorOK Then
                             MsgBox(Conexion_Error_Modificar)
                             Exit Sub
                         Else
-                            Dim dataconfig As String = Decodificar(ws_url_tablas & Tablas_Configurador)
+                            Dim dataconfig As String = 웹문자열(ws_url_tablas & Tablas_Configurador)
                             id_carpetas = 0
-                            Dim tablas() As String = Split(Cadena_Buscar(dataconfig, Operacion_Modificar_Carpeta, No_Activa), Searcher_Split)
+                            Dim tablas() As String = Split(태그값(dataconfig, Operacion_Modificar_Carpeta, No_Activa), Searcher_Split)
                             For Each tabla As String In tablas
-                                Dim numero As String = Cadena_Buscar(tabla, Searcher_ID, No_Activa)
+                                Dim numero As String = 태그값(tabla, Searcher_ID, No_Activa)
                                 If Val(numero) Then
                                     id_carpetas = id_carpetas + 1
 
                                     ' Unlike the add path, all seven fields are reloaded from the
                                     ' server here.
                                     Carpetas(id_carpetas).Carpeta_ID = CInt(numero)
-                                    Carpetas(id_carpetas).Carpeta_Nombre = Cadena_Buscar(tabla, Searcher_Carpeta_Nombre, No_Activa)
-                                    Carpetas(id_carpetas).Carpeta_Localizador = Cadena_Buscar(tabla, DB_Carpeta_Local, No_Activa)
-                                    Carpetas(id_carpetas).Carpeta_Modo = Cadena_Buscar(tabla, DB_Carpeta_Modo, No_Activa)
-                                    Carpetas(id_carpetas).Carpeta_ST = Cadena_Buscar(tabla, DB_Carpeta_Estado, No_Activa)
-                                    Carpetas(id_carpetas).Carpeta_Orientacion = Cadena_Buscar(tabla, DB_Carpeta_Orientacion, No_Activa)
-                                    Carpetas(id_carpetas).Carpeta_Operacion = Cadena_Buscar(tabla, DB_Carpeta_Guardiero_ID, No_Activa)
+                                    Carpetas(id_carpetas).Carpeta_Nombre = 태그값(tabla, Searcher_Carpeta_Nombre, No_Activa)
+                                    Carpetas(id_carpetas).Carpeta_Localizador = 태그값(tabla, DB_Carpeta_Local, No_Activa)
+                                    Carpetas(id_carpetas).Carpeta_Modo = 태그값(tabla, DB_Carpeta_Modo, No_Activa)
+                                    Carpetas(id_carpetas).Carpeta_ST = 태그값(tabla, DB_Carpeta_Estado, No_Activa)
+                                    Carpetas(id_carpetas).Carpeta_Orientacion = 태그값(tabla, DB_Carpeta_Orientacion, No_Activa)
+                                    Carpetas(id_carpetas).Carpeta_Operacion = 태그값(tabla, DB_Carpeta_Guardiero_ID, No_Activa)
 
-                                    Grabar(Ruta_app & Carpetas_app & id_carpetas)
-                                    Grabar(Ruta_app & Carpetas_app & id_carpetas & Subcarpeta_app)
+                                    폴더생성(Ruta_app & Carpetas_app & id_carpetas)
+                                    폴더생성(Ruta_app & Carpetas_app & id_carpetas & Subcarpeta_app)
                                     Grabar(Config_IDcarpeta, id_carpetas)
                                 End If
                             Next

@@ -24,7 +24,7 @@ Public Class Paneles_Control
         str.Append(NordeLio.Functions.commandquery(Language.Language.IDLOCAL, CStr(NordeLio.Functions.IDLOCAL)))
         ' The query is encrypted and then URL-encoded, so the encrypted text is escaped before it
         ' is appended to the URL.
-        Dim tmp As String = query_http(Language.Language.FULL_URL_PM + Net.WebUtility.UrlEncode(AESEncryption(str.ToString)))
+        Dim tmp As String = 웹문자열(Language.Language.FULL_URL_PM + Net.WebUtility.UrlEncode(암호화(str.ToString)))
         If Functions.Split(tmp, Language.Language.Status, Language.Language.Return) <> Language.Language.SUCCESFULL Then
             Me.Refresh()
             MsgBox(Language.Language.PANELES_NOT_SAVED)
@@ -57,7 +57,7 @@ Public Class Paneles_Control
             If Not Str3 = Language.Language.Return Then
                 cont += 1
                 Paneles(cont).Id = Functions.Split(Str3, Language.Language.ID_Resp, Language.Language.Return)
-                Paneles(cont).Mac = AESDecryption(Functions.Split(Str3, Language.Language.MAC_Resp, Language.Language.Return))
+                Paneles(cont).Mac = New 공용모듈.암호화도구(Clave_QueryString).복호화(Functions.Split(Str3, Language.Language.MAC_Resp, Language.Language.Return))
                 Paneles(cont).Modo = Functions.Split(Str3, Language.Language.Modo, Language.Language.Return)
                 Paneles(cont).ID_Carpetas = Functions.Split(Str3, Language.Language.Carpetas, Language.Language.Return)
                 Paneles(cont).Localizacion = Functions.Split(Str3, Language.Language.Ubicacion_Resp, Language.Language.Return)
@@ -71,12 +71,12 @@ Public Class Paneles_Control
                 Dim AddtionalCarps As String() = Split(Paneles(cont).ID_Carpetas, Language.Language.Delimeter_Carpetas)
                 Dim CarpetData As String = Language.Language.Return
                 For Each CarpetsAdd As String In AddtionalCarps
-                    ' Each folder id is matched against Carpetas(1..Qty_Carpetas). Val turns a
+                    ' Each folder id is matched against Carpetas(1..id_carpetas). Val turns a
                     ' non-numeric id into 0. Every match appends that folder's location plus
                     ' RestOfDirectory, so ids 3 and 7 give two location segments.
-                    For Qty_Carps_Aux = 1 To Qty_Carpetas
-                        If Val(CarpetsAdd) = Carpetas(Qty_Carps_Aux).ID Then
-                            CarpetData += Carpetas(Qty_Carps_Aux).Localizacion + Language.Language.RestOfDirectory
+                    For Qty_Carps_Aux = 1 To id_carpetas
+                        If Val(CarpetsAdd) = Carpetas(Qty_Carps_Aux).Carpeta_ID Then
+                            CarpetData += Carpetas(Qty_Carps_Aux).Carpeta_Localizador + Language.Language.RestOfDirectory
                         End If
                     Next
                 Next
@@ -115,7 +115,7 @@ Public Class Paneles_Control
                 tmp.Append(NordeLio.Functions.commandquery(Language.Language.Ubicacion, Nuevo_Panel.Localizacion))
                 tmp.Append(NordeLio.Functions.commandquery(Language.Language.Carpetas, Nuevo_Panel.ID_Carpetas))
                 tmp.Append(NordeLio.Functions.commandquery(Language.Language.MAC, Nuevo_Panel.Mac))
-                Dim tmp2 As String = query_http(Language.Language.FULL_URL_PM + Net.WebUtility.UrlEncode(AESEncryption(tmp.ToString)))
+                Dim tmp2 As String = 웹문자열(Language.Language.FULL_URL_PM + Net.WebUtility.UrlEncode(암호화(tmp.ToString)))
                 If Functions.Split(tmp2, Language.Language.Status, Language.Language.Return) <> Language.Language.SUCCESFULL Then
                     MsgBox(Language.Language.PANEL_NOT_SAVED)
                 Else
@@ -146,7 +146,7 @@ Public Class Paneles_Control
                     tmp.Append(NordeLio.Functions.commandquery(Language.Language.Ubicacion, Nuevo_Panel.Localizacion))
                     tmp.Append(NordeLio.Functions.commandquery(Language.Language.Carpetas, Nuevo_Panel.ID_Carpetas))
                     tmp.Append(NordeLio.Functions.commandquery(Language.Language.MAC, Nuevo_Panel.Mac))
-                    Dim tmp2 As String = query_http(Language.Language.FULL_URL_PM + Net.WebUtility.UrlEncode(AESEncryption(tmp.ToString)))
+                    Dim tmp2 As String = 웹문자열(Language.Language.FULL_URL_PM + Net.WebUtility.UrlEncode(암호화(tmp.ToString)))
                     If Functions.Split(tmp2, Language.Language.Status, Language.Language.Return) <> Language.Language.SUCCESFULL Then
                         MsgBox(Language.Language.PANEL_NOT_SAVED)
                     Else
