@@ -25,19 +25,19 @@ Public Class Buscar_Farmacias
 
         ' Entries are read from index 1 up to Farmacias_Contador, so index 0 is never read.
         For Contador As Integer = 1 To Principal.Listado_Farmacias.Farmacias_Contador
-            If Principal.Listado_Farmacias.Farmacias_Array(Contador).Nombre_Farmacia.ToLower().Contains(TextBox1.Text.ToLower()) Then
+            If Principal.Listado_Farmacias.Farmacias_Array(Contador).Nombre.ToLower().Contains(TextBox1.Text.ToLower()) Then
                 i += 1
                 ' The counter rises before the check, so at most twenty rows are shown and the
                 ' scan stops at the twenty-first match.
                 If i > 20 Then Exit For
                 Dim item As New ListViewItem
-                ' The caller receives Codigo_Farmacia from the Tag, not the displayed
-                ' Codigo_Visualizacion.
-                item.Tag = Principal.Listado_Farmacias.Farmacias_Array(Contador).Codigo_Farmacia
-                item.Text = Principal.Listado_Farmacias.Farmacias_Array(Contador).Codigo_Visualizacion
-                item.SubItems.Add(Principal.Listado_Farmacias.Farmacias_Array(Contador).Nombre_Farmacia)
-                item.SubItems.Add(Principal.Listado_Farmacias.Farmacias_Array(Contador).Direccion_Farmacia)
-                item.SubItems.Add(Principal.Listado_Farmacias.Farmacias_Array(Contador).Telefonos_Farmacia)
+                ' The caller receives the guard's ID from the Tag, not the displayed Zona (the
+                ' number that Carpeta_Form shows beside "Num:").
+                item.Tag = Principal.Listado_Farmacias.Farmacias_Array(Contador).ID
+                item.Text = Principal.Listado_Farmacias.Farmacias_Array(Contador).Zona
+                item.SubItems.Add(Principal.Listado_Farmacias.Farmacias_Array(Contador).Nombre)
+                item.SubItems.Add(Principal.Listado_Farmacias.Farmacias_Array(Contador).Direccion)
+                item.SubItems.Add(Principal.Listado_Farmacias.Farmacias_Array(Contador).Poblacion)
                 ListView1.Items.Add(item)
             End If
 
