@@ -417,7 +417,7 @@ Public Class Carpeta_Form
             PictureBox_Logo.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Var_Globales.PATH_IMG_GUARDIERO & Cons.Txt_Gion_Bajo & Var_Globales.Tabla_paneles_guardieros_mod & Cons.Txt_PNG)))
             ' The upload runs only after the local copy has succeeded, because File.Copy throws on
             ' failure.
-            Datos_Gral.Subir_Fichero(Var_Globales.Tabla_guardieros(Var_Globales.Tabla_paneles_guardieros_mod).Ruta_QR, Cons.Txt_Vacio, Cons.Txt_Subir_QR, True)
+            Crear_Visor(Carpetas(Var_Globales.Tabla_paneles_guardieros_mod).Carpeta_Nombre, Cons.Txt_Vacio, Cons.Txt_Subir_QR, True)
         End If
     End Sub
 
@@ -435,12 +435,12 @@ Public Class Carpeta_Form
             parametros.Append(Conxion_SQL.Dom(Cons.Txt_Tabla, Cons.Txt_Tabla_Guardieros))
             parametros.Append(Conxion_SQL.Dom(Cons.Txt_General_Tenant, CStr(Conxion_SQL.Tenant)))
             ' The folder name is passed through Limpiar_Texto before it is sent.
-            Dim Nombre As String = Conxion_SQL.Limpiar_Texto(Carpeta_nombre)
+            Dim Nombre As String = Limpiar_Texto(Carpeta_nombre)
             parametros.Append(Conxion_SQL.Dom(Cons.Txt_Gral_Nombre, Nombre))
-            Dim Cifrado As New Conxion_SQL.Cifrador(Conxion_SQL.Clave)
-            ' Unlike the other requests in this form, this one is encrypted with Cifrador instead
+            Dim Cifrado As New 암호화도구(Clave_QueryString)
+            ' Unlike the other requests in this form, this one is encrypted with 암호화도구 instead
             ' of passing through EnComodin.
-            Dim cadena As String = Cifrado.Cifrar(parametros.ToString)
+            Dim cadena As String = Cifrado.암호화(parametros.ToString)
 
             Dim aa As String
             aa = Conxion_SQL.Buscar_Datos(Cons.Txt_Buscar_Mysql_PHP & System.Net.WebUtility.UrlEncode(cadena))
