@@ -1,11 +1,11 @@
 ''' <summary>
-''' Edits the display name and two remote addresses of the record db_car(car_act), then sends them
-''' to the server.
+''' Edits the display name and two remote addresses of the folder Carpetas(Cliente_Visualizado_id),
+''' then sends them to the server.
 ''' </summary>
 Public Class Carrusel_Conf
 
     Private Sub Carrusel_Conf_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        TextBox_Nombre.Text = db_car(car_act).Nombre_pantalla
+        TextBox_Nombre.Text = Carpetas(Cliente_Visualizado_id).Carpeta_Nombre
         Try
             'reset
             TextBox_MAC11.Text = Param.Desc
@@ -21,17 +21,17 @@ Public Class Carrusel_Conf
             TextBox_MAC25.Text = Param.Desc
 
             'setting
-            TextBox_MAC11.Text = db_car(car_act).Mac_remoto1_1.Substring(0, 4)
-            TextBox_MAC12.Text = db_car(car_act).Mac_remoto1_1.Substring(4, 4)
-            TextBox_MAC13.Text = db_car(car_act).Mac_remoto1_1.Substring(8, 4)
-            TextBox_MAC14.Text = db_car(car_act).Mac_remoto1_1.Substring(12, 4)
-            TextBox_MAC15.Text = db_car(car_act).Mac_remoto1_1.Substring(16, 4)
+            TextBox_MAC11.Text = Carpetas(Cliente_Visualizado_id).문자4.Substring(0, 4)
+            TextBox_MAC12.Text = Carpetas(Cliente_Visualizado_id).문자4.Substring(4, 4)
+            TextBox_MAC13.Text = Carpetas(Cliente_Visualizado_id).문자4.Substring(8, 4)
+            TextBox_MAC14.Text = Carpetas(Cliente_Visualizado_id).문자4.Substring(12, 4)
+            TextBox_MAC15.Text = Carpetas(Cliente_Visualizado_id).문자4.Substring(16, 4)
 
-            TextBox_MAC21.Text = db_car(car_act).Mac_remoto2_1.Substring(0, 4)
-            TextBox_MAC22.Text = db_car(car_act).Mac_remoto2_1.Substring(4, 4)
-            TextBox_MAC23.Text = db_car(car_act).Mac_remoto2_1.Substring(8, 4)
-            TextBox_MAC24.Text = db_car(car_act).Mac_remoto2_1.Substring(12, 4)
-            TextBox_MAC25.Text = db_car(car_act).Mac_remoto2_1.Substring(16, 4)
+            TextBox_MAC21.Text = Carpetas(Cliente_Visualizado_id).문자6.Substring(0, 4)
+            TextBox_MAC22.Text = Carpetas(Cliente_Visualizado_id).문자6.Substring(4, 4)
+            TextBox_MAC23.Text = Carpetas(Cliente_Visualizado_id).문자6.Substring(8, 4)
+            TextBox_MAC24.Text = Carpetas(Cliente_Visualizado_id).문자6.Substring(12, 4)
+            TextBox_MAC25.Text = Carpetas(Cliente_Visualizado_id).문자6.Substring(16, 4)
 
         Catch ex As Exception
         End Try
@@ -43,7 +43,7 @@ Public Class Carrusel_Conf
             Dim mac2 = TextBox_MAC21.Text + TextBox_MAC22.Text + TextBox_MAC23.Text + TextBox_MAC24.Text + TextBox_MAC25.Text
             ' Nothing is validated or sent unless the trimmed name or either address differs from
             ' the record.
-            If TextBox_Nombre.Text.Trim <> db_car(car_act).Nombre_pantalla Or mac1 <> db_car(car_act).Mac_remoto1_1 Or mac2 <> db_car(car_act).Mac_remoto2_1 Then
+            If TextBox_Nombre.Text.Trim <> Carpetas(Cliente_Visualizado_id).Carpeta_Nombre Or mac1 <> Carpetas(Cliente_Visualizado_id).문자4 Or mac2 <> Carpetas(Cliente_Visualizado_id).문자6 Then
                 ' Only the total length is checked, so groups of uneven length that add up to 20
                 ' are accepted, as is Param.Desc.
                 If mac1.Length <> 20 And mac1 <> Param.Desc Then
@@ -56,19 +56,19 @@ Public Class Carrusel_Conf
                 End If
                 ' The record is updated before the request, so it keeps the new values even if the
                 ' request fails or the server reports an error.
-                db_car(car_act).Nombre_pantalla = TextBox_Nombre.Text.Trim
-                db_car(car_act).Mac_remoto1_1 = mac1
-                db_car(car_act).Mac_remoto2_1 = mac2
-                Dim Hash As New Hash(HSELECTOR)
-                Dim clave As String = Net.WebUtility.UrlEncode(Hash.szHashString(CStr(db_car(car_act).id_equipo1)))
+                Carpetas(Cliente_Visualizado_id).Carpeta_Nombre = TextBox_Nombre.Text.Trim
+                Carpetas(Cliente_Visualizado_id).문자4 = mac1
+                Carpetas(Cliente_Visualizado_id).문자6 = mac2
+                Dim Hash As New 암호화도구(Clave_QueryString)
+                Dim clave As String = Net.WebUtility.UrlEncode(Hash.암호화(CStr(Carpetas(Cliente_Visualizado_id).Carpeta_ID)))
                 '1ro
                 Dim wc As New Net.WebClient
                 ' The name is URL-encoded; both addresses are sent as typed.
-                Dim szURL As String = CTV_VARS.IP_HTTP & clave & "&rem1=" & Net.WebUtility.UrlEncode(db_car(car_act).Nombre_pantalla) & "&rem2=" & db_car(car_act).Mac_remoto1_1 & "&rem3=" & db_car(car_act).Mac_remoto2_1 & Mac_Key & MAC_CTV.Replace(Mac_Add, Param.Desc)
+                Dim szURL As String = CTV_VARS.IP_HTTP & clave & "&rem1=" & Net.WebUtility.UrlEncode(Carpetas(Cliente_Visualizado_id).Carpeta_Nombre) & "&rem2=" & Carpetas(Cliente_Visualizado_id).문자4 & "&rem3=" & Carpetas(Cliente_Visualizado_id).문자6 & Mac_Key & Serial.Replace(Mac_Add, Param.Desc)
                 Dim result As String = wc.DownloadString(szURL)
                 wc.Dispose()
 
-                If nodo(result, NOD_RES, Param.Desc) <> RES_OK Then
+                If 태그값(result, NOD_RES, Param.Desc) <> RES_OK Then
                     MsgBox(ERR_CAR9 & result)
                 End If
             End If

@@ -49,7 +49,7 @@ Module 공용모듈
 
     End Class
 
-    Public 문자열1 As String
+    Public Serial As String
     Public 문자열2 As String
     Public id_carpetas As Integer
     Public ID_USUARIO As String
