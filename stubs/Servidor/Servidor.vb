@@ -28,14 +28,14 @@ Module Servidor
     End Sub
 
     ' The request's body: the query after "?q=", url-decoded, then decrypted with the program's key.
-    Private Function Cuerpo(ByVal Contexto As HttpListenerContext) As String
+    Friend Function Cuerpo(ByVal Contexto As HttpListenerContext) As String
         Dim Consulta As String = Contexto.Request.Url.Query
         Dim Inicio As Integer = Consulta.IndexOf("q=")
         If Inicio < 0 Then Return ""
         Return Cifrador.복호화(WebUtility.UrlDecode(Consulta.Substring(Inicio + 2)))
     End Function
 
-    Private Sub Escribir(ByVal Contexto As HttpListenerContext, ByVal Texto As String, Optional ByVal Estado As Integer = 200)
+    Friend Sub Escribir(ByVal Contexto As HttpListenerContext, ByVal Texto As String, Optional ByVal Estado As Integer = 200)
         Dim Bytes As Byte() = Encoding.UTF8.GetBytes(Texto)
         Contexto.Response.StatusCode = Estado
         Contexto.Response.ContentType = "text/plain; charset=utf-8"
@@ -44,18 +44,18 @@ Module Servidor
     End Sub
 
     ' A table is a text file in the data folder, one record (its tags) a line.
-    Private Function Leer_Tabla(ByVal Nombre As String) As List(Of String)
+    Friend Function Leer_Tabla(ByVal Nombre As String) As List(Of String)
         Dim Ruta As String = Path.Combine(Carpeta_Datos, Nombre & ".txt")
         If Not File.Exists(Ruta) Then Return New List(Of String)
         Return File.ReadAllLines(Ruta).Where(Function(Linea) Linea <> "").ToList
     End Function
 
-    Private Sub Grabar_Tabla(ByVal Nombre As String, ByVal Registros As List(Of String))
+    Friend Sub Grabar_Tabla(ByVal Nombre As String, ByVal Registros As List(Of String))
         File.WriteAllLines(Path.Combine(Carpeta_Datos, Nombre & ".txt"), Registros)
     End Sub
 
     ' The next free numeric id of a table, read from the records' tag of that name.
-    Private Function Nuevo_Id(ByVal Registros As List(Of String), ByVal Etiqueta As String) As Integer
+    Friend Function Nuevo_Id(ByVal Registros As List(Of String), ByVal Etiqueta As String) As Integer
         Dim Mayor As Integer = 0
         For Each Registro As String In Registros
             Mayor = Math.Max(Mayor, CInt(Val(태그값(Registro, Etiqueta))))
@@ -64,7 +64,7 @@ Module Servidor
     End Function
 
     ' A record made of the given tags, each taken from the request body.
-    Private Function Registro(ByVal Datos As String, ParamArray Etiquetas As String()) As String
+    Friend Function Registro(ByVal Datos As String, ParamArray Etiquetas As String()) As String
         Dim Texto As New StringBuilder
         For Each Etiqueta As String In Etiquetas
             Texto.Append(태그생성(Etiqueta, 태그값(Datos, Etiqueta)))
@@ -76,6 +76,14 @@ Module Servidor
         Dim Ruta As String = Contexto.Request.Url.AbsolutePath.Trim("/"c).ToLower
         Select Case Ruta
             Case "subir" : Subir(Contexto)
+            Case "alta" : Peticiones_Altas.Alta(Contexto)
+            Case "misdatos" : Peticiones_Altas.Mis_Datos(Contexto)
+            Case "carpetas" : Peticiones_Carpetas.Carpeta(Contexto)
+            Case "carpetas/tabla" : Peticiones_Carpetas.Tabla(Contexto)
+            Case "web" : Peticiones_Carpetas.Web(Contexto)
+            Case "paneles" : Peticiones_Carpetas.Paneles(Contexto)
+            Case "buscar_mysql" : Peticiones_Tablas.Buscar_Mysql(Contexto)
+            Case "pantalla" : Peticiones_Tablas.Pantalla(Contexto)
             Case Else : Escribir(Contexto, "ERROR ruta desconocida: " & Ruta, 404)
         End Select
     End Sub
