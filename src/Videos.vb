@@ -15,17 +15,22 @@ Public Class Videos
         ' passed again by Boton_Terminar_Click.
         conf1.Aux_String = "Videos"
 
+        ' The screen's folder and its section folder, and the work folders of the imports.
+        폴더생성(conf1.Directorio_App & conf1.Pantalla_Texto & intPantalla & conf1.SubCarpeta_Foto)
+        폴더생성(conf1.Directorio_App & conf1.Girar)
+        폴더생성(conf1.Directorio_App & conf1.SubCarpeta_PDF)
+
         Panel_Proceso.Visible = False
 
         ' Creates the screen's config file with defaults on first use. Reajustar_Foto and
         ' Poner_Logo read it with File.ReadAllText and fail without it.
         If Not File.Exists(conf1.Directorio_App & conf1.Pantalla_Texto & intPantalla & conf1.config_Txt) Then
             Dim sb As New System.Text.StringBuilder
-            sb.Append(Traer_info(conf1.Transparencia, conf1.Val_Seccion_Config))
-            sb.Append(Traer_info(conf1.Img_Alto, conf1.Val_Seccion_General))
-            sb.Append(Traer_info(conf1.Rotaciones, conf1.No_Rotacion))
-            sb.Append(Traer_info(conf1.Img_Ancho, conf1.No_Rotacion))
-            sb.Append(Traer_info(conf1.Poner_Logos, conf1.No_Rotacion))
+            sb.Append(태그생성(conf1.Transparencia, conf1.Val_Seccion_Config))
+            sb.Append(태그생성(conf1.Img_Alto, conf1.Val_Seccion_General))
+            sb.Append(태그생성(conf1.Rotaciones, conf1.No_Rotacion))
+            sb.Append(태그생성(conf1.Img_Ancho, conf1.No_Rotacion))
+            sb.Append(태그생성(conf1.Poner_Logos, conf1.No_Rotacion))
 
             File.WriteAllText(conf1.Directorio_App & conf1.Pantalla_Texto & intPantalla & conf1.config_Txt, sb.ToString)
         End If
@@ -45,7 +50,7 @@ Public Class Videos
 #Region "Terminar"
 
     Private Sub Boton_Terminar_Click(sender As Object, e As EventArgs) Handles Boton_Terminar.Click
-        Control_Juego_OnOF(conf1.Pantallas(intPantalla).CH_Configuracion, conf1.Aux_String, conf1.Datos_General_Juego, True)
+        Crear_Visor(Carpetas(intPantalla).Carpeta_Nombre, conf1.Aux_String, conf1.Datos_General_Juego, True)
         ' Hides instead of closing, so the form instance and its controls keep their state for the
         ' next showing.
         Me.Hide()
@@ -66,49 +71,49 @@ Public Class Videos
         Dim Foto_Name As String = Video_Nombre.Replace(conf1.Video_Original, conf1.Img_Extension)
 
 
-        Control_Juego_OnOF(conf1.Pantallas(intPantalla).CH_Configuracion, conf1.Aux_String, Video_Nombre, True)
+        Crear_Visor(Carpetas(intPantalla).Carpeta_Nombre, conf1.Aux_String, Video_Nombre, True)
 
         ' Miniatura_Video needs the finished clip, so Subir_Video must run after encoding and logo
         ' stamping.
         Miniatura_Video(conf1.Directorio_App & conf1.Pantalla_Texto & intPantalla & conf1.SubCarpeta_Foto & Video_Nombre, conf1.Directorio_App & conf1.Pantalla_Texto & intPantalla & conf1.SubCarpeta_Foto & Foto_Name)
 
-        ' intList is advanced before use, so it always points at the last filled entry of Info.
-        intList = intList + 1
-        Info(intList).Nombre = Video_Nombre
-        Info(intList).Texto_1 = conf1.Boton_Borrar
-        Info(intList).Texto_2_Foto = conf1.Video_Source
-        Info(intList).Texto_2 = Main_Video_Directorio
-        Info(intList).Texto_Ancho = 640
-        Info(intList).Texto_Alto = 400
-        Info(intList).Texto_3 = Foto_Name
-        Info(intList).Texto_4 = conf1.Boton_Editar
-        Info(intList).Texto_5 = conf1.Val_Texto_5
-        Info(intList).Texto_4_Nombre = conf1.Val_Seccion_General
-        Info(intList).Texto_6_Foto = conf1.Val_Texto_6
-        Info(intList).Texto_7_Foto = conf1.Val_Texto_7
+        ' The count is advanced before use, so it always points at the last filled entry.
+        Cuenta_PlayListTotal = Cuenta_PlayListTotal + 1
+        PlayList_Ficha(Cuenta_PlayListTotal).Nombre_Fichero = Video_Nombre
+        PlayList_Ficha(Cuenta_PlayListTotal).Predeterminada = conf1.Boton_Borrar
+        PlayList_Ficha(Cuenta_PlayListTotal).Tipo_Fichero = conf1.Video_Source
+        PlayList_Ficha(Cuenta_PlayListTotal).Layout = PlayList_Layout
+        PlayList_Ficha(Cuenta_PlayListTotal).Time = 640
+        PlayList_Ficha(Cuenta_PlayListTotal).FadeIn = 400
+        PlayList_Ficha(Cuenta_PlayListTotal).FadeOut = Foto_Name
+        PlayList_Ficha(Cuenta_PlayListTotal).VelFadeIn = conf1.Boton_Editar
+        PlayList_Ficha(Cuenta_PlayListTotal).Vel_Fade_Out = conf1.Val_Texto_5
+        PlayList_Ficha(Cuenta_PlayListTotal).RollDown = conf1.Val_Seccion_General
+        PlayList_Ficha(Cuenta_PlayListTotal).RollUp = conf1.Val_Texto_6
+        PlayList_Ficha(Cuenta_PlayListTotal).RollRight = conf1.Val_Texto_7
 
-        Info(intList).Texto_6 = conf1.COlor_Azul_Oscuro_Num
-        Info(intList).Texto_7 = conf1.COlor_Azul_Oscuro_Num
+        PlayList_Ficha(Cuenta_PlayListTotal).BoxRandon = conf1.COlor_Azul_Oscuro_Num
+        PlayList_Ficha(Cuenta_PlayListTotal).BoxRandonCuad_Siz = conf1.COlor_Azul_Oscuro_Num
 
-        Info(intList).Visible_Boton_1 = conf1.Val_Boton_Config
-        Info(intList).Visible_Boton_2 = conf1.Val_Seccion_Config
-        Info(intList).Visible_Boton_3 = conf1.Son_Puntos_No
-        Info(intList).Visible_Boton_4 = conf1.Posicion_Original
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Texto = conf1.Val_Boton_Config
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Time = conf1.Val_Seccion_Config
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Color_Letra = conf1.Son_Puntos_No
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_fuente_size = conf1.Posicion_Original
 
-        Info(intList).Visible_Caja_1 = conf1.Val_Boton_Config
-        Info(intList).Visible_Caja_2 = conf1.Val_Boton_Config
-        Info(intList).P_Posicion_Fija = conf1.Val_Boton_Config
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_nombre_fuente = conf1.Val_Boton_Config
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Color_Relleno = conf1.Val_Boton_Config
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Color_Ven_Derecha = conf1.Val_Boton_Config
 
-        Info(intList).I_Muestra_Posicion = conf1.Muestra_Posicion_No
-        Info(intList).I_Son_Puntos = conf1.Son_Puntos_No
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Color_Ven_Izda = conf1.Muestra_Posicion_No
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Color_Ven_Arriba = conf1.Son_Puntos_No
 
-        Info(intList).I_Cortado = "False"
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Color_Ven_Abajo = "False"
 
-        Info(intList).Directorio_Archivo = conf1.Val_Boton_Config
-        Info(intList).I_Cover = conf1.Val_Boton_Config
-        Info(intList).I_PDF_Page = conf1.Val_Boton_Config
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Velocidad = conf1.Val_Boton_Config
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Layout = conf1.Val_Boton_Config
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Extra1 = conf1.Val_Boton_Config
 
-        Info(intList).Seleccionada = False
+        PlayList_Ficha(Cuenta_PlayListTotal).Borrado = False
 
     End Sub
 
@@ -128,8 +133,8 @@ Public Class Videos
 
             Dim linea_info = File.ReadAllText(conf1.Directorio_App & conf1.Pantalla_Texto & intPantalla & conf1.config_Txt)
 
-            Dim Color_Fondo As Color = BackColor_Pantalla(Traer_info(linea_info, conf1.Transparencia, conf1.Val_Boton_Config))
-            Dim Girar As String = Traer_info(linea_info, conf1.Rotaciones, conf1.Val_Boton_Config)
+            Dim Color_Fondo As Color = Conv_Color(태그값(linea_info, conf1.Transparencia, conf1.Val_Boton_Config))
+            Dim Girar As String = 태그값(linea_info, conf1.Rotaciones, conf1.Val_Boton_Config)
 
             ' Image.FromFile keeps the source file locked until the Dispose at the end of this
             ' method. The PDF import overwrites the same page files for the next document, so that
@@ -138,7 +143,7 @@ Public Class Videos
 
             ' Only Supr and Vertical write Foto_Destino, and any other Tipo_Foto leaves no file.
             ' Within them, a Girar value other than the two cases saves a plain background canvas.
-            Select Case Pantallas(intPantalla).Tipo_Foto
+            Select Case Carpetas(intPantalla).Carpeta_Orientacion
 
                 Case conf1.Supr
 
@@ -228,7 +233,7 @@ Public Class Videos
 
         Try
 
-            Dim Input = Directory_Imagen(conf1.Explorer_Select)
+            Dim Input = 파일선택(conf1.Explorer_Select)
 
             If Not IsNothing(Input) Then
 
@@ -298,7 +303,7 @@ Public Class Videos
 
         Try
 
-            Dim Input = Directory_Imagen(conf1.Explorer_Multi_Foto)
+            Dim Input = 파일선택(conf1.Explorer_Multi_Foto)
 
             If Not IsNothing(Input) Then
 
@@ -376,7 +381,7 @@ Public Class Videos
 
         Try
 
-            Dim Input = Directory_Imagen(conf1.Explorer_PDF)
+            Dim Input = 파일선택(conf1.Explorer_PDF)
 
             If Not IsNothing(Input) Then
 
@@ -534,7 +539,7 @@ Public Class Videos
     End Sub
 
     Private Sub Boton_Conf_Click(sender As Object, e As EventArgs) Handles Boton_Conf.Click
-        Form_Fondo.ShowDialog()
+        Videos_Conf.ShowDialog()
     End Sub
 
 #End Region
@@ -554,7 +559,7 @@ Public Class Videos
 
         Try
 
-            Dim Input = Directory_Imagen(conf1.Explorer_Word)
+            Dim Input = 파일선택(conf1.Explorer_Word)
 
             If Not IsNothing(Input) Then
 
@@ -596,9 +601,9 @@ Public Class Videos
 
     Private Sub Control_Boton1_Click(sender As Object, e As EventArgs) Handles Control_Boton1.Click
 
-        Form_Descarga.ShowDialog()
+        Videos_Servidor.ShowDialog()
 
-        If Not Form_Descarga.Video_Seleccionado = Nothing Then
+        If Not Videos_Servidor.Video_Seleccionado = Nothing Then
 
             Panel_Proceso.Visible = True
             ListBox_Proceso.Items.Clear()
@@ -606,8 +611,8 @@ Public Class Videos
             ListBox_Proceso.Items.Add(conf1.Load_Descargar)
             ListBox_Proceso.Refresh()
 
-            Dim Input = conf1.httpsDirectorio_Listing & Info_Creador(Form_Descarga.Video_Seleccionado).Texto_2 & conf1.slash & Info_Creador(Form_Descarga.Video_Seleccionado).Texto_4_Nombre & conf1.slash & Info_Creador(Form_Descarga.Video_Seleccionado).Texto_7_Foto
-            Dim Output_Original = conf1.Directorio_App & conf1.Girar & Info_Creador(Form_Descarga.Video_Seleccionado).Texto_7_Foto
+            Dim Input = conf1.httpsDirectorio_Listing & Videos_Servidor.CTV_Modelo_Items(Videos_Servidor.Video_Seleccionado).Item_Familia & conf1.slash & Videos_Servidor.CTV_Modelo_Items(Videos_Servidor.Video_Seleccionado).Item_Categoria & conf1.slash & Videos_Servidor.CTV_Modelo_Items(Videos_Servidor.Video_Seleccionado).Item_Archivo_Low
+            Dim Output_Original = conf1.Directorio_App & conf1.Girar & Videos_Servidor.CTV_Modelo_Items(Videos_Servidor.Video_Seleccionado).Item_Archivo_Low
 
             ' My.Computer.Network.DownloadFile without the overwrite flag throws when the target
             ' exists, so any earlier download of the same name is deleted first.
@@ -647,7 +652,7 @@ Public Class Videos
 
         ' Logos are stamped only when the screen's config has Poner_Logos set to Si_Rotacion.
         ' Otherwise the clip is left unchanged. The file is reread on every call.
-        If Traer_info(text, conf1.Poner_Logos, conf1.Val_Boton_Config) = conf1.Si_Rotacion Then
+        If 태그값(text, conf1.Poner_Logos, conf1.Val_Boton_Config) = conf1.Si_Rotacion Then
 
             ListBox_Proceso.Items.Add("Copiando Logos")
             ListBox_Proceso.Refresh()

@@ -11,15 +11,15 @@ Public Class Videos_Conf
         ' ReadAllText throws if the configuration file does not exist yet, which fails the Load.
         Dim Ficheros_Conf As String = System.IO.File.ReadAllText(Directorio_Proyecto & My.Resources.Subcarpeta_Proyecto_conf & Carpeta & My.Resources.Configuracion_de_vídeo)
 
-        Dim Código_Color_Fondo As String = Buscar_Valor(Ficheros_Conf, My.Resources.Línea_Texto_Color_Fondo, My.Resources.CONTROL)
-        Button_Color_Fondo.BackColor = Hex_To_Color(Código_Color_Fondo)
+        Dim Código_Color_Fondo As String = 태그값(Ficheros_Conf, My.Resources.Línea_Texto_Color_Fondo, My.Resources.CONTROL)
+        Button_Color_Fondo.BackColor = Conv_Color(Código_Color_Fondo)
 
-        Dim Valor_Duración As String = Buscar_Valor(Ficheros_Conf, My.Resources.Línea_Segundos_Video, My.Resources.CONTROL)
+        Dim Valor_Duración As String = 태그값(Ficheros_Conf, My.Resources.Línea_Segundos_Video, My.Resources.CONTROL)
         ' CInt throws on non-numeric text. The Value setter throws outside Minimum 1 to Maximum
         ' 10, the default maximum.
         TrackBar_Duracion.Value = CInt(Valor_Duración)
 
-        Dim Valor_Redimensionar As String = Buscar_Valor(Ficheros_Conf, My.Resources.Línea_Pelicula_Redimensionar, My.Resources.CONTROL)
+        Dim Valor_Redimensionar As String = 태그값(Ficheros_Conf, My.Resources.Línea_Pelicula_Redimensionar, My.Resources.CONTROL)
         ' Any value other than Texto_No or Texto_Si leaves P_Valor as it was (0 from the designer
         ' on first load).
         Select Case Valor_Redimensionar
@@ -27,13 +27,13 @@ Public Class Videos_Conf
             Case My.Resources.Texto_Si : CheckBox_Redimensionar.P_Valor = 1
         End Select
 
-        Dim Valor_Efecto_Transición As String = Buscar_Valor(Ficheros_Conf, My.Resources.Línea_Video_Efecto, My.Resources.CONTROL)
+        Dim Valor_Efecto_Transición As String = 태그값(Ficheros_Conf, My.Resources.Línea_Video_Efecto, My.Resources.CONTROL)
         Select Case Valor_Efecto_Transición
             Case My.Resources.Texto_No : CheckBox_Efecto.P_Valor = 0
             Case My.Resources.Texto_Si : CheckBox_Efecto.P_Valor = 1
         End Select
 
-        Dim Valor_Añadir_logo As String = Buscar_Valor(Ficheros_Conf, My.Resources.Línea_Video_Logo, My.Resources.CONTROL)
+        Dim Valor_Añadir_logo As String = 태그값(Ficheros_Conf, My.Resources.Línea_Video_Logo, My.Resources.CONTROL)
         Select Case Valor_Añadir_logo
             Case My.Resources.Texto_No : CheckBox_Logo.P_Valor = 0
             Case My.Resources.Texto_Si : CheckBox_Logo.P_Valor = 1
@@ -71,20 +71,20 @@ Public Class Videos_Conf
 
     Private Sub Boton_Terminar_Click(sender As Object, e As EventArgs) Handles Boton_Terminar.Click
         Dim Cadena_Video_Conf As New System.Text.StringBuilder
-        Cadena_Video_Conf.Append(Buscar_Valor(My.Resources.Línea_Texto_Color_Fondo, Color_To_Hex(Button_Color_Fondo.BackColor)))
-        Cadena_Video_Conf.Append(Buscar_Valor(My.Resources.Línea_Segundos_Video, CStr(TrackBar_Duracion.Value)))
+        Cadena_Video_Conf.Append(태그생성(My.Resources.Línea_Texto_Color_Fondo, Conv_Color(Button_Color_Fondo.BackColor)))
+        Cadena_Video_Conf.Append(태그생성(My.Resources.Línea_Segundos_Video, CStr(TrackBar_Duracion.Value)))
         ' A P_Valor other than 0 or 1 appends no entry for this setting.
         Select Case CheckBox_Redimensionar.P_Valor
-            Case 0 : Cadena_Video_Conf.Append(Buscar_Valor(My.Resources.Línea_Pelicula_Redimensionar, My.Resources.Texto_No))
-            Case 1 : Cadena_Video_Conf.Append(Buscar_Valor(My.Resources.Línea_Pelicula_Redimensionar, My.Resources.Texto_Si))
+            Case 0 : Cadena_Video_Conf.Append(태그생성(My.Resources.Línea_Pelicula_Redimensionar, My.Resources.Texto_No))
+            Case 1 : Cadena_Video_Conf.Append(태그생성(My.Resources.Línea_Pelicula_Redimensionar, My.Resources.Texto_Si))
         End Select
         Select Case CheckBox_Efecto.P_Valor
-            Case 0 : Cadena_Video_Conf.Append(Buscar_Valor(My.Resources.Línea_Video_Efecto, My.Resources.Texto_No))
-            Case 1 : Cadena_Video_Conf.Append(Buscar_Valor(My.Resources.Línea_Video_Efecto, My.Resources.Texto_Si))
+            Case 0 : Cadena_Video_Conf.Append(태그생성(My.Resources.Línea_Video_Efecto, My.Resources.Texto_No))
+            Case 1 : Cadena_Video_Conf.Append(태그생성(My.Resources.Línea_Video_Efecto, My.Resources.Texto_Si))
         End Select
         Select Case CheckBox_Logo.P_Valor
-            Case 0 : Cadena_Video_Conf.Append(Buscar_Valor(My.Resources.Línea_Video_Logo, My.Resources.Texto_No))
-            Case 1 : Cadena_Video_Conf.Append(Buscar_Valor(My.Resources.Línea_Video_Logo, My.Resources.Texto_Si))
+            Case 0 : Cadena_Video_Conf.Append(태그생성(My.Resources.Línea_Video_Logo, My.Resources.Texto_No))
+            Case 1 : Cadena_Video_Conf.Append(태그생성(My.Resources.Línea_Video_Logo, My.Resources.Texto_Si))
                 ' Leaving here skips the save and keeps the window open, so the entries built so
                 ' far are discarded.
                 If Not System.IO.File.Exists(Directorio_Proyecto & My.Resources.Subcarpeta_Proyecto_conf & Carpeta & My.Resources.Nombre_de_logo) Then

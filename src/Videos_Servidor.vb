@@ -113,7 +113,7 @@ Public Class Videos_Servidor
         Ancho = 192
         ' "Horizontal" models use portrait thumbnails, 108 wide by 192 high. Other models use 192
         ' by 108.
-        If CTV_Modelos(CTV_Modelo_Sel).Modelo_nombre = "Horizontal" Then
+        If Carpetas(Cliente_Visualizado_id).Carpeta_Orientacion = "Horizontal" Then
             Alto = 192
             Ancho = 108
         End If
@@ -121,14 +121,14 @@ Public Class Videos_Servidor
         For i = 1 To CTV_Modelo_Items_tot
             ' A failing item shows its message and the loop moves on to the next item.
             Try
-                If CTV_Modelo_Items(i).Item_Familia = CTV_Modelos(CTV_Modelo_Sel).Modelo_nombre And CTV_Modelo_Items(i).Item_Categoria = Videos_svr_Fam_Sel Then
+                If CTV_Modelo_Items(i).Item_Familia = Carpetas(Cliente_Visualizado_id).Carpeta_Orientacion And CTV_Modelo_Items(i).Item_Categoria = Videos_svr_Fam_Sel Then
                     CTV_Modelo_Items(i).Item_Pic = New PictureBox
                     Panel_Contenedor.Controls.Add(CTV_Modelo_Items(i).Item_Pic)
                     ' The Tag is the item index the click handler reads back.
                     CTV_Modelo_Items(i).Item_Pic.Tag = i
                     AddHandler CTV_Modelo_Items(i).Item_Pic.MouseDown, AddressOf Videos_Pic_Click
-                    ' For example, "clip.mp4" loads CTV_Ruta & "Items\Videos\clip.png".
-                    CTV_Modelo_Items(i).Item_Pic.Image = Image.FromFile(CTV_Ruta & "Items\Videos\" & CTV_Modelo_Items(i).Item_Archivo_Low.Replace(".mp4", ".png"))
+                    ' For example, "clip.mp4" loads DirPath\Items\Videos\clip.png.
+                    CTV_Modelo_Items(i).Item_Pic.Image = Image.FromFile(IO.Path.Combine(DirPath, "Items", "Videos", CTV_Modelo_Items(i).Item_Archivo_Low.Replace(".mp4", ".png")))
                     CTV_Modelo_Items(i).Item_Pic.Left = Px
                     CTV_Modelo_Items(i).Item_Pic.Top = Py
                     CTV_Modelo_Items(i).Item_Pic.Width = Ancho
