@@ -5,6 +5,13 @@ set -euo pipefail
 cd "$(dirname "$0")/.."
 bash tools/install.sh
 dotnet build tests/NordeLio.Tests/NordeLio.Tests.vbproj -nologo -v:q
+dotnet build stubs/Servidor/Servidor.vbproj -nologo -v:q
+# The server stand-in, on the address My.Settings.Servidor names, with a fresh data folder.
+DATOS=$(mktemp -d)
+mono stubs/Servidor/bin/Debug/Servidor.exe 8750 "$DATOS" > "$DATOS.log" 2>&1 &
+SERVIDOR=$!
+trap 'kill $SERVIDOR 2>/dev/null || true' EXIT
+for i in $(seq 100); do (echo > /dev/tcp/127.0.0.1/8750) 2>/dev/null && break; sleep 0.2; done
 RUNNER=$(dotnet msbuild tests/NordeLio.Tests/NordeLio.Tests.vbproj -t:RunnerPath -nologo | tail -1 | xargs)
 cd tests/NordeLio.Tests/bin/Debug
 set +e

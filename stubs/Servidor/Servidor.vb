@@ -74,16 +74,16 @@ Module Servidor
 
     Private Sub Responder(ByVal Contexto As HttpListenerContext)
         Dim Ruta As String = Contexto.Request.Url.AbsolutePath.Trim("/"c).ToLower
-        Select Case Ruta
+        Select Case Ruta.Split("/"c)(0)
             Case "subir" : Subir(Contexto)
             Case "alta" : Peticiones_Altas.Alta(Contexto)
             Case "misdatos" : Peticiones_Altas.Mis_Datos(Contexto)
-            Case "carpetas" : Peticiones_Carpetas.Carpeta(Contexto)
-            Case "carpetas/tabla" : Peticiones_Carpetas.Tabla(Contexto)
+            Case "carpetas" : Peticiones_Carpetas.Carpeta(Contexto, Ruta)
             Case "web" : Peticiones_Carpetas.Web(Contexto)
             Case "paneles" : Peticiones_Carpetas.Paneles(Contexto)
             Case "buscar_mysql" : Peticiones_Tablas.Buscar_Mysql(Contexto)
             Case "pantalla" : Peticiones_Tablas.Pantalla(Contexto)
+            Case "videos" : Peticiones_Videos.Videos(Contexto, Ruta)
             Case Else : Escribir(Contexto, "ERROR ruta desconocida: " & Ruta, 404)
         End Select
     End Sub
