@@ -32,7 +32,7 @@ Public Class Carrusel
 
         Try
             Dim bucle As Integer = 0
-            Dim listar() As String = Busqueda_Archivos(s.Imagenes_Archivos)
+            Dim listar() As String = 파일선택(s.Imagenes_Archivos)
 
             If Not IsNothing(listar) Then
                 Boton_Terminar.Visible = True
@@ -111,7 +111,7 @@ Public Class Carrusel
     Private Sub Control_Boton_Ver_Click1(sender As Object, e As EventArgs) Handles Control_Boton_Ver.Click
         ' Actualizar runs first, so the page that is published reflects the current settings.
         Actualizar()
-        Modulo.Crear_Visor(Modulo.Establecimiento(Modulo.Grupo).ID, Modulo.Seccion, s.Carrusel_HTML, True)
+        Crear_Visor(Carpetas(Cliente_Visualizado_id).Carpeta_Nombre, Modulo.Seccion, s.Carrusel_HTML, True)
         ' The form is hidden, not closed, so its state is kept.
         Me.Hide()
     End Sub
@@ -129,7 +129,7 @@ Public Class Carrusel
 
         ' Mode 4 fixes the width at 720 instead. For example, 3000x4000 gives 3000/720 = 4.17, and
         ' 4000/4.17 gives a height of 960.
-        If Carrusel_Activados = 4 Then
+        If PlayList_Layout = 4 Then
             ancho = 720
             alto = CInt(imagenOriginal.Height / (imagenOriginal.Width / ancho))
         End If
@@ -142,60 +142,60 @@ Public Class Carrusel
         ' Names come from the batch start time, so files in one batch share a start time. This
         ' loop moves forward one second at a time until the name is free in the section folder,
         ' and that keeps each import from overwriting an earlier one.
-        Do Until File.Exists(Carpeta_Musica & s.Barra & Modulo.Grupo & s.Barra & Modulo.Seccion & s.Barra & Archivo_Tmp) = False
+        Do Until File.Exists(DirPath & s.Barra & Modulo.Grupo & s.Barra & Modulo.Seccion & s.Barra & Archivo_Tmp) = False
             hora_inicio = hora_inicio.AddSeconds(1)
             Archivo_Tmp = Format(hora_inicio, s.Tpm_Archivo_SegundoP) & s.Jpg
         Loop
-        imagenDestino.Save(Carpeta_Musica & s.Barra & Modulo.Grupo & s.Barra & Modulo.Seccion & s.Barra & Archivo_Tmp, Imaging.ImageFormat.Jpeg)
+        imagenDestino.Save(DirPath & s.Barra & Modulo.Grupo & s.Barra & Modulo.Seccion & s.Barra & Archivo_Tmp, Imaging.ImageFormat.Jpeg)
         imagenOriginal.Dispose()
         imagenDestino.Dispose()
 
-        Modulo.Crear_Visor(Modulo.Establecimiento(Modulo.Grupo).ID, Modulo.Seccion, Archivo_Tmp, True)
+        Crear_Visor(Carpetas(Cliente_Visualizado_id).Carpeta_Nombre, Modulo.Seccion, Archivo_Tmp, True)
         ' Each import is saved twice: the resized image and a copy named one second later. Both
-        ' are published. The entry stores the copy in Archivo, which the page uses, and the first
-        ' file in Carrusel.
+        ' are published. The entry stores the copy in Nombre_Fichero, which the page uses, and the
+        ' first file in FadeOut.
         hora_inicio = hora_inicio.AddSeconds(1)
         Dim Archivo_Tmp2 = Format(hora_inicio, s.Tpm_Archivo_SegundoP) & s.Jpg
         ' File.Copy does not overwrite here. If a file with the next second's name already exists,
         ' it throws and the caller's Catch shows the message.
-        System.IO.File.Copy(Carpeta_Musica & s.Barra & Modulo.Grupo & s.Barra & Modulo.Seccion & s.Barra & Archivo_Tmp, Carpeta_Musica & s.Barra & Modulo.Grupo & s.Barra & Modulo.Seccion & s.Barra & Archivo_Tmp2)
-        Modulo.Crear_Visor(Modulo.Establecimiento(Modulo.Grupo).ID, Modulo.Seccion, Archivo_Tmp2, True)
+        System.IO.File.Copy(DirPath & s.Barra & Modulo.Grupo & s.Barra & Modulo.Seccion & s.Barra & Archivo_Tmp, DirPath & s.Barra & Modulo.Grupo & s.Barra & Modulo.Seccion & s.Barra & Archivo_Tmp2)
+        Crear_Visor(Carpetas(Cliente_Visualizado_id).Carpeta_Nombre, Modulo.Seccion, Archivo_Tmp2, True)
 
         hora_inicio = hora_inicio.AddSeconds(1)
 
-        ' The counter is raised before it is used, so Archivos is filled from index 1.
-        ' Crear_Carrusel reads it from 1 to contador_archivos.
-        contador_archivos += 1
-        Archivos(contador_archivos).Archivo = Archivo_Tmp2
-        Archivos(contador_archivos).KeywordFrase = s.Aqui_Cartelera
-        Archivos(contador_archivos).Tipo = s.Carrusel
+        ' The counter is raised before it is used, so PlayList_Ficha is filled from index 1.
+        ' Crear_Carrusel reads it from 1 to Cuenta_PlayListTotal.
+        Cuenta_PlayListTotal += 1
+        PlayList_Ficha(Cuenta_PlayListTotal).Nombre_Fichero = Archivo_Tmp2
+        PlayList_Ficha(Cuenta_PlayListTotal).Predeterminada = s.Aqui_Cartelera
+        PlayList_Ficha(Cuenta_PlayListTotal).Tipo_Fichero = s.Carrusel
         ' The entry is tied to the mode active when it was imported. Crear_Carrusel only lists
         ' entries for the current mode, so each mode keeps its own set of images.
-        Archivos(contador_archivos).Repeticion = Carrusel_Activados
-        Archivos(contador_archivos).Alto = ancho
-        Archivos(contador_archivos).Ancho = alto
-        Archivos(contador_archivos).Carrusel = Archivo_Tmp
-        Archivos(contador_archivos).Titulo = s.Carrusel_Titulo
-        Archivos(contador_archivos).Texto = s.Carrusel_Texto
-        Archivos(contador_archivos).Fuente = s.Carrusel_Fuente
-        Archivos(contador_archivos).Alineacion = s.Carrusel_Alineacion
-        Archivos(contador_archivos).Posicion = s.Carrusel_Imagenes
-        Archivos(contador_archivos).Color_Letra = s.Carrusel_Color_Letra
-        Archivos(contador_archivos).Color_Fondo = s.Carrusel_Color_Letra
-        Archivos(contador_archivos).Transparencia = s.Carrusel_Transparencia
-        Archivos(contador_archivos).Radio = s.Carrusel_Radio
-        Archivos(contador_archivos).Lateral = s.Carrusel_Lateral
-        Archivos(contador_archivos).Vertical = s.Carrusel_Vertical
-        Archivos(contador_archivos).Mas_Info_Anchura = s.Carrusel_Transparencia
-        Archivos(contador_archivos).Mas_Info_Altura = s.Carrusel_Transparencia
-        Archivos(contador_archivos).Mas_Info_izqder = s.Carrusel_Transparencia
-        Archivos(contador_archivos).Mas_Info_arrabajo = s.Carrusel_Mas_Info_arrabajo
-        Archivos(contador_archivos).Mas_Info_Alto = s.Carrusel_Lateral
-        Archivos(contador_archivos).Mas_Info_Ancho = s.Carrusel_Mas_Info_Ancho
-        Archivos(contador_archivos).Mas_Info_Texto = s.Carrusel_Transparencia
-        Archivos(contador_archivos).Color_Destacado = s.Carrusel_Transparencia
-        Archivos(contador_archivos).Guardar_Directorio = s.Carrusel_Transparencia
-        Archivos(contador_archivos).voz_3 = False
+        PlayList_Ficha(Cuenta_PlayListTotal).Layout = PlayList_Layout
+        PlayList_Ficha(Cuenta_PlayListTotal).Time = ancho
+        PlayList_Ficha(Cuenta_PlayListTotal).FadeIn = alto
+        PlayList_Ficha(Cuenta_PlayListTotal).FadeOut = Archivo_Tmp
+        PlayList_Ficha(Cuenta_PlayListTotal).VelFadeIn = s.Carrusel_Titulo
+        PlayList_Ficha(Cuenta_PlayListTotal).Vel_Fade_Out = s.Carrusel_Texto
+        PlayList_Ficha(Cuenta_PlayListTotal).RollDown = s.Carrusel_Fuente
+        PlayList_Ficha(Cuenta_PlayListTotal).RollUp = s.Carrusel_Alineacion
+        PlayList_Ficha(Cuenta_PlayListTotal).RollRight = s.Carrusel_Imagenes
+        PlayList_Ficha(Cuenta_PlayListTotal).BoxRandon = s.Carrusel_Color_Letra
+        PlayList_Ficha(Cuenta_PlayListTotal).BoxRandonCuad_Siz = s.Carrusel_Color_Letra
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Texto = s.Carrusel_Transparencia
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Time = s.Carrusel_Radio
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Color_Letra = s.Carrusel_Lateral
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_fuente_size = s.Carrusel_Vertical
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_nombre_fuente = s.Carrusel_Transparencia
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Color_Relleno = s.Carrusel_Transparencia
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Color_Ven_Derecha = s.Carrusel_Transparencia
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Color_Ven_Izda = s.Carrusel_Mas_Info_arrabajo
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Color_Ven_Arriba = s.Carrusel_Lateral
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Color_Ven_Abajo = s.Carrusel_Mas_Info_Ancho
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Velocidad = s.Carrusel_Transparencia
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Layout = s.Carrusel_Transparencia
+        PlayList_Ficha(Cuenta_PlayListTotal).TxtImg_Extra1 = s.Carrusel_Transparencia
+        PlayList_Ficha(Cuenta_PlayListTotal).Borrado = False
     End Sub
     Private Sub Boton_Añadir_Word_Load(sender As Object, e As EventArgs) Handles Boton_Añadir_Word.Load
 
@@ -205,7 +205,7 @@ Public Class Carrusel
         Boton_Terminar.P_Texto = s.Procesando_Archivos
         Boton_Terminar.Refresh()
         Try
-            Dim listar() As String = Busqueda_Archivos(s.Word_Archivos)
+            Dim listar() As String = 파일선택(s.Word_Archivos)
 
             If Not IsNothing(listar) Then
                 For Each Documento In listar
@@ -213,7 +213,7 @@ Public Class Carrusel
                     Documento_Word.LoadFromFile(Documento)
                     ' Every document uses the same temporary PDF path. Each one overwrites the
                     ' last, after the previous document has been processed.
-                    Dim PDF_Temporal As String = Carpeta_Musica & s.Word_PDF_Temporal
+                    Dim PDF_Temporal As String = DirPath & s.Word_PDF_Temporal
                     Documento_Word.SaveToFile(PDF_Temporal, Spire.Doc.FileFormat.PDF)
                     Subir_PDF_Archivo(PDF_Temporal, Now)
                 Next
@@ -235,7 +235,7 @@ Public Class Carrusel
         Boton_Terminar.P_Texto = s.Procesando_Archivos
         Boton_Terminar.Refresh()
         Try
-            Dim listar() As String = Busqueda_Archivos(s.PDF_Archivos)
+            Dim listar() As String = 파일선택(s.PDF_Archivos)
 
             If Not IsNothing(listar) Then
                 Dim Hora_Repeticion = Now
@@ -263,20 +263,20 @@ Public Class Carrusel
             If Documento_PDF.Pages.Count > 0 Then
                 Dim Pagina1 As Image = Documento_PDF.SaveAsImage(0, Spire.Pdf.Graphics.PdfImageType.Bitmap, 300, 300)
                 ' The temporary page files are numbered 1 to 3 and are reused by every document.
-                Dim Foto_Temporal As String = Carpeta_Musica & s.PDF_Pagina_Temporal & 1 & s.Jpg
+                Dim Foto_Temporal As String = DirPath & s.PDF_Pagina_Temporal & 1 & s.Jpg
                 Pagina1.Save(Foto_Temporal, Imaging.ImageFormat.Jpeg)
                 Pagina1.Dispose()
                 Subir_Archivo_Foto(Foto_Temporal, hora_inicio)
                 If Documento_PDF.Pages.Count > 1 Then
                     Dim Pagina2 As Image = Documento_PDF.SaveAsImage(1, Spire.Pdf.Graphics.PdfImageType.Bitmap, 300, 300)
-                    Foto_Temporal = Carpeta_Musica & s.PDF_Pagina_Temporal & 2 & s.Jpg
+                    Foto_Temporal = DirPath & s.PDF_Pagina_Temporal & 2 & s.Jpg
                     Pagina2.Save(Foto_Temporal, Imaging.ImageFormat.Jpeg)
                     Pagina2.Dispose()
                     Subir_Archivo_Foto(Foto_Temporal, hora_inicio)
                 End If
                 If Documento_PDF.Pages.Count > 2 Then
                     Dim Pagina3 As Image = Documento_PDF.SaveAsImage(2, Spire.Pdf.Graphics.PdfImageType.Bitmap, 300, 300)
-                    Foto_Temporal = Carpeta_Musica & s.PDF_Pagina_Temporal & 3 & s.Jpg
+                    Foto_Temporal = DirPath & s.PDF_Pagina_Temporal & 3 & s.Jpg
                     Pagina3.Save(Foto_Temporal, Imaging.ImageFormat.Jpeg)
                     Pagina3.Dispose()
                     Subir_Archivo_Foto(Foto_Temporal, hora_inicio)
@@ -382,12 +382,12 @@ Public Class Carrusel
         ficheroHTML.Append(s.VP_2F & Control_Foto_List1.Dato_Color_Fondo & s.VP_2F_Final)
         ficheroHTML.Append(s.VP_9F)
 
-        For a = 1 To contador_archivos
+        For a = 1 To Cuenta_PlayListTotal
             ' The type is lowercased before the comparison. An empty match gives a page with no
             ' items.
-            If Archivos(a).Repeticion = Carrusel_Activados AndAlso Archivos(a).Tipo.ToLower = s.Carrusel Then
+            If PlayList_Ficha(a).Layout = PlayList_Layout AndAlso PlayList_Ficha(a).Tipo_Fichero.ToLower = s.Carrusel Then
                 ficheroHTML.Append(s.Items)
-                ficheroHTML.Append(s.Items_2I & Archivos(a).Archivo & s.Items_2F)
+                ficheroHTML.Append(s.Items_2I & PlayList_Ficha(a).Nombre_Fichero & s.Items_2F)
                 ficheroHTML.Append(s.Items_1F)
             End If
         Next
@@ -408,10 +408,10 @@ Public Class Carrusel
     Private Sub Button_qr_Click(sender As Object, e As EventArgs) Handles Button_qr.Click
         ' The page is regenerated and published before its link is shown.
         Actualizar()
-        Modulo.Crear_Visor(Modulo.Establecimiento(Modulo.Grupo).ID, Modulo.Seccion, s.Carrusel_HTML, True)
-        My.Forms.Webs.Enlace = s.http & Modulo.IPAddress & s.De & Modulo.Establecimiento(Modulo.Grupo).ID & s.Carrusel_Get_Final
-        My.Forms.Webs.logo_copa = False
-        My.Forms.Webs.ShowDialog()
+        Crear_Visor(Carpetas(Cliente_Visualizado_id).Carpeta_Nombre, Modulo.Seccion, s.Carrusel_HTML, True)
+        My.Forms.Carrusel_QR.Enlace = s.http & Modulo.IPAddress & s.De & Carpetas(Cliente_Visualizado_id).Carpeta_Nombre & s.Carrusel_Get_Final
+        My.Forms.Carrusel_QR.logo_copa = False
+        My.Forms.Carrusel_QR.ShowDialog()
     End Sub
 
     Private Sub Control_Foto_List1_Load(sender As Object, e As EventArgs) Handles Control_Foto_List1.Load

@@ -13,7 +13,7 @@ Public Class Carrusel_QR
             Dim bmp As Bitmap
             If logo_copa = True Then
                 'creamos otro qr para sumar el logo
-                graba_carrega_img_pdf_qr("copa", Objetos.path_fich_parcial_xm & NOM_img_qr, "copa.bmp", False)
+                graba_carrega_img_pdf_qr("copa", path_fich_parcial_xm & NOM_img_qr, "copa.bmp", False)
                 Dim logoImage As Bitmap = CType(Image.FromFile(path_fich_parcial_xm & "copa_qr.bmp"), Bitmap)
                 ' Seven pixels per module; the logo spans 25 percent of the image width.
                 bmp = qrCode.GetGraphic(7, Color.Black, Color.White, logoImage, 25, 0, True)

@@ -232,7 +232,7 @@ Public Class Control_Foto_List
 
         W = 192
         H = 108
-        If PlayList.PPLL_Boton(PlayList.PPLL_Boton_seleccionado).Orientacion = Horizontal Then
+        If Carpetas(Cliente_Visualizado_id).Carpeta_Orientacion = Horizontal Then
             W = 108
             H = 192
         End If
@@ -431,8 +431,8 @@ BucleWhile:
             File.Delete(Foto_Origen)
         End If
 
-        Foto_Origen.Replace(Directorio_Playlist_listas & PlayList.PPLL_Boton(PlayList.PPLL_Boton_seleccionado).Carpeta, Nada)
-        fichero.Replace(Directorio_Playlist_listas & PlayList.PPLL_Boton(PlayList.PPLL_Boton_seleccionado).Carpeta, Nada)
+        Foto_Origen.Replace(DirPath & PPLL.Lista_multimedia & Cliente_Visualizado_id, Nada)
+        fichero.Replace(DirPath & PPLL.Lista_multimedia & Cliente_Visualizado_id, Nada)
 
         Cargar_Playlist()
 
@@ -467,9 +467,9 @@ BucleWhile:
         Cargar_Playlist()
 
         ' After a saved change, only the web carousel is refreshed.
-        Select Case PlayList.PlayList_Tipo_Carrusel
+        Select Case PlayList_Tipo_Carrusel
             Case Carrusel_Web
-                Form1.Ver_Web()
+                My.Forms.Carrusel.Ver_Web()
             Case Carrusel
         End Select
 
@@ -496,9 +496,9 @@ BucleWhile:
         Grabar_PlayList()
         Cargar_Playlist()
 
-        Select Case PlayList.PlayList_Tipo_Carrusel
+        Select Case PlayList_Tipo_Carrusel
             Case Carrusel_Web
-                Form1.Ver_Web()
+                My.Forms.Carrusel.Ver_Web()
             Case Carrusel
         End Select
 
@@ -506,20 +506,20 @@ BucleWhile:
     Private Sub EditarToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles EditarToolStripMenuItem1.Click
         Dim L_Archivo As String
         If PlayList.PlayList_Ficha(P_anterior).Tipo_Fichero = Imagen Then
-            ControlEdicion1.Posicion = P_anterior
-            ControlEdicion1.ShowDialog()
+            Editor_Foto.Posicion = P_anterior
+            Editor_Foto.ShowDialog()
         Else
             L_Archivo = PlayList.PlayList_Ficha(P_anterior).Nombre_Fichero
             ' This path is built from the playlist folders and the button index, not from
             ' mP_Directorio. Process.Start does not wait, so the save below runs right away.
-            Process.Start(Directorio_Playlist_listas & PPLL.Lista_multimedia & PlayList.PPLL_Boton_seleccionado & Barra & L_Archivo)
+            Process.Start(DirPath & PPLL.Lista_multimedia & Cliente_Visualizado_id & Barra & L_Archivo)
 
         End If
         Grabar_PlayList()
         Cargar_Playlist()
-        Select Case PlayList.PlayList_Tipo_Carrusel
+        Select Case PlayList_Tipo_Carrusel
             Case Carrusel_Web
-                Form1.Ver_Carrusel(PlayList.PlayList_Layout)
+                My.Forms.Carrusel.Ver_Carrusel(PlayList.PlayList_Layout)
             Case Carrusel
         End Select
     End Sub

@@ -127,7 +127,7 @@ Public Class Editor_Foto
     ''' is 480 wide; X 400 plus width 120 gives 520, so X becomes 360.
     ''' </summary>
     Sub Leer_posicion_Cuadro()
-        Dim N = Me.WebBrowser1.Document.GetElementById(libreria.imagen_central)
+        Dim N = Me.WebBrowser1.Document?.GetElementById(libreria.imagen_central)
         If Not N Is Nothing Then
             Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Posicion_X_60 = N.OffsetRectangle.X
             Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Posicion_Y_60 = N.OffsetRectangle.Y
@@ -146,7 +146,7 @@ Public Class Editor_Foto
     ''' and font sizes are multiplied by the same factor.
     ''' </summary>
     Function Montar_HTML_Cadena(ByVal Factor As Integer) As String
-        Dim CADENA As String = libreria.HTML.Directorio_Trabajo & Principal.Lista_Carrut & libreria.HTML.Directorio & Principal.prote(Principal.Carruts_Actual).Front_Presentation & libreria.HTML.Directorio & Principal.AMAGAT & libreria.HTML.Directorio & Principal.Lista_Taulells(Posicion).P_Title
+        Dim CADENA As String = libreria.HTML.Directorio_Trabajo & ID_USUARIO & libreria.HTML.Directorio & Carpetas(Cliente_Visualizado_id).Carpeta_Nombre & libreria.HTML.Directorio & Principal.AMAGAT & libreria.HTML.Directorio & Principal.Lista_Taulells(Posicion).P_Title
         Dim Cadena_HTML As New StringBuilder
         Cadena_HTML.Append(libreria.HTML.Doc_Html_Begin)
         Cadena_HTML.Append(libreria.HTML.Head_Start)
@@ -422,15 +422,15 @@ Public Class Editor_Foto
         Dim imagen = Generate_HTML_IMAGE(cadena, CInt(Principal.Lista_Taulells(Posicion).P_Ample), CInt(Principal.Lista_Taulells(Posicion).P_Alt))
 
 
-        Dim Ruta_img As String = Principal.Lista_Carrut_Completo & libreria.Directorio & Principal.Carruts_Actual & libreria.Directorio & Principal.AMAGAT & libreria.Directorio & Principal.Lista_Taulells(Posicion).Mostrar_Titulo_Imagen
+        Dim Ruta_img As String = DirPath & libreria.Directorio & Cliente_Visualizado_id & libreria.Directorio & Principal.AMAGAT & libreria.Directorio & Principal.Lista_Taulells(Posicion).Mostrar_Titulo_Imagen
 
         Dim ancho As Integer
 
         ' When Carrusel_Tipo reads as 1, the rendered slide is stretched onto a 1080-high canvas
-        ' whose width depends on Multi_Tipo_Taulell. Any other type saves the render at P_Ample by
+        ' whose width depends on PlayList_Layout. Any other type saves the render at P_Ample by
         ' P_Alt unchanged.
         If Val(Principal.Lista_Taulells(Posicion).Carrusel_Tipo) = 1 Then
-            Select Case Principal.Multi_Tipo_Taulell
+            Select Case PlayList_Layout
                 Case 1
                     ancho = 1920
                 Case 2
@@ -439,7 +439,7 @@ Public Class Editor_Foto
                     ancho = 635
             End Select
 
-            ' ancho is only set for Multi_Tipo_Taulell 1, 2 or 3.
+            ' ancho is only set for PlayList_Layout 1, 2 or 3.
             Dim Imagen_FULL As New Bitmap(ancho, 1080)
             Dim grafico As Graphics = Graphics.FromImage(Imagen_FULL)
             grafico.Clear(Color.Transparent)
@@ -452,9 +452,9 @@ Public Class Editor_Foto
         End If
         imagen.Dispose()
 
-        ' The image file is written before Guardar runs. Hide leaves this form instance
+        ' The image file is written before Crear_Visor sends it. Hide leaves this form instance
         ' undisposed.
-        Principal.Guardar(Principal.prote(Principal.Carruts_Actual).Front_Presentation, Principal.AMAGAT, Principal.Lista_Taulells(Posicion).Mostrar_Titulo_Imagen, True)
+        Crear_Visor(Carpetas(Cliente_Visualizado_id).Carpeta_Nombre, Principal.AMAGAT, Principal.Lista_Taulells(Posicion).Mostrar_Titulo_Imagen, True)
 
 
         Me.Hide()

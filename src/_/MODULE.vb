@@ -133,6 +133,15 @@ Module 공용모듈
         Public TxtImg_Extra2 As String
         Public TxtImg_Extra3 As String
         Public Borrado As Boolean
+        ' The slide's title box, which Editor_Foto edits (Principal.Lista_Taulells).
+        Public Titulo_Borde_Color As String
+        Public Titulo_Borde_Grosor As String
+        Public Titulo_Cantillo_FontSize As String
+        Public Descripcion_Cantillo_Color As String
+        Public Descripcion_Cantillo_Font As String
+        Public Descripcion_Cantillo_FontSize As String
+        Public Mostrar_Titulo As String
+        Public Carrusel_Tipo As String
     End Structure
 
     Public Structure 파일정보
