@@ -90,7 +90,7 @@ Module Servidor
 
     ' An uploaded file is kept under subidas\<carpeta>\<seccion>\.
     Private Sub Subir(ByVal Contexto As HttpListenerContext)
-        Dim Parametros = Web.HttpUtility.ParseQueryString(Contexto.Request.Url.Query)
+        Dim Parametros = System.Web.HttpUtility.ParseQueryString(Contexto.Request.Url.Query)
         Dim Destino As String = Path.Combine(Carpeta_Datos, "subidas", Limpiar_Texto(Parametros("carpeta")), Limpiar_Texto(Parametros("seccion")))
         Directory.CreateDirectory(Destino)
         Dim Nombre As String = Subida_Multipart(Contexto, Destino)

@@ -37,11 +37,13 @@ Public Class ControlesTests
 
     Private Function Pixeles_Claros(ByVal Imagen As Image) As Integer
         Dim Mapa As New Bitmap(Imagen)
+        Dim Claros As Integer = 0
         For x As Integer = 10 To Mapa.Width - 11
             For y As Integer = 10 To Mapa.Height - 11
-                If Mapa.GetPixel(x, y).GetBrightness() > 0.7 Then Pixeles_Claros += 1
+                If Mapa.GetPixel(x, y).GetBrightness() > 0.7 Then Claros += 1
             Next
         Next
+        Return Claros
     End Function
 
 End Class

@@ -47,11 +47,12 @@ Public Class InicioTests
 
     <Fact>
     Sub Start_Without_A_Licence_Answer_Stays_On_The_Retry_Screen()
+        Dim Abiertos As Integer = Application.OpenForms.OfType(Of Panel_Opciones)().Count
         Dim Pantalla As Inicio = Arrancar()
         Assert.StartsWith("ERROR#1. No se pudo verificar", Pantalla.Label_Sincronizar.Text)
         Assert.Equal(0, Pantalla.Dias_de_Licencia)
         Assert.Equal(0, Pantalla.DFINICIO)
-        Assert.Empty(Application.OpenForms.OfType(Of Panel_Opciones)())
+        Assert.Equal(Abiertos, Application.OpenForms.OfType(Of Panel_Opciones)().Count)
         Pantalla.Dispose()
     End Sub
 
