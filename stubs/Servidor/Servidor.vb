@@ -84,17 +84,34 @@ Module Servidor
             Case "buscar_mysql" : Peticiones_Tablas.Buscar_Mysql(Contexto)
             Case "pantalla" : Peticiones_Tablas.Pantalla(Contexto)
             Case "videos" : Peticiones_Videos.Videos(Contexto, Ruta)
-            Case Else : Escribir(Contexto, "ERROR ruta desconocida: " & Ruta, 404)
+            Case Else : Publicado(Contexto)
         End Select
     End Sub
 
-    ' An uploaded file is kept under subidas\<carpeta>\<seccion>\.
+    ' An uploaded file is kept under subidas\<usuario>\<carpeta>\<seccion>\, and published at
+    ' /<usuario>/<carpeta>/<seccion>/<file>.
     Private Sub Subir(ByVal Contexto As HttpListenerContext)
         Dim Parametros = System.Web.HttpUtility.ParseQueryString(Contexto.Request.Url.Query)
-        Dim Destino As String = Path.Combine(Carpeta_Datos, "subidas", Limpiar_Texto(Parametros("carpeta")), Limpiar_Texto(Parametros("seccion")))
+        Dim Destino As String = Path.Combine(Carpeta_Datos, "subidas", Limpiar_Texto(Parametros("usuario")), Limpiar_Texto(Parametros("carpeta")), Limpiar_Texto(Parametros("seccion")))
         Directory.CreateDirectory(Destino)
         Dim Nombre As String = Subida_Multipart(Contexto, Destino)
         Escribir(Contexto, 태그생성("resultado", If(Nombre = "", "ERROR", "OK")))
+    End Sub
+
+    ' A published (uploaded) file, as the screens and the links ask for it.
+    Private Sub Publicado(ByVal Contexto As HttpListenerContext)
+        Dim Partes As String() = Contexto.Request.Url.AbsolutePath.Trim("/"c).Split("/"c).Select(Function(Parte) Limpiar_Texto(WebUtility.UrlDecode(Parte))).ToArray
+        Dim Ultima As String = Path.GetFileName(WebUtility.UrlDecode(Contexto.Request.Url.AbsolutePath))
+        Partes(Partes.Length - 1) = Ultima
+        Dim Ruta As String = Path.Combine({Carpeta_Datos, "subidas"}.Concat(Partes).ToArray)
+        If Ultima = "" OrElse Not File.Exists(Ruta) Then
+            Escribir(Contexto, "ERROR no encontrado", 404)
+            Exit Sub
+        End If
+        Dim Bytes As Byte() = File.ReadAllBytes(Ruta)
+        Contexto.Response.ContentType = If(Ruta.EndsWith(".html"), "text/html; charset=utf-8", "application/octet-stream")
+        Contexto.Response.OutputStream.Write(Bytes, 0, Bytes.Length)
+        Contexto.Response.Close()
     End Sub
 
     ' Saves the one file of a multipart/form-data body (as WebClient.UploadFile sends it) and returns its name.
