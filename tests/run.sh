@@ -7,16 +7,19 @@ bash tools/install.sh
 dotnet build tests/NordeLio.Tests/NordeLio.Tests.vbproj -nologo -v:q
 dotnet build stubs/Servidor/Servidor.vbproj -nologo -v:q
 # The server stand-in, on the address My.Settings.Servidor names, with a fresh data folder.
+# NORDELIO_PUERTO moves it (and the tests' settings) to another port.
+PUERTO=${NORDELIO_PUERTO:-8750}
+sed -i "s/127.0.0.1:[0-9]*/127.0.0.1:$PUERTO/g" tests/NordeLio.Tests/bin/Debug/NordeLio.Tests.dll.config
 DATOS=$(mktemp -d)
-mono stubs/Servidor/bin/Debug/Servidor.exe 8750 "$DATOS" > "$DATOS.log" 2>&1 &
+mono stubs/Servidor/bin/Debug/Servidor.exe "$PUERTO" "$DATOS" > "$DATOS.log" 2>&1 &
 SERVIDOR=$!
 trap 'kill $SERVIDOR 2>/dev/null || true' EXIT
-for i in $(seq 100); do (echo > /dev/tcp/127.0.0.1/8750) 2>/dev/null && break; sleep 0.2; done
+for i in $(seq 100); do (echo > /dev/tcp/127.0.0.1/$PUERTO) 2>/dev/null && break; sleep 0.2; done
 RUNNER=$(dotnet msbuild tests/NordeLio.Tests/NordeLio.Tests.vbproj -t:RunnerPath -nologo | tail -1 | xargs)
 cd tests/NordeLio.Tests/bin/Debug
 set +e
-MONO_IOMAP=all xvfb-run -a mono "$RUNNER" NordeLio.Tests.dll -parallel none -noappdomain 2>&1 | tee /tmp/nordelio-tests.log
+MONO_IOMAP=all xvfb-run -a mono "$RUNNER" NordeLio.Tests.dll -parallel none -noappdomain 2>&1 | tee "$DATOS.tests.log"
 rc=${PIPESTATUS[0]}
 set -e
-awk '/Total:/ { gsub(",", ""); for (i = 1; i <= NF; i++) { if ($i == "Total:") t = $(i+1); if ($i == "Failed:") f = $(i+1); if ($i == "Errors:") e = $(i+1) } print t - f - e " passed, " f + e " failed" }' /tmp/nordelio-tests.log
+awk '/Total:/ { gsub(",", ""); for (i = 1; i <= NF; i++) { if ($i == "Total:") t = $(i+1); if ($i == "Failed:") f = $(i+1); if ($i == "Errors:") e = $(i+1) } print t - f - e " passed, " f + e " failed" }' "$DATOS.tests.log"
 exit $rc
