@@ -38,6 +38,7 @@ Public Class Videos_Servidor
         Videos_svr_Botones_familia(5) = Button_Familia_5
         Videos_svr_Botones_familia(5).Tag = 5
         Videos_svr_Botones_familia(5).Text = "Todos su Categorias"
+        Cargar_Catalogo()
         'Cargar todas las familias si se reprogramaron
         Videos_svr_Fam_tot = 0
         ' Every slot starts as the placeholder text, and that text later marks a slot as unused.
@@ -52,7 +53,8 @@ Public Class Videos_Servidor
                     flag = False
                 End If
             Next
-            If flag Then
+            ' Five buttons: a category past the fifth gets none.
+            If flag And Videos_svr_Fam_tot < 5 Then
                 Videos_svr_Fam_tot += 1
                 Videos_svr_Fam_Nom(Videos_svr_Fam_tot) = CTV_Modelo_Items(i).Item_Categoria
             End If
