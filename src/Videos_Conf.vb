@@ -99,6 +99,8 @@ Public Class Videos_Conf
         ' Hide keeps the instance, so it can be shown again and reloaded through the public
         ' Leer_Conf.
         Me.Hide()
+        ' Ends the dialog as well: under Mono, a dialog ended by Hide alone leaves its caller disabled.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     ' ----------------------------------------------------------------------------------------

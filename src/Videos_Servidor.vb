@@ -159,10 +159,14 @@ Public Class Videos_Servidor
     Private Sub DescargarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DescargarToolStripMenuItem.Click
         ' Hiding rather than closing leaves Video_Seleccionado readable by the caller.
         Me.Hide()
+        ' Ends the dialog as well: under Mono, a dialog ended by Hide alone leaves its caller disabled.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub Videos_Servidor_Closing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        If e.CloseReason = CloseReason.UserClosing Then
+        ' Descargar hides the window before it ends the dialog (Mono then raises this with
+        ' UserClosing as well), so only a window still shown is one the user closes.
+        If e.CloseReason = CloseReason.UserClosing And Me.Visible Then
             ' When the user closes the window, the caller sees no selection.
             Video_Seleccionado = 0
             Me.Hide()
