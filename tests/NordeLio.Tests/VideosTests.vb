@@ -15,6 +15,7 @@ Public Class VideosTests
     Private Shared ReadOnly Biblioteca As String() = {"Horizontal/Farmacia/promo_1", "Horizontal/Farmacia/promo_2", "Horizontal/Salud/consejo", "Vertical/Farmacia/vertical"}
 
     Private ReadOnly Base As String
+    Private ReadOnly Servidor_Antes As String = NordeLio.My.MySettings.Default.Servidor
 
     Shared Sub New()
         Process.Start(New ProcessStartInfo("ffmpeg", "-y -loglevel error -f lavfi -i testsrc=size=320x180:rate=25 -t 1 -pix_fmt yuv420p """ & Clip & """") With {.UseShellExecute = False}).WaitForExit()
@@ -39,6 +40,7 @@ Public Class VideosTests
     End Sub
 
     Sub Dispose() Implements IDisposable.Dispose
+        NordeLio.My.MySettings.Default.Servidor = Servidor_Antes
         Try : Directory.Delete(Base, True) : Catch : End Try
     End Sub
 
