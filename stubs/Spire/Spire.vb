@@ -94,10 +94,17 @@ Namespace Spire.Pdf
         Private Origen As String
         Public ReadOnly Property Pages As New PdfPageCollection
 
-        ' The page count comes from pdfinfo's "Pages:" line.
+        ' The page count comes from pdfinfo's "Pages:" line. A document without pages has no
+        ' such line: pdfinfo refuses its page range 1..0 instead, and that is a count of 0.
         Public Sub LoadFromFile(ByVal Archivo As String)
             Origen = Ruta(Archivo)
-            For Each Linea As String In Ejecutar("pdfinfo", Origen).Split(ControlChars.Lf)
+            Dim Informe As String
+            Try
+                Informe = Ejecutar("pdfinfo", Origen)
+            Catch ex As IOException When ex.Message.Contains("last page (0)")
+                Informe = "Pages: 0"
+            End Try
+            For Each Linea As String In Informe.Split(ControlChars.Lf)
                 If Linea.StartsWith("Pages:") Then Pages.Count = CInt(Linea.Substring(6).Trim())
             Next
         End Sub
