@@ -434,6 +434,10 @@ BucleWhile:
         Foto_Origen.Replace(DirPath & PPLL.Lista_multimedia & Cliente_Visualizado_id, Nada)
         fichero.Replace(DirPath & PPLL.Lista_multimedia & Cliente_Visualizado_id, Nada)
 
+        ' The copy becomes the last entry, in the layout shown, and is saved before the reload.
+        PlayList.Cuenta_PlayListTotal += 1
+        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal) = New 공용모듈.자료정보 With {.Nombre_Fichero = Foto_Destino, .Tipo_Fichero = Imagen, .Layout = PlayList.PlayList_Layout}
+        Grabar_PlayList()
         Cargar_Playlist()
 
     End Sub
