@@ -16,7 +16,9 @@ Public Class Carrusel_QR
                 graba_carrega_img_pdf_qr("copa", path_fich_parcial_xm & NOM_img_qr, "copa.bmp", False)
                 Dim logoImage As Bitmap = CType(Image.FromFile(path_fich_parcial_xm & "copa_qr.bmp"), Bitmap)
                 ' Seven pixels per module; the logo spans 25 percent of the image width.
-                bmp = qrCode.GetGraphic(7, Color.Black, Color.White, logoImage, 25, 0, True)
+                ' QRCoder 1.4.1 draws no border round the logo, but builds its rounded outline
+                ' with a radius of twice the border, and GDI+ refuses an arc of size 0: so 1.
+                bmp = qrCode.GetGraphic(7, Color.Black, Color.White, logoImage, 25, 1, True)
                 ' The PNG exists only after this branch, so only here is the copy button shown.
                 bmp.Save(path_fich_parcial_xm & NOM_img_qr & punto & "png", System.Drawing.Imaging.ImageFormat.Png)
                 Button2.Visible = True
