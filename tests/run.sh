@@ -18,7 +18,7 @@ for i in $(seq 100); do (echo > /dev/tcp/127.0.0.1/$PUERTO) 2>/dev/null && break
 RUNNER=$(dotnet msbuild tests/NordeLio.Tests/NordeLio.Tests.vbproj -t:RunnerPath -nologo | tail -1 | xargs)
 cd tests/NordeLio.Tests/bin/Debug
 set +e
-MONO_IOMAP=all xvfb-run -a mono "$RUNNER" NordeLio.Tests.dll -parallel none -noappdomain 2>&1 | tee "$DATOS.tests.log"
+MONO_IOMAP=all xvfb-run -a mono "$RUNNER" NordeLio.Tests.dll -parallel none 2>&1 | tee "$DATOS.tests.log"
 rc=${PIPESTATUS[0]}
 set -e
 awk '/Total:/ { gsub(",", ""); for (i = 1; i <= NF; i++) { if ($i == "Total:") t = $(i+1); if ($i == "Failed:") f = $(i+1); if ($i == "Errors:") e = $(i+1) } print t - f - e " passed, " f + e " failed" }' "$DATOS.tests.log"
