@@ -27,6 +27,12 @@ Partial Public Class Carpeta_Form
         Public Const Txt_Gral_Mac As String = "mac"
         Public Const Txt_Gral_Localizador As String = "localizador"
         Public Const Txt_Gral_Nombre As String = "nombre"
+        ' Campos de un guardiero (Llenar_Guardieros), además de id y nombre.
+        Public Const Txt_Gral_Zona As String = "zona"
+        Public Const Txt_Gral_Maps As String = "maps"
+        Public Const Txt_Gral_Direccion As String = "direccion"
+        Public Const Txt_Gral_Poblacion As String = "poblacion"
+        Public Const Txt_Gral_Logo As String = "logo"
         Public Const Txt_DB_Error As String = "db"
         Public Const Txt_Si As String = "si"
 

@@ -72,6 +72,7 @@ Public Class Carpeta_Form
             Case Cons.Txt_Var_Landscape : Control_Orientacion.P_Valor = 0
             Case Cons.Txt_Var_Portrait : Control_Orientacion.P_Valor = 1
         End Select
+        Llenar_Guardieros()
         Ver_Guardiero()
 
         ' Set last, so closing without Guardar reports False. Load runs only before the form is
