@@ -6,7 +6,7 @@
 ' It grants no licence: nothing here answers a licence request.
 Module Servidor
 
-    Private Carpeta_Datos As String
+    Friend Carpeta_Datos As String
     Private ReadOnly Cifrador As New 공용모듈.암호화도구(Clave_QueryString)
 
     Sub Main(ByVal Argumentos As String())
