@@ -24,6 +24,11 @@ Module Peticiones_Tablas
         ' The record the request names (id, or id_control for a control panel) of its tenant.
         Dim Posicion As Integer = Registros.FindIndex(Function(R) 태그값(R, "id") = 태그값(Datos, If(Tabla = "paneles_control", "id_control", "id")) AndAlso 태그값(R, "tenant") = 태그값(Datos, "tenant"))
         Dim Respuesta As String = 태그생성("db", "si")
+        ' A panel's MAC is the 20 characters of its five boxes, as the forms check too.
+        If Tabla <> "guardieros" AndAlso (Accion = "alta" OrElse Accion = "modificar") AndAlso 태그값(Datos, "mac").Length <> 20 Then
+            Escribir(Contexto, "ERROR la MAC debe tener 20 caracteres")
+            Exit Sub
+        End If
         Select Case Tabla & " " & Accion
             Case "paneles_tv buscar"
                 Respuesta &= Filas(Tabla, Registros.Where(Function(R) 태그값(R, "id_carpeta") = 태그값(Datos, "id_carpeta")))

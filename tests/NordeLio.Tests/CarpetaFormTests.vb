@@ -250,7 +250,8 @@ Public Class CarpetaFormTests
 
     <Fact>
     Sub Carrusel_Conf_Saves_The_Screen_Name_And_Addresses_Of_A_Folder_On_The_Server()
-        ' The folder is made as a user makes it, in Panel_Opciones.
+        ' The folder is made as a user makes it, in Panel_Opciones (the stand-in's carpetas table is
+        ' Peticiones_Carpetas'; pantalla updates that record).
         id_carpetas = 0
         Dim Opciones As New Panel_Opciones
         Opciones.Show()
