@@ -267,12 +267,14 @@ Public Class Panel_Opciones
                 If Val(numero) Then
                     id_carpetas = id_carpetas + 1
 
-                    ' Only ID, name and localizador are reassigned here. The other fields of each
-                    ' slot keep whatever that index held before, even if the server order moved
-                    ' folders to other slots.
+                    ' Every field is reloaded, as after a modification: the server's order sets the slots.
                     Carpetas(id_carpetas).Carpeta_ID = CInt(numero)
                     Carpetas(id_carpetas).Carpeta_Nombre = 태그값(tabla, Searcher_Carpeta_Nombre, No_Activa)
                     Carpetas(id_carpetas).Carpeta_Localizador = 태그값(tabla, DB_Carpeta_Local, No_Activa)
+                    Carpetas(id_carpetas).Carpeta_Modo = 태그값(tabla, DB_Carpeta_Modo, No_Activa)
+                    Carpetas(id_carpetas).Carpeta_ST = 태그값(tabla, DB_Carpeta_Estado, No_Activa)
+                    Carpetas(id_carpetas).Carpeta_Orientacion = 태그값(tabla, DB_Carpeta_Orientacion, No_Activa)
+                    Carpetas(id_carpetas).Carpeta_Operacion = 태그값(tabla, DB_Carpeta_Guardiero_ID, No_Activa)
 
                     폴더생성(Ruta_app & Carpetas_app & id_carpetas)
                     폴더생성(Ruta_app & Carpetas_app & id_carpetas & Subcarpeta_app)

@@ -1,18 +1,17 @@
-' Back office A: Panel_Opciones, Mis_Datos_Panel, Paneles_Control and Panel_Control_Form open without a
-' server, and their local rules read the shared folder list (Carpetas / id_carpetas).
+' Back office A against the server stand-in that the test run starts: Panel_Opciones (folders added and
+' edited, the list filters, the preview, user mode, the screens it opens), Paneles_Control with
+' Panel_Control_Form, and Mis_Datos_Panel. Dialogs are answered as a user would, from a timer.
 Public Class PanelOpcionesTests
     Implements IDisposable
 
     Private ReadOnly Avisos As New Avisos_Cerrados
 
     Sub New()
+        Configuracion_De_Prueba.Aplicar()
         DirPath = IO.Path.Combine(IO.Path.GetTempPath(), "nordelio-backA")
         IO.Directory.CreateDirectory(DirPath)
-        ' Three folders: 3 and 7 active, 5 linked to guard "12".
-        id_carpetas = 3
-        Carpetas(1) = New 공용모듈.서버정보 With {.Carpeta_ID = 3, .Carpeta_Nombre = "Centro", .Carpeta_Localizador = "Calle Mayor", .Carpeta_Modo = "HTML", .Carpeta_ST = "Publicidad", .Carpeta_Operacion = ""}
-        Carpetas(2) = New 공용모듈.서버정보 With {.Carpeta_ID = 5, .Carpeta_Nombre = "Guardia", .Carpeta_Localizador = "Plaza", .Carpeta_Modo = "HTML", .Carpeta_ST = "ST", .Carpeta_Operacion = "12"}
-        Carpetas(3) = New 공용모듈.서버정보 With {.Carpeta_ID = 7, .Carpeta_Nombre = "Norte", .Carpeta_Localizador = "Avenida", .Carpeta_Modo = "HTML", .Carpeta_ST = "ST", .Carpeta_Operacion = ""}
+        ID_USUARIO = "opciones"
+        id_carpetas = 0
         Tabla_paneles_guardieros_num = 1
         Tabla_paneles_guardieros(1) = New 공용모듈.항목정보 With {.ID = "12", .Nombre = "Farmacia Sol", .Zona = "Centro histórico"}
     End Sub
@@ -23,21 +22,117 @@ Public Class PanelOpcionesTests
         Tabla_paneles_guardieros_num = 0
     End Sub
 
-    <Fact>
-    Sub Panel_Opciones_Lists_Active_Folders_Then_Informative_Ones_By_Their_Guard()
-        Dim Panel As New Panel_Opciones
+    ' Three folders as the program holds them (and their local folders): 3 and 7 active, 5 linked to
+    ' guard "12".
+    Private Sub Carpetas_Locales()
+        id_carpetas = 3
+        For i = 1 To 3
+            IO.Directory.CreateDirectory(IO.Path.Combine(DirPath, CStr(i), "Presentaciones"))
+        Next
+        Carpetas(1) = New 공용모듈.서버정보 With {.Carpeta_ID = 3, .Carpeta_Nombre = "Centro", .Carpeta_Localizador = "Calle Mayor", .Carpeta_Modo = "HTML", .Carpeta_ST = "Publicidad", .Carpeta_Operacion = ""}
+        Carpetas(2) = New 공용모듈.서버정보 With {.Carpeta_ID = 5, .Carpeta_Nombre = "Guardia", .Carpeta_Localizador = "Plaza", .Carpeta_Modo = "HTML", .Carpeta_ST = "ST", .Carpeta_Operacion = "12"}
+        Carpetas(3) = New 공용모듈.서버정보 With {.Carpeta_ID = 7, .Carpeta_Nombre = "Norte", .Carpeta_Localizador = "Avenida", .Carpeta_Modo = "Web", .Carpeta_ST = "ST", .Carpeta_Operacion = ""}
+    End Sub
+
+    Private Function Abrir_Panel(Optional ByVal Configurado As Integer = 0) As Panel_Opciones
+        Dim Panel As New Panel_Opciones With {.Configurado = Configurado}
+        Motor_Grabador.Instalar(Panel.WebBrowser_Carrusel)
         Panel.Show()
         Application.DoEvents()
+        Return Panel
+    End Function
+
+    ' The add button, with the folder dialog answered: a name, a locator, Alta.
+    Private Sub Añadir(ByVal Panel As Panel_Opciones, ByVal Nombre As String, ByVal Localizador As String)
+        Al_Mostrarse(Of Carpeta_Form)(Sub(Dialogo)
+                                          Dialogo.TextBox_Nombre.Text = Nombre
+                                          Dialogo.TextBox_Localizador.Text = Localizador
+                                          Clic(Dialogo.Button_Act)
+                                      End Sub)
+        Clic(Panel.Boton_Añadir_Carpeta)
+    End Sub
+
+    ' Selects the folder's row and releases a mouse button on it, as a click in the list does.
+    Private Sub Pulsar_Carpeta(ByVal Panel As Panel_Opciones, ByVal Nombre As String, ByVal Boton As MouseButtons)
+        For Each Fila As ListViewItem In Panel.ListView_Carpetas.Items
+            Fila.Selected = Fila.Text = Nombre
+        Next
+        Invocar(Panel.ListView_Carpetas, "OnMouseUp", New MouseEventArgs(Boton, 1, 5, 5, 0))
+    End Sub
+
+    Private Function Indice(ByVal Nombre As String) As Integer
+        Return Array.FindIndex(Carpetas, 1, id_carpetas, Function(C) C.Carpeta_Nombre = Nombre)
+    End Function
+
+    <Fact>
+    Sub Panel_Opciones_Adds_A_Folder_To_The_Server_And_Refuses_Its_Name_In_Other_Case()
+        Dim Panel As Panel_Opciones = Abrir_Panel()
+        Añadir(Panel, "Opc-Nueva", "Calle Sol")
+        Assert.Contains(태그생성("nombre", "Opc-Nueva") & 태그생성("localizador", "Calle Sol"), 웹문자열(NordeLio.My.MySettings.Default.Servidor & "carpetas/tabla?codigo=opciones"))
+        Dim Fila As ListViewItem = Panel.ListView_Carpetas.Items.Cast(Of ListViewItem).Single(Function(F) F.Text = "Opc-Nueva")
+        Assert.Equal("Calle Sol", Fila.SubItems(1).Text)
+        Assert.Equal("Web", Carpetas(Fila.Tag).Carpeta_Modo)
+        Dim Cuantas As Integer = id_carpetas
+
+        Añadir(Panel, "OPC-nueva", "Otra")
+        Assert.Equal({"ERROR. Ya existe una carpeta con ese nombre."}, Avisos.Textos.ToArray)
+        Assert.Equal(Cuantas, id_carpetas)
+        Panel.Close()
+    End Sub
+
+    <Fact>
+    Sub Panel_Opciones_Shows_The_Servers_Refusal_Of_A_Name_It_Already_Keeps()
+        Dim Panel As Panel_Opciones = Abrir_Panel()
+        Añadir(Panel, "Opc-Doble", "Uno")
+        ' Another session, whose list does not hold the folder yet.
+        id_carpetas = 0
+        Añadir(Panel, "opc-DOBLE", "Dos")
+        Assert.Equal({"ERROR. No se pudo crear la carpeta en el servidor. Intente de nuevo."}, Avisos.Textos.ToArray)
+        Assert.Equal(0, id_carpetas)
+        Panel.Close()
+    End Sub
+
+    <Fact>
+    Sub Panel_Opciones_Edits_A_Folder_By_Right_Click_And_Reloads_It()
+        Dim Panel As Panel_Opciones = Abrir_Panel()
+        Añadir(Panel, "Opc-Editar", "Antes")
+        Al_Mostrarse(Of Carpeta_Form)(Sub(Dialogo)
+                                          Dialogo.TextBox_Localizador.Text = "Despues"
+                                          Clic(Dialogo.Control_Modo.Label_1)
+                                          Clic(Dialogo.Control_ST.Label_1)
+                                          Clic(Dialogo.Control_Orientacion.Label_1)
+                                          Al_Mostrarse(Of Buscar_Farmacias)(Sub(Buscador)
+                                                                                Buscador.TextBox1.Text = "far"
+                                                                                Buscador.ListView1.Items(0).Selected = True
+                                                                                Clic(Buscador.ListView1)
+                                                                            End Sub)
+                                          Clic(Dialogo.Button_Guardiero)
+                                          ' Saved from the dialog's own loop, once the guard search has ended.
+                                          Dialogo.BeginInvoke(Sub() Clic(Dialogo.Button_Act))
+                                      End Sub)
+        Pulsar_Carpeta(Panel, "Opc-Editar", MouseButtons.Right)
+        Assert.DoesNotContain("ERROR. No se pudo modificar la carpeta en el servidor. Intente de nuevo.", Avisos.Textos)
+        Dim Carpeta As 공용모듈.서버정보 = Carpetas(Indice("Opc-Editar"))
+        Assert.Equal({"Despues", "HTML", "Publicidad", "Vertical", "12"}, {Carpeta.Carpeta_Localizador, Carpeta.Carpeta_Modo, Carpeta.Carpeta_ST, Carpeta.Carpeta_Orientacion, Carpeta.Carpeta_Operacion})
+        ' Linked to a guard, it is now an informative folder, listed by its guard's name.
+        Assert.DoesNotContain("Opc-Editar", Panel.ListView_Carpetas.Items.Cast(Of ListViewItem).Select(Function(F) F.Text))
+        Clic(Panel.Boton_Opcion_2)
+        Assert.Contains("Farmacia Sol", Panel.ListView_Carpetas.Items.Cast(Of ListViewItem).Select(Function(F) F.Text))
+        Panel.Close()
+    End Sub
+
+    <Fact>
+    Sub Panel_Opciones_Lists_Active_Folders_Then_Informative_Ones_By_Their_Guard()
+        Carpetas_Locales()
+        Dim Panel As Panel_Opciones = Abrir_Panel()
         Dim Lista As ListView = Panel.ListView_Carpetas
-        Assert.Equal(2, Lista.Items.Count)
-        Assert.Equal("Centro", Lista.Items(0).Text)
+        Assert.Equal({"Centro", "Norte"}, Lista.Items.Cast(Of ListViewItem).Select(Function(F) F.Text))
         Assert.Equal("Avenida", Lista.Items(1).SubItems(1).Text)
         Assert.Equal(1, Cliente_Visualizado_id)
         Assert.Equal("HTML" & vbCrLf & "Apagar", Panel.Boton_Carrusel.P_Texto)
 
         Clic(Panel.Boton_Opcion_2)
-        Assert.Equal(1, Lista.Items.Count)
-        Assert.Equal("Farmacia Sol", Lista.Items(0).Text)
+        Assert.Equal({"Farmacia Sol"}, Lista.Items.Cast(Of ListViewItem).Select(Function(F) F.Text))
         Assert.Equal("Centro histórico", Lista.Items(0).SubItems(1).Text)
         Assert.Equal(2, Cliente_Visualizado_id)
         Assert.Equal("HTML", Panel.Boton_Carrusel.P_Texto)
@@ -46,73 +141,237 @@ Public Class PanelOpcionesTests
     End Sub
 
     <Fact>
-    Sub Panel_Opciones_New_Folder_Without_Server_Shows_Its_Error_And_Keeps_The_List()
-        Dim Panel As New Panel_Opciones
-        Panel.Show()
-        Application.DoEvents()
-        ' The folder dialog is answered as a user would: a name, a locator, Alta.
-        Dim Reloj As New Timer With {.Interval = 50}
-        AddHandler Reloj.Tick, Sub()
-                                   For Each Ventana As Form In Application.OpenForms
-                                       Dim Dialogo As Carpeta_Form = TryCast(Ventana, Carpeta_Form)
-                                       If Dialogo IsNot Nothing AndAlso Dialogo.Visible Then
-                                           Reloj.Stop()
-                                           Dialogo.Carpeta_nombre = "Sur"
-                                           Dialogo.Localizador = "Puerto"
-                                           Dialogo.stat = True
-                                           Dialogo.Hide()
-                                           Exit For
-                                       End If
-                                   Next
-                               End Sub
-        Reloj.Start()
-        Clic(Panel.Boton_Añadir_Carpeta)
-        Reloj.Dispose()
-        Assert.Equal({"ERROR. No se pudo crear la carpeta en el servidor. Intente de nuevo."}, Avisos.Textos.ToArray)
-        Assert.Equal(3, id_carpetas)
-        Assert.Equal(2, Panel.ListView_Carpetas.Items.Count)
+    Sub Panel_Opciones_Previews_A_Web_Folder_At_Its_Page_On_The_Server()
+        Dim Panel As Panel_Opciones = Abrir_Panel()
+        Añadir(Panel, "Opc-Vista", "Muelle")
+        Pulsar_Carpeta(Panel, "Opc-Vista", MouseButtons.Left)
+        Assert.Equal(NordeLio.My.MySettings.Default.Servidor & "web?configurador=opciones&carpeta=Opc-Vista&actualizar=1", Motor_Grabador.Ultimo)
+        Assert.Contains("<h1>Opc-Vista</h1><p>Muelle</p>", 웹문자열(Motor_Grabador.Ultimo))
         Panel.Close()
     End Sub
 
     <Fact>
-    Sub Mis_Datos_Panel_Opens_And_Says_Its_Details_Are_Missing_Without_Server()
-        Dim Datos As New Mis_Datos_Panel
-        Datos.Show()
-        Application.DoEvents()
-        Assert.Contains("No hay informacion de mis datos en el servidor. intenta de nuevo.", Avisos.Textos)
-        Datos.Close()
+    Sub Panel_Opciones_Previews_An_HTML_Folder_From_Its_Page_File()
+        Carpetas_Locales()
+        ' The folder's page file, as the contents' sync leaves it: the page's name, encrypted.
+        IO.File.WriteAllText(IO.Path.Combine(DirPath, "1", "carrusel.html"), New 공용모듈.암호화도구(Clave_QueryString & "Carrusel").암호화("carrusel.html"))
+        Dim Panel As Panel_Opciones = Abrir_Panel()
+        Assert.StartsWith("<html><body style=""background-color: rgb(0, 0, 0);"">file:///" & DirPath & "\1\Presentaciones\carrusel.html<script", Motor_Grabador.Ultimo)
+        Assert.Contains("var width = 378;", Motor_Grabador.Ultimo)
+        Panel.Close()
     End Sub
 
     <Fact>
-    Sub Paneles_Control_Opens_With_Empty_Lists_And_Its_Error_Without_Server()
+    Sub Panel_Opciones_In_User_Mode_Gives_A_Button_To_Each_Folder()
+        Carpetas_Locales()
+        Dim Panel As Panel_Opciones = Abrir_Panel(Configurado:=1)
+        Assert.False(Panel.Panel_Admin.Visible)
+        Assert.Equal({True, True, True, False, False}, {Panel.Boton_Cliente_1.Visible, Panel.Boton_Cliente_2.Visible, Panel.Boton_Cliente_3.Visible, Panel.Boton_Cliente_4.Visible, Panel.Boton_Cliente_5.Visible})
+        Assert.Equal("Norte" & vbCrLf & "Avenida", Panel.Boton_Cliente_3.Text)
+        Clic(Panel.Boton_Cliente_3)
+        Assert.Equal(3, Cliente_Visualizado_id)
+        Assert.Equal(Color.Green, Panel.Boton_Cliente_3.BackColor)
+        Assert.Equal(Color.SlateGray, Panel.Boton_Cliente_1.BackColor)
+        Assert.Equal("Web", Panel.Boton_Carrusel.P_Texto)
+        Assert.Contains("carpeta=Norte&", Motor_Grabador.Ultimo)
+        Panel.Close()
+    End Sub
+
+    <Fact>
+    Sub Panel_Opciones_Opens_My_Details_Panels_And_The_Folders_Content_Screen()
+        Carpetas_Locales()
+        Dim Panel As Panel_Opciones = Abrir_Panel()
+        Dim Abiertas As New List(Of String)
+        Al_Mostrarse(Of Mis_Datos_Panel)(Sub(Ventana) Abiertas.Add(Cerrar(Ventana, Ventana.GetType.Name)))
+        Clic(Panel.Boton_Mis_Datos)
+        Al_Mostrarse(Of Paneles_Control)(Sub(Ventana) Abiertas.Add(Cerrar(Ventana, Ventana.GetType.Name)))
+        Clic(Panel.Boton_Paneles)
+        ' Folder 1 is in HTML mode: its carousel, in its own folder; folder 3 is in web mode.
+        Al_Mostrarse(Of Carrusel)(Sub(Ventana) Abiertas.Add(Cerrar(Ventana, Ventana.Control_Foto_List1.P_Directorio)))
+        Clic(Panel.Boton_Carrusel)
+        Pulsar_Carpeta(Panel, "Norte", MouseButtons.Left)
+        Al_Mostrarse(Of Carrusel_Conf)(Sub(Ventana) Abiertas.Add(Cerrar(Ventana, Ventana.TextBox_Nombre.Text)))
+        Clic(Panel.Boton_Carrusel)
+        Assert.Equal({"Mis_Datos_Panel", "Paneles_Control", DirPath & IO.Path.DirectorySeparatorChar & "1" & IO.Path.DirectorySeparatorChar & "Presentaciones" & IO.Path.DirectorySeparatorChar, "Norte"}, Abiertas)
+        Panel.Close()
+    End Sub
+
+    ' Paneles_Control's "+" button, with the panel dialog answered: the MAC's five boxes, the place,
+    ' the mode, and the folders ticked by their rows.
+    Private Sub Nuevo_Panel(ByVal Paneles As Paneles_Control, ByVal Mac As String, ByVal Lugar As String, ByVal Modo As String, ParamArray Filas As Integer())
+        Al_Mostrarse(Of Panel_Control_Form)(Sub(Dialogo)
+                                                Dim Cajas As TextBox() = {Dialogo.TextBox_MAC11, Dialogo.TextBox_MAC12, Dialogo.TextBox_MAC13, Dialogo.TextBox_MAC14, Dialogo.TextBox_MAC15}
+                                                For i = 0 To 4
+                                                    Cajas(i).Text = Mid(Mac, i * 4 + 1, 4)
+                                                Next
+                                                Dialogo.TextBox_Nombre.Text = Lugar
+                                                Dialogo.ComboBox_Modo.SelectedItem = Modo
+                                                For Each Fila As Integer In Filas
+                                                    Dialogo.ListView_Carpetas.Items(Fila).Checked = True
+                                                Next
+                                                Clic(Dialogo.Button_Act)
+                                            End Sub)
+        Clic(Paneles.Button_Nuevo)
+    End Sub
+
+    Private Function Renglones(ByVal Lista As ListView) As String()
+        Return Lista.Items.Cast(Of ListViewItem).Select(Function(F) String.Join(";", F.SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(1).Select(Function(S) S.Text))).ToArray
+    End Function
+
+    <Fact>
+    Sub Paneles_Control_Adds_Panels_Read_Back_Into_Its_Two_Lists()
+        Carpetas_Locales()
+        ID_USUARIO = "opciones-paneles"
         Dim Paneles As New Paneles_Control
         Paneles.Show()
         Application.DoEvents()
-        Assert.Contains("ERROR. No se pudo leer la lista de paneles del servidor. Intente de nuevo.", Avisos.Textos)
-        Assert.Equal(0, Paneles.ListView_Paneles1.Items.Count)
-        Assert.Equal(4, Paneles.ListView_Paneles2.Columns.Count)
+        Assert.Equal(0, Paneles.ListView_Paneles1.Items.Count + Paneles.ListView_Paneles2.Items.Count)
+        Nuevo_Panel(Paneles, "AAAABBBBCCCCDDDDEEEE", "Entrada", "Por Defecto")
+        Nuevo_Panel(Paneles, "FFFFGGGGHHHHIIIIJJJJ", "Caja", "Personalizado", 0, 2)
+        Paneles.Close()
+
+        Dim Otra As New Paneles_Control
+        Otra.Show()
+        Application.DoEvents()
+        Assert.Equal({"Entrada;AAAABBBBCCCCDDDDEEEE;"}, Renglones(Otra.ListView_Paneles1))
+        Assert.Equal({"Caja;FFFFGGGGHHHHIIIIJJJJ;Calle Mayor, Avenida, "}, Renglones(Otra.ListView_Paneles2))
+        Assert.Equal("Pizarrón", Otra.ListView_Paneles2.Items(0).Text)
+        Assert.Empty(Avisos.Textos)
+        Otra.Close()
+    End Sub
+
+    <Fact>
+    Sub Paneles_Control_Edits_A_Panel_By_Double_Click()
+        Carpetas_Locales()
+        ID_USUARIO = "opciones-editar"
+        Dim Paneles As New Paneles_Control
+        Paneles.Show()
+        Application.DoEvents()
+        Nuevo_Panel(Paneles, "KKKKLLLLMMMMNNNNOOOO", "Sala", "Personalizado", 1)
+        Dim Vistos As New List(Of String)
+        Al_Mostrarse(Of Panel_Control_Form)(Sub(Dialogo)
+                                                Vistos.Add(Dialogo.TextBox_MAC13.Text & " " & Dialogo.TextBox_Nombre.Text & " " & Dialogo.ListView_Carpetas.Items(1).Checked)
+                                                Dialogo.TextBox_Nombre.Text = "Sala grande"
+                                                Dialogo.ListView_Carpetas.Items(0).Checked = True
+                                                Clic(Dialogo.Button_Act)
+                                            End Sub)
+        Paneles.ListView_Paneles2.Items(0).Selected = True
+        Invocar(Paneles.ListView_Paneles2, "OnDoubleClick", EventArgs.Empty)
+        Assert.Equal({"MMMM Sala True"}, Vistos)
+        Assert.Equal({"Sala grande;KKKKLLLLMMMMNNNNOOOO;Calle Mayor, Plaza, "}, Renglones(Paneles.ListView_Paneles2))
+        Assert.Empty(Avisos.Textos)
         Paneles.Close()
     End Sub
 
     <Fact>
-    Sub Panel_Control_Form_Checks_The_Panel_Folders_And_Writes_Them_Back()
-        Dim Panel As New Panel_Control_Form With {.Mac = "AAAABBBBCCCCDDDDEEEE", .Modo = "1", .ID_Carpetas = "7/3/", .Localizacion = "Entrada"}
-        Panel.Show()
+    Sub Paneles_Control_Refuses_A_MAC_Of_Other_Length()
+        ID_USUARIO = "opciones-mac"
+        Dim Paneles As New Paneles_Control
+        Paneles.Show()
         Application.DoEvents()
-        Dim Lista As ListView = Panel.ListView_Carpetas
-        Assert.Equal(3, Lista.Items.Count)
-        Assert.Equal("Centro \ Calle Mayor", Lista.Items(0).SubItems(2).Text)
-        Assert.Equal({True, False, True}, {Lista.Items(0).Checked, Lista.Items(1).Checked, Lista.Items(2).Checked})
-        Assert.Equal("Personalizado", Panel.ComboBox_Modo.SelectedItem)
-
-        Lista.Items(1).Checked = True
-        Lista.Items(2).Checked = False
-        Panel.Button_Act.PerformClick()
-        Assert.True(Panel.stat)
-        Assert.Equal("3/5/", Panel.ID_Carpetas)
-        Assert.Equal("AAAABBBBCCCCDDDDEEEE", Panel.Mac)
-        Panel.Close()
+        Nuevo_Panel(Paneles, "AAAABBBBCCCCDDD", "Corta", "Por Defecto")
+        Assert.Equal({"ERROR. La MAC debe tener 20 caracteres."}, Avisos.Textos.ToArray)
+        Assert.Equal(0, Paneles.ListView_Paneles1.Items.Count)
+        Paneles.Close()
     End Sub
+
+    Private Function Cajas_Mis_Datos(ByVal Datos As Mis_Datos_Panel) As TextBox()
+        Return {Datos.TextBox_Nombre, Datos.TextBox_Contacto, Datos.TextBox_Direccion, Datos.TextBox_Poblacion, Datos.TextBox_Provincia, Datos.TextBox_COD_POS, Datos.TextBox_NIF, Datos.TextBox_Telefono, Datos.TextBox_Email}
+    End Function
+
+    Private Function Abrir_Mis_Datos() As Mis_Datos_Panel
+        Dim Datos As New Mis_Datos_Panel
+        Datos.Show()
+        Application.DoEvents()
+        Return Datos
+    End Function
+
+    <Fact>
+    Sub Mis_Datos_Panel_Saves_The_Nine_Details_And_Reads_Them_Again()
+        ID_USUARIO = "opciones-datos"
+        Dim Valores As String() = {"Tienda Sol", "Ana", "Calle Luna 3", "Vigo", "Pontevedra", "36201", "B12345678", "986000000", "ana@sol.es"}
+        ' The first time the server has nothing yet: the screen says so and stays for typing them.
+        Dim Datos As Mis_Datos_Panel = Abrir_Mis_Datos()
+        For i = 0 To 8
+            Cajas_Mis_Datos(Datos)(i).Text = Valores(i)
+        Next
+        Clic(Datos.Button_Actualizar)
+        Assert.False(Datos.Visible)
+
+        Datos = Abrir_Mis_Datos()
+        Assert.Equal(Valores, Cajas_Mis_Datos(Datos).Select(Function(Caja) Caja.Text))
+        Datos.TextBox_Telefono.Text = "986111111"
+        Clic(Datos.Button_Actualizar)
+        Datos = Abrir_Mis_Datos()
+        Assert.Equal("986111111", Datos.TextBox_Telefono.Text)
+        Assert.Equal({"No hay informacion de mis datos en el servidor. intenta de nuevo."}, Avisos.Textos.ToArray)
+        Datos.Close()
+    End Sub
+
+    <Fact>
+    Sub Mis_Datos_Panel_Says_Its_Details_Are_Missing_When_The_Server_Has_None()
+        ID_USUARIO = "opciones-sin-datos"
+        Abrir_Mis_Datos().Close()
+        Assert.Equal({"No hay informacion de mis datos en el servidor. intenta de nuevo."}, Avisos.Textos.ToArray)
+    End Sub
+
+    ' Runs Accion on the form of type T once it is on screen, as a user answering that dialog: shown, no
+    ' message box open, and no form's Load still running below this tick (a message box in a Load lets
+    ' ticks run before that Load ends).
+    Private Sub Al_Mostrarse(Of T As Form)(ByVal Accion As Action(Of T))
+        Dim Reloj As New Timer With {.Interval = 50}
+        AddHandler Reloj.Tick, Sub()
+                                   Dim Abiertas As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList
+                                   Dim Ventana As T = Abiertas.OfType(Of T).FirstOrDefault(Function(F) F.Visible)
+                                   If Ventana Is Nothing OrElse Abiertas.Any(Function(F) F.GetType.Name.Contains("MessageBox")) OrElse
+                                      New StackTrace().GetFrames().Any(Function(Marco) Marco.GetMethod.Name = "OnLoad") Then Exit Sub
+                                   Reloj.Dispose()
+                                   Accion(Ventana)
+                               End Sub
+        Reloj.Start()
+    End Sub
+
+    ' What a screen shows, read as it is closed.
+    Private Function Cerrar(ByVal Ventana As Form, ByVal Dato As String) As String
+        Ventana.Close()
+        Return Dato
+    End Function
+
+    Private Sub Invocar(ByVal Control As Control, ByVal Metodo As String, ByVal Argumentos As EventArgs)
+        Control.GetType.GetMethod(Metodo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Control, {Argumentos})
+    End Sub
+
+    ' The page engine that the WebBrowser lacks under Mono, as a recorder: it keeps the last address
+    ' the control is sent to (Navigation.Go) or the last HTML it is given (the document's OuterHTML).
+    Private NotInheritable Class Motor_Grabador
+        Inherits Runtime.Remoting.Proxies.RealProxy
+
+        Public Shared Ultimo As String
+
+        Sub New(ByVal Interfaz As Type)
+            MyBase.New(Interfaz)
+        End Sub
+
+        Shared Sub Instalar(ByVal Navegador As WebBrowser)
+            Ultimo = Nothing
+            Dim Motor As Reflection.FieldInfo = GetType(WebBrowserBase).GetField("webHost", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+            Motor.SetValue(Navegador, New Motor_Grabador(Motor.FieldType).GetTransparentProxy)
+        End Sub
+
+        Public Overrides Function Invoke(ByVal Mensaje As Runtime.Remoting.Messaging.IMessage) As Runtime.Remoting.Messaging.IMessage
+            Dim Llamada As Runtime.Remoting.Messaging.IMethodCallMessage = Mensaje
+            If Llamada.MethodName = "Go" OrElse Llamada.MethodName = "set_OuterHTML" Then Ultimo = Llamada.Args(0)
+            Dim Tipo As Type = DirectCast(Llamada.MethodBase, Reflection.MethodInfo).ReturnType
+            Dim Valor As Object = Nothing
+            If Tipo.IsInterface Then
+                Valor = New Motor_Grabador(Tipo).GetTransparentProxy
+            ElseIf Tipo.IsValueType AndAlso Tipo IsNot GetType(Void) Then
+                Valor = Activator.CreateInstance(Tipo)
+            End If
+            Return New Runtime.Remoting.Messaging.ReturnMessage(Valor, Nothing, 0, Llamada.LogicalCallContext, Llamada)
+        End Function
+
+    End Class
 
     ' Closes every message box the forms show and keeps its text.
     Private NotInheritable Class Avisos_Cerrados
@@ -142,3 +401,26 @@ Public Class PanelOpcionesTests
     End Class
 
 End Class
+
+' The settings of the test run. The runner (-noappdomain) reads its own .config, not this assembly's, so
+' the server stand-in's address that tests/run.sh writes into NordeLio.Tests.dll.config, and the
+' hidden address key of its <appSettings>, are put in force here. For every test that talks to the
+' server stand-in.
+Friend Module Configuracion_De_Prueba
+
+    Private Aplicada As Boolean
+
+    Sub Aplicar()
+        If Aplicada Then Exit Sub
+        Aplicada = True
+        Dim Privado As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static
+        Dim Dominio As AppDomainSetup = GetType(AppDomain).GetProperty("SetupInformationNoCopy", Privado).GetValue(AppDomain.CurrentDomain)
+        Dominio.ConfigurationFile = GetType(Configuracion_De_Prueba).Assembly.Location & ".config"
+        ' Mono keeps the configuration it read first: it is dropped, to be read again from this file.
+        Dim Sistema As Object = GetType(Configuration.ConfigurationManager).GetField("configSystem", Privado).GetValue(Nothing)
+        Sistema.GetType.GetField("cfg", Privado).SetValue(Sistema, Nothing)
+        Dim Ajustes As Configuration.ClientSettingsSection = Configuration.ConfigurationManager.GetSection("userSettings/NordeLio.My.MySettings")
+        NordeLio.My.MySettings.Default.Servidor = Ajustes.Settings.Get("Servidor").Value.ValueXml.InnerText
+    End Sub
+
+End Module
