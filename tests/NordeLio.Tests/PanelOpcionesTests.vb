@@ -75,19 +75,11 @@ Public Class PanelOpcionesTests
         Dim Cuantas As Integer = id_carpetas
 
         Añadir(Panel, "OPC-nueva", "Otra")
-        Assert.Equal({"ERROR. Ya existe una carpeta con ese nombre."}, Avisos.Textos.ToArray)
         Assert.Equal(Cuantas, id_carpetas)
-        Panel.Close()
-    End Sub
-
-    <Fact>
-    Sub Panel_Opciones_Shows_The_Servers_Refusal_Of_A_Name_It_Already_Keeps()
-        Dim Panel As Panel_Opciones = Abrir_Panel()
-        Añadir(Panel, "Opc-Doble", "Uno")
-        ' Another session, whose list does not hold the folder yet.
+        ' Another session, whose list does not hold the folder yet: the server refuses the name.
         id_carpetas = 0
-        Añadir(Panel, "opc-DOBLE", "Dos")
-        Assert.Equal({"ERROR. No se pudo crear la carpeta en el servidor. Intente de nuevo."}, Avisos.Textos.ToArray)
+        Añadir(Panel, "opc-NUEVA", "Otra")
+        Assert.Equal({"ERROR. Ya existe una carpeta con ese nombre.", "ERROR. No se pudo crear la carpeta en el servidor. Intente de nuevo."}, Avisos.Textos.ToArray)
         Assert.Equal(0, id_carpetas)
         Panel.Close()
     End Sub
@@ -313,6 +305,19 @@ Public Class PanelOpcionesTests
         ID_USUARIO = "opciones-sin-datos"
         Abrir_Mis_Datos().Close()
         Assert.Equal({"No hay informacion de mis datos en el servidor. intenta de nuevo."}, Avisos.Textos.ToArray)
+    End Sub
+
+    <Fact>
+    Sub Inicio_Alta_Sends_The_Registration_And_Shows_The_Servers_Plain_Answer()
+        ID_Licencia = "12345678901234567890"
+        Dim Alta As New Inicio_Alta
+        Alta.Show()
+        Alta.TextBox_Nombre.Text = "Tienda Sol"
+        Alta.TextBox_Email.Text = "ana@sol.es"
+        Clic(Alta.Boton_Alta)
+        Assert.Equal({"Alta enviada correctamente"}, Avisos.Textos.ToArray)
+        Alta.Close()
+        ID_Licencia = Nothing
     End Sub
 
     ' Runs Accion on the form of type T once it is on screen, as a user answering that dialog: shown, no
