@@ -393,8 +393,7 @@ Public Class Panel_Opciones
                                 If Val(numero) Then
                                     id_carpetas = id_carpetas + 1
 
-                                    ' Unlike the add path, all seven fields are reloaded from the
-                                    ' server here.
+                                    ' All seven fields are reloaded from the server, as on the add path.
                                     Carpetas(id_carpetas).Carpeta_ID = CInt(numero)
                                     Carpetas(id_carpetas).Carpeta_Nombre = 태그값(tabla, Searcher_Carpeta_Nombre, No_Activa)
                                     Carpetas(id_carpetas).Carpeta_Localizador = 태그값(tabla, DB_Carpeta_Local, No_Activa)
