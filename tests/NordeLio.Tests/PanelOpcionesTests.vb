@@ -20,6 +20,17 @@ Public Class PanelOpcionesTests
         Avisos.Dispose()
         id_carpetas = 0
         Tabla_paneles_guardieros_num = 0
+        ' The dialogs the program opened (its default instances) go with the test: left to the finalizer,
+        ' one owned by a form already gone throws there.
+        With NordeLio.My.MyProject.Forms
+            .Carpeta_Form = Nothing
+            .Buscar_Farmacias = Nothing
+            .Panel_Control_Form = Nothing
+            .Mis_Datos_Panel = Nothing
+            .Paneles_Control = Nothing
+            .Carrusel = Nothing
+            .Carrusel_Conf = Nothing
+        End With
     End Sub
 
     ' Three folders as the program holds them (and their local folders): 3 and 7 active, 5 linked to
@@ -289,11 +300,13 @@ Public Class PanelOpcionesTests
         Next
         Clic(Datos.Button_Actualizar)
         Assert.False(Datos.Visible)
+        Datos.Close()
 
         Datos = Abrir_Mis_Datos()
         Assert.Equal(Valores, Cajas_Mis_Datos(Datos).Select(Function(Caja) Caja.Text))
         Datos.TextBox_Telefono.Text = "986111111"
         Clic(Datos.Button_Actualizar)
+        Datos.Close()
         Datos = Abrir_Mis_Datos()
         Assert.Equal("986111111", Datos.TextBox_Telefono.Text)
         Assert.Equal({"No hay informacion de mis datos en el servidor. intenta de nuevo."}, Avisos.Textos.ToArray)
