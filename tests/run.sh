@@ -7,9 +7,7 @@ bash tools/install.sh
 dotnet build tests/NordeLio.Tests/NordeLio.Tests.vbproj -nologo -v:q
 dotnet build stubs/Servidor/Servidor.vbproj -nologo -v:q
 # The server stand-in, on the address My.Settings.Servidor names, with a fresh data folder.
-# NORDELIO_PUERTO moves it (and the tests' settings) to another port.
-PUERTO=${NORDELIO_PUERTO:-8750}
-sed -i "s/127.0.0.1:[0-9]*/127.0.0.1:$PUERTO/g" tests/NordeLio.Tests/bin/Debug/NordeLio.Tests.dll.config
+PUERTO=8750
 DATOS=$(mktemp -d)
 mono stubs/Servidor/bin/Debug/Servidor.exe "$PUERTO" "$DATOS" > "$DATOS.log" 2>&1 &
 SERVIDOR=$!

@@ -7,10 +7,6 @@ Public Class CarpetaFormTests
     Private ReadOnly Yo As New Usuario
 
     Sub New()
-        ' tests/run.sh starts the stand-in on NORDELIO_PUERTO and writes that port into this assembly's
-        ' .config, but the console runner (-noappdomain) reads its own .config: the port is set here.
-        Dim Puerto As String = Environment.GetEnvironmentVariable("NORDELIO_PUERTO")
-        If Puerto <> "" Then NordeLio.My.MySettings.Default.Servidor = "http://127.0.0.1:" & Puerto & "/"
         DirPath = IO.Path.Combine(IO.Path.GetTempPath(), "nordelio-w2b")
         ID_USUARIO = "w2b"
         Serial = "1234-5678-9012-3456-7890"

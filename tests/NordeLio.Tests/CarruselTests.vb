@@ -19,10 +19,8 @@ Public Class CarruselTests
     Private Al_Abrir As Tuple(Of Type, Action(Of Form))
     Private WithEvents Reloj As New Timer With {.Interval = 50}
     Private Forma As Carrusel
-    Private ReadOnly Servidor_Antes As String = NordeLio.My.MySettings.Default.Servidor
 
     Sub New()
-        NordeLio.My.MySettings.Default.Servidor = Direccion_Servidor()
         DirPath = Carpeta
         ID_USUARIO = "carrusel"
         Cliente_Visualizado_id = 1
@@ -38,17 +36,8 @@ Public Class CarruselTests
     Public Sub Dispose() Implements IDisposable.Dispose
         Forma?.Close()
         Reloj.Dispose()
-        NordeLio.My.MySettings.Default.Servidor = Servidor_Antes
         Directory.Delete(Carpeta, True)
     End Sub
-
-    ' tests/run.sh writes the stand-in's address into this assembly's .config, which the runner
-    ' (-noappdomain) does not load.
-    Friend Shared Function Direccion_Servidor() As String
-        Dim Config = Global.System.Configuration.ConfigurationManager.OpenExeConfiguration(GetType(CarruselTests).Assembly.Location)
-        Dim Ajustes = CType(Config.GetSection("userSettings/NordeLio.My.MySettings"), Global.System.Configuration.ClientSettingsSection)
-        Return Ajustes.Settings.Get("Servidor").Value.ValueXml.InnerText
-    End Function
 
     Private Sub Reloj_Tick(sender As Object, e As EventArgs) Handles Reloj.Tick
         Reloj.Stop()

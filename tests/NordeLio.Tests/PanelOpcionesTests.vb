@@ -7,7 +7,6 @@ Public Class PanelOpcionesTests
     Private ReadOnly Avisos As New Avisos_Cerrados
 
     Sub New()
-        Configuracion_De_Prueba.Aplicar()
         DirPath = IO.Path.Combine(IO.Path.GetTempPath(), "nordelio-backA")
         IO.Directory.CreateDirectory(DirPath)
         ID_USUARIO = "opciones"
@@ -419,26 +418,3 @@ Public Class PanelOpcionesTests
     End Class
 
 End Class
-
-' The settings of the test run. The runner (-noappdomain) reads its own .config, not this assembly's, so
-' the server stand-in's address that tests/run.sh writes into NordeLio.Tests.dll.config, and the
-' hidden address key of its <appSettings>, are put in force here. For every test that talks to the
-' server stand-in.
-Friend Module Configuracion_De_Prueba
-
-    Private Aplicada As Boolean
-
-    Sub Aplicar()
-        If Aplicada Then Exit Sub
-        Aplicada = True
-        Dim Privado As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Static
-        Dim Dominio As AppDomainSetup = GetType(AppDomain).GetProperty("SetupInformationNoCopy", Privado).GetValue(AppDomain.CurrentDomain)
-        Dominio.ConfigurationFile = GetType(Configuracion_De_Prueba).Assembly.Location & ".config"
-        ' Mono keeps the configuration it read first: it is dropped, to be read again from this file.
-        Dim Sistema As Object = GetType(Configuration.ConfigurationManager).GetField("configSystem", Privado).GetValue(Nothing)
-        Sistema.GetType.GetField("cfg", Privado).SetValue(Sistema, Nothing)
-        Dim Ajustes As Configuration.ClientSettingsSection = Configuration.ConfigurationManager.GetSection("userSettings/NordeLio.My.MySettings")
-        NordeLio.My.MySettings.Default.Servidor = Ajustes.Settings.Get("Servidor").Value.ValueXml.InnerText
-    End Sub
-
-End Module

@@ -6,16 +6,14 @@ Imports System.IO
 Public Class VideosTests
     Implements IDisposable
 
-    ' The stand-in's address, as tests/run.sh writes it into this assembly's config. Mono reads no
-    ' user-scoped setting from a .config, and another test may have moved My.Settings.Servidor.
-    Private Shared ReadOnly Servidor As String = CType(Configuration.ConfigurationManager.OpenExeConfiguration(GetType(VideosTests).Assembly.Location).GetSection("userSettings/NordeLio.My.MySettings"), Configuration.ClientSettingsSection).Settings.Get("Servidor").Value.ValueXml.InnerText
+    ' The address of the server stand-in that tests/run.sh starts.
+    Private Shared ReadOnly Servidor As String = NordeLio.My.MySettings.Default.Servidor
     ' A one-second 320x180 clip, and the library: three videos for horizontal screens in two
     ' categories and one for vertical screens, each with its thumbnail.
     Private Shared ReadOnly Clip As String = Path.Combine(Path.GetTempPath(), "nordelio-videos-clip.mp4")
     Private Shared ReadOnly Biblioteca As String() = {"Horizontal/Farmacia/promo_1", "Horizontal/Farmacia/promo_2", "Horizontal/Salud/consejo", "Vertical/Farmacia/vertical"}
 
     Private ReadOnly Base As String
-    Private ReadOnly Servidor_Antes As String = NordeLio.My.MySettings.Default.Servidor
 
     Shared Sub New()
         Process.Start(New ProcessStartInfo("ffmpeg", "-y -loglevel error -f lavfi -i testsrc=size=320x180:rate=25 -t 1 -pix_fmt yuv420p """ & Clip & """") With {.UseShellExecute = False}).WaitForExit()
@@ -36,11 +34,9 @@ Public Class VideosTests
         Cliente_Visualizado_id = 1
         Carpetas(1).Carpeta_Nombre = "Pantalla " & Guid.NewGuid.ToString("N")
         Carpetas(1).Carpeta_Orientacion = conf1.Supr
-        NordeLio.My.MySettings.Default.Servidor = Servidor
     End Sub
 
     Sub Dispose() Implements IDisposable.Dispose
-        NordeLio.My.MySettings.Default.Servidor = Servidor_Antes
         Try : Directory.Delete(Base, True) : Catch : End Try
     End Sub
 
