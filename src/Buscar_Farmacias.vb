@@ -54,6 +54,8 @@ Public Class Buscar_Farmacias
             ' Hiding instead of closing lets the same instance be shown again; Shown resets
             ' Busqueda and the text each time.
             Hide()
+            ' Under Mono a dialog ended by Hide alone leaves its caller disabled: the result ends it.
+            Me.DialogResult = DialogResult.OK
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

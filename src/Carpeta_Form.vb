@@ -37,6 +37,8 @@ Public Class Carpeta_Form
         Localizador = TextBox_Localizador.Text
         stat = True
         Me.Hide()
+        ' Under Mono a dialog ended by Hide alone leaves its caller disabled: the result ends it.
+        Me.DialogResult = DialogResult.OK
     End Sub
     Private Sub Carpeta_Form_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' With any other Operacion value, the name box and the panel lists keep their designer

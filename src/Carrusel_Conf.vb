@@ -79,6 +79,8 @@ Public Class Carrusel_Conf
         ' The form is hidden, not closed, so Load does not run again if this instance is shown
         ' again.
         Me.Hide()
+        ' Under Mono a dialog ended by Hide alone leaves its caller disabled: the result ends it.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     ''' <summary>

@@ -458,6 +458,8 @@ Public Class Editor_Foto
 
 
         Me.Hide()
+        ' Under Mono a dialog ended by Hide alone leaves its caller disabled: the result ends it.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     ''' <summary>

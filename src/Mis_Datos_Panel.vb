@@ -56,6 +56,8 @@ Public Class Mis_Datos_Panel
             Exit Sub
         End If
         Hide()
+        ' Under Mono a dialog ended by Hide alone leaves its caller disabled: the result ends it.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
 End Class

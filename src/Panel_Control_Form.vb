@@ -88,6 +88,8 @@ Public Class Panel_Control_Form
         stat = True
         ' Hiding keeps the fields alive for the caller.
         Me.Hide()
+        ' Under Mono a dialog ended by Hide alone leaves its caller disabled: the result ends it.
+        Me.DialogResult = DialogResult.OK
 
     End Sub
 

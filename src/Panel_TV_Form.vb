@@ -85,6 +85,8 @@ Public Class Panel_TV_Form
         Estado = 1
         ' Hidden rather than closed so the caller can still read the fields.
         Me.Hide()
+        ' Under Mono a dialog ended by Hide alone leaves its caller disabled: the result ends it.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub Button_Borrar_Click(sender As Object, e As EventArgs) Handles Button_Borrar.Click
@@ -94,6 +96,8 @@ Public Class Panel_TV_Form
         If Button_preguntar_borrar = vbOK Then
             Estado = -1
             Me.Hide()
+            ' Under Mono a dialog ended by Hide alone leaves its caller disabled: the result ends it.
+            Me.DialogResult = DialogResult.OK
         End If
 
 
