@@ -93,6 +93,9 @@ Public Class Carrusel
 
     End Sub
     Private Sub TrackBar_Tiempo_ValueChanged(sender As Object, e As EventArgs) Handles TrackBar_Tiempo.ValueChanged
+        ' Under Mono the designer's Value raises this while the form is being made, before Load
+        ' gives the list its folder: nothing is saved or shown until then.
+        If Control_Foto_List1.P_Directorio Is Nothing Then Exit Sub
         Label_Tiempo.Text = s.Mostrar_cada & TrackBar_Tiempo.Value
         Actualizar()
     End Sub
@@ -114,6 +117,8 @@ Public Class Carrusel
         Crear_Visor(Carpetas(Cliente_Visualizado_id).Carpeta_Nombre, Modulo.Seccion, s.Carrusel_HTML, True)
         ' The form is hidden, not closed, so its state is kept.
         Me.Hide()
+        ' Under Mono a dialog ended by Hide alone leaves its caller disabled: the result ends it.
+        Me.DialogResult = DialogResult.OK
     End Sub
     Sub Subir_Archivo_Foto(ByVal Foto_Archivo As String, ByVal hora_inicio As Date)
 
