@@ -44,7 +44,7 @@ Public Class CarpetaFormTests
     End Function
 
     ' A guard put into the server's guardieros table (no screen of the program adds one); its code.
-    Private Function Guardiero(ByVal Nombre As String, Optional ByVal Logo As String = "") As String
+    Friend Shared Function Guardiero(ByVal Nombre As String, Optional ByVal Logo As String = "") As String
         Dim Peticion As String = 태그생성("tabla", "guardieros") & 태그생성("accion", "Alta") & 태그생성("nombre", Nombre) & 태그생성("zona", "Zona de " & Nombre) & 태그생성("logo", Logo)
         Return 태그값(웹문자열(NordeLio.My.MySettings.Default.Servidor & "buscar_mysql?q=" & Net.WebUtility.UrlEncode(암호화(Peticion))), "id")
     End Function

@@ -5,6 +5,8 @@ Public Class PanelOpcionesTests
     Implements IDisposable
 
     Private ReadOnly Avisos As New Avisos_Cerrados
+    ' The timers of Al_Mostrarse, gone with the test even when their dialog never came.
+    Private ReadOnly Relojes As New List(Of Timer)
 
     Sub New()
         DirPath = IO.Path.Combine(IO.Path.GetTempPath(), "nordelio-backA")
@@ -17,6 +19,7 @@ Public Class PanelOpcionesTests
 
     Sub Dispose() Implements IDisposable.Dispose
         Avisos.Dispose()
+        Relojes.ForEach(Sub(Reloj) Reloj.Dispose())
         id_carpetas = 0
         Tabla_paneles_guardieros_num = 0
         ' The dialogs the program opened (its default instances) go with the test: left to the finalizer,
@@ -96,6 +99,8 @@ Public Class PanelOpcionesTests
 
     <Fact>
     Sub Panel_Opciones_Edits_A_Folder_By_Right_Click_And_Reloads_It()
+        ' The folder form reads its guards from the server: the guard is put there.
+        Dim Codigo As String = CarpetaFormTests.Guardiero("Farmacia Sol Opc")
         Dim Panel As Panel_Opciones = Abrir_Panel()
         Añadir(Panel, "Opc-Editar", "Antes")
         Al_Mostrarse(Of Carpeta_Form)(Sub(Dialogo)
@@ -104,8 +109,8 @@ Public Class PanelOpcionesTests
                                           Clic(Dialogo.Control_ST.Label_1)
                                           Clic(Dialogo.Control_Orientacion.Label_1)
                                           Al_Mostrarse(Of Buscar_Farmacias)(Sub(Buscador)
-                                                                                Buscador.TextBox1.Text = "far"
-                                                                                Buscador.ListView1.Items(0).Selected = True
+                                                                                Buscador.TextBox1.Text = "sol opc"
+                                                                                Buscador.ListView1.Items.Cast(Of ListViewItem).First(Function(Fila) Fila.Tag = Codigo).Selected = True
                                                                                 Clic(Buscador.ListView1)
                                                                             End Sub)
                                           Clic(Dialogo.Button_Guardiero)
@@ -115,11 +120,11 @@ Public Class PanelOpcionesTests
         Pulsar_Carpeta(Panel, "Opc-Editar", MouseButtons.Right)
         Assert.DoesNotContain("ERROR. No se pudo modificar la carpeta en el servidor. Intente de nuevo.", Avisos.Textos)
         Dim Carpeta As 공용모듈.서버정보 = Carpetas(Indice("Opc-Editar"))
-        Assert.Equal({"Despues", "HTML", "Publicidad", "Vertical", "12"}, {Carpeta.Carpeta_Localizador, Carpeta.Carpeta_Modo, Carpeta.Carpeta_ST, Carpeta.Carpeta_Orientacion, Carpeta.Carpeta_Operacion})
+        Assert.Equal({"Despues", "HTML", "Publicidad", "Vertical", Codigo}, {Carpeta.Carpeta_Localizador, Carpeta.Carpeta_Modo, Carpeta.Carpeta_ST, Carpeta.Carpeta_Orientacion, Carpeta.Carpeta_Operacion})
         ' Linked to a guard, it is now an informative folder, listed by its guard's name.
         Assert.DoesNotContain("Opc-Editar", Panel.ListView_Carpetas.Items.Cast(Of ListViewItem).Select(Function(F) F.Text))
         Clic(Panel.Boton_Opcion_2)
-        Assert.Contains("Farmacia Sol", Panel.ListView_Carpetas.Items.Cast(Of ListViewItem).Select(Function(F) F.Text))
+        Assert.Contains("Farmacia Sol Opc", Panel.ListView_Carpetas.Items.Cast(Of ListViewItem).Select(Function(F) F.Text))
         Panel.Close()
     End Sub
 
@@ -332,14 +337,15 @@ Public Class PanelOpcionesTests
         ID_Licencia = Nothing
     End Sub
 
-    ' Runs Accion on the form of type T once it is on screen, as a user answering that dialog: shown, no
-    ' message box open, and no form's Load still running below this tick (a message box in a Load lets
-    ' ticks run before that Load ends).
+    ' Runs Accion on the form of type T once it is on screen, as a user answering that dialog: shown as
+    ' a dialog, no message box open, and no form's Load still running below this tick (a message box in
+    ' a Load lets ticks run before that Load ends).
     Private Sub Al_Mostrarse(Of T As Form)(ByVal Accion As Action(Of T))
         Dim Reloj As New Timer With {.Interval = 50}
+        Relojes.Add(Reloj)
         AddHandler Reloj.Tick, Sub()
                                    Dim Abiertas As List(Of Form) = Application.OpenForms.Cast(Of Form).ToList
-                                   Dim Ventana As T = Abiertas.OfType(Of T).FirstOrDefault(Function(F) F.Visible)
+                                   Dim Ventana As T = Abiertas.OfType(Of T).FirstOrDefault(Function(F) F.Visible AndAlso F.Modal)
                                    If Ventana Is Nothing OrElse Abiertas.Any(Function(F) F.GetType.Name.Contains("MessageBox")) OrElse
                                       New StackTrace().GetFrames().Any(Function(Marco) Marco.GetMethod.Name = "OnLoad") Then Exit Sub
                                    Reloj.Dispose()

@@ -140,6 +140,7 @@ Public Class VideosTests
         Opciones.TrackBar_Duracion.Value = 2
         Opciones.CheckBox_Logo.P_Valor = 1
         Clic(Opciones.Boton_Terminar)
+        Opciones.Close()
 
         Dim Foto As String = Ruta("foto.png")
         Using Imagen As New Bitmap(800, 600)
