@@ -15,6 +15,10 @@ trap 'kill $SERVIDOR 2>/dev/null || true' EXIT
 for i in $(seq 100); do (echo > /dev/tcp/127.0.0.1/$PUERTO) 2>/dev/null && break; sleep 0.2; done
 RUNNER=$(dotnet msbuild tests/NordeLio.Tests/NordeLio.Tests.vbproj -t:RunnerPath -nologo | tail -1 | xargs)
 cd tests/NordeLio.Tests/bin/Debug
+# A home of the run's own, with a Desktop: Mono's file dialogs start from the folder its settings
+# remember (or the Desktop), and ask with a message box when that folder is gone.
+export HOME="$DATOS.home"
+mkdir -p "$HOME/Desktop"
 set +e
 MONO_IOMAP=all xvfb-run -a mono "$RUNNER" NordeLio.Tests.dll -parallel none 2>&1 | tee "$DATOS.tests.log"
 rc=${PIPESTATUS[0]}
