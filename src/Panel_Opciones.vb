@@ -257,35 +257,40 @@ Public Class Panel_Opciones
                 Exit Sub
             End If
 
-            Dim dataconfig As String = 웹문자열(ws_url_tablas & Tablas_Configurador)
-            id_carpetas = 0
-            ' The folder list is rebuilt from scratch. Entries whose ID is zero or not numeric are
-            ' skipped, because Val returns 0 for them and that converts to False.
-            Dim tablas() As String = Split(태그값(dataconfig, Operacion_Modificar_Carpeta, No_Activa), Searcher_Split)
-            For Each tabla As String In tablas
-                Dim numero As String = 태그값(tabla, Searcher_ID, No_Activa)
-                If Val(numero) Then
-                    id_carpetas = id_carpetas + 1
-
-                    ' Every field is reloaded, as after a modification: the server's order sets the slots.
-                    Carpetas(id_carpetas).Carpeta_ID = CInt(numero)
-                    Carpetas(id_carpetas).Carpeta_Nombre = 태그값(tabla, Searcher_Carpeta_Nombre, No_Activa)
-                    Carpetas(id_carpetas).Carpeta_Localizador = 태그값(tabla, DB_Carpeta_Local, No_Activa)
-                    Carpetas(id_carpetas).Carpeta_Modo = 태그값(tabla, DB_Carpeta_Modo, No_Activa)
-                    Carpetas(id_carpetas).Carpeta_ST = 태그값(tabla, DB_Carpeta_Estado, No_Activa)
-                    Carpetas(id_carpetas).Carpeta_Orientacion = 태그값(tabla, DB_Carpeta_Orientacion, No_Activa)
-                    Carpetas(id_carpetas).Carpeta_Operacion = 태그값(tabla, DB_Carpeta_Guardiero_ID, No_Activa)
-
-                    폴더생성(Ruta_app & Carpetas_app & id_carpetas)
-                    폴더생성(Ruta_app & Carpetas_app & id_carpetas & Subcarpeta_app)
-                    ' The running count is passed on every pass, so the last call carries the
-                    ' final total.
-                    Grabar(Config_IDcarpeta, id_carpetas)
-                End If
-            Next
+            Recargar_Carpetas()
             Listar_Carpetas()
         End If
     End Sub
+
+    ' Reloads the folder list from the server's table, after an add or a modification.
+    Private Sub Recargar_Carpetas()
+        Dim dataconfig As String = 웹문자열(ws_url_tablas & Tablas_Configurador)
+        id_carpetas = 0
+        ' The folder list is rebuilt from scratch. Entries whose ID is zero or not numeric are
+        ' skipped, because Val returns 0 for them and that converts to False.
+        Dim tablas() As String = Split(태그값(dataconfig, Operacion_Modificar_Carpeta, No_Activa), Searcher_Split)
+        For Each tabla As String In tablas
+            Dim numero As String = 태그값(tabla, Searcher_ID, No_Activa)
+            If Val(numero) Then
+                id_carpetas = id_carpetas + 1
+
+                Carpetas(id_carpetas).Carpeta_ID = CInt(numero)
+                Carpetas(id_carpetas).Carpeta_Nombre = 태그값(tabla, Searcher_Carpeta_Nombre, No_Activa)
+                Carpetas(id_carpetas).Carpeta_Localizador = 태그값(tabla, DB_Carpeta_Local, No_Activa)
+                Carpetas(id_carpetas).Carpeta_Modo = 태그값(tabla, DB_Carpeta_Modo, No_Activa)
+                Carpetas(id_carpetas).Carpeta_ST = 태그값(tabla, DB_Carpeta_Estado, No_Activa)
+                Carpetas(id_carpetas).Carpeta_Orientacion = 태그값(tabla, DB_Carpeta_Orientacion, No_Activa)
+                Carpetas(id_carpetas).Carpeta_Operacion = 태그값(tabla, DB_Carpeta_Guardiero_ID, No_Activa)
+
+                폴더생성(Ruta_app & Carpetas_app & id_carpetas)
+                폴더생성(Ruta_app & Carpetas_app & id_carpetas & Subcarpeta_app)
+                ' The running count is passed on every pass, so the last call carries the
+                ' final total.
+                Grabar(Config_IDcarpeta, id_carpetas)
+            End If
+        Next
+    End Sub
+
     Private Sub Boton_Añadir_Carpeta_Load(sender As Object, e As EventArgs) Handles Boton_Añadir_Carpeta.Load
 
     End Sub
@@ -385,28 +390,7 @@ Public Class Panel_Opciones
                             MsgBox(Conexion_Error_Modificar)
                             Exit Sub
                         Else
-                            Dim dataconfig As String = 웹문자열(ws_url_tablas & Tablas_Configurador)
-                            id_carpetas = 0
-                            Dim tablas() As String = Split(태그값(dataconfig, Operacion_Modificar_Carpeta, No_Activa), Searcher_Split)
-                            For Each tabla As String In tablas
-                                Dim numero As String = 태그값(tabla, Searcher_ID, No_Activa)
-                                If Val(numero) Then
-                                    id_carpetas = id_carpetas + 1
-
-                                    ' All seven fields are reloaded from the server, as on the add path.
-                                    Carpetas(id_carpetas).Carpeta_ID = CInt(numero)
-                                    Carpetas(id_carpetas).Carpeta_Nombre = 태그값(tabla, Searcher_Carpeta_Nombre, No_Activa)
-                                    Carpetas(id_carpetas).Carpeta_Localizador = 태그값(tabla, DB_Carpeta_Local, No_Activa)
-                                    Carpetas(id_carpetas).Carpeta_Modo = 태그값(tabla, DB_Carpeta_Modo, No_Activa)
-                                    Carpetas(id_carpetas).Carpeta_ST = 태그값(tabla, DB_Carpeta_Estado, No_Activa)
-                                    Carpetas(id_carpetas).Carpeta_Orientacion = 태그값(tabla, DB_Carpeta_Orientacion, No_Activa)
-                                    Carpetas(id_carpetas).Carpeta_Operacion = 태그값(tabla, DB_Carpeta_Guardiero_ID, No_Activa)
-
-                                    폴더생성(Ruta_app & Carpetas_app & id_carpetas)
-                                    폴더생성(Ruta_app & Carpetas_app & id_carpetas & Subcarpeta_app)
-                                    Grabar(Config_IDcarpeta, id_carpetas)
-                                End If
-                            Next
+                            Recargar_Carpetas()
 
                             Listar_Carpetas()
                         End If
