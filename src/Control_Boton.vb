@@ -436,22 +436,8 @@ Partial Public Class Control_Boton
         'DIBUJAR EL TEXTO
         If m_Texto <> "" AndAlso oInterior.Width > 0 AndAlso oInterior.Height > 0 Then
             Dim ostrFormato As StringFormat = New StringFormat()
-            Select Case m_Texto_Situacion
-                Case Situacion.Arriba_Izquierda, Situacion.Centro_Izquierda, Situacion.Abajo_Izquierda
-                    ostrFormato.Alignment = StringAlignment.Near
-                Case Situacion.Arriba_Derecha, Situacion.Centro_Derecha, Situacion.Abajo_Derecha
-                    ostrFormato.Alignment = StringAlignment.Far
-                Case Else
-                    ostrFormato.Alignment = StringAlignment.Center
-            End Select
-            Select Case m_Texto_Situacion
-                Case Situacion.Arriba_Izquierda, Situacion.Arriba_Centro, Situacion.Arriba_Derecha
-                    ostrFormato.LineAlignment = StringAlignment.Near
-                Case Situacion.Abajo_Izquierda, Situacion.Abajo_Centro, Situacion.Abajo_Derecha
-                    ostrFormato.LineAlignment = StringAlignment.Far
-                Case Else
-                    ostrFormato.LineAlignment = StringAlignment.Center
-            End Select
+            ostrFormato.Alignment = Alinear(m_Texto_Situacion, True)
+            ostrFormato.LineAlignment = Alinear(m_Texto_Situacion, False)
             Using oTextBrush As New SolidBrush(oColor_Texto)
                 oGraphics.DrawString(m_Texto, m_Texto_Font, oTextBrush, oInterior, ostrFormato)
             End Using
@@ -464,23 +450,16 @@ Partial Public Class Control_Boton
 
     End Sub
 
+    ' Near, Center or Far along one axis: across from the _Izquierda / _Centro / _Derecha part of the
+    ' position, down from its Arriba_ / Centro_ / Abajo_ part (the enum lists them row by row).
+    Private Shared Function Alinear(ByVal oSituacion As Situacion, ByVal Horizontal As Boolean) As StringAlignment
+        Return CType(If(Horizontal, oSituacion Mod 3, oSituacion \ 3), StringAlignment)
+    End Function
+
     ' Top-left corner of a block of the given size placed in the area at the given position.
     Private Function Situar(ByVal oArea As Rectangle, ByVal oTamano As Size, ByVal oSituacion As Situacion) As Point
-        Dim x As Integer = oArea.Left + (oArea.Width - oTamano.Width) \ 2
-        Dim y As Integer = oArea.Top + (oArea.Height - oTamano.Height) \ 2
-        Select Case oSituacion
-            Case Situacion.Arriba_Izquierda, Situacion.Centro_Izquierda, Situacion.Abajo_Izquierda
-                x = oArea.Left
-            Case Situacion.Arriba_Derecha, Situacion.Centro_Derecha, Situacion.Abajo_Derecha
-                x = oArea.Right - oTamano.Width
-        End Select
-        Select Case oSituacion
-            Case Situacion.Arriba_Izquierda, Situacion.Arriba_Centro, Situacion.Arriba_Derecha
-                y = oArea.Top
-            Case Situacion.Abajo_Izquierda, Situacion.Abajo_Centro, Situacion.Abajo_Derecha
-                y = oArea.Bottom - oTamano.Height
-        End Select
-        Return New Point(x, y)
+        Return New Point(oArea.Left + (oArea.Width - oTamano.Width) * Alinear(oSituacion, True) \ 2,
+                         oArea.Top + (oArea.Height - oTamano.Height) * Alinear(oSituacion, False) \ 2)
     End Function
 
 #End Region
