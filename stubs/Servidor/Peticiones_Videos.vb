@@ -33,15 +33,8 @@ Module Peticiones_Videos
                 Contexto.Request.InputStream.CopyTo(Salida)
             End Using
             Escribir(Contexto, 태그생성("resultado", "OK"))
-        ElseIf File.Exists(Fichero) Then
-            Contexto.Response.ContentType = "application/octet-stream"
-            Contexto.Response.ContentLength64 = New FileInfo(Fichero).Length
-            Using Entrada As FileStream = File.OpenRead(Fichero)
-                Entrada.CopyTo(Contexto.Response.OutputStream)
-            End Using
-            Contexto.Response.Close()
         Else
-            Escribir(Contexto, "ERROR no encontrado", 404)
+            Enviar_Fichero(Contexto, Fichero)
         End If
     End Sub
 

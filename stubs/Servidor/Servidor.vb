@@ -104,13 +104,20 @@ Module Servidor
         Dim Ultima As String = Path.GetFileName(WebUtility.UrlDecode(Contexto.Request.Url.AbsolutePath))
         Partes(Partes.Length - 1) = Ultima
         Dim Ruta As String = Path.Combine({Carpeta_Datos, "subidas"}.Concat(Partes).ToArray)
-        If Ultima = "" OrElse Not File.Exists(Ruta) Then
+        Enviar_Fichero(Contexto, Ruta)
+    End Sub
+
+    ' Sends a file of the data folder, or answers that it is not there.
+    Friend Sub Enviar_Fichero(ByVal Contexto As HttpListenerContext, ByVal Ruta As String)
+        If Not File.Exists(Ruta) Then
             Escribir(Contexto, "ERROR no encontrado", 404)
             Exit Sub
         End If
-        Dim Bytes As Byte() = File.ReadAllBytes(Ruta)
         Contexto.Response.ContentType = If(Ruta.EndsWith(".html"), "text/html; charset=utf-8", "application/octet-stream")
-        Contexto.Response.OutputStream.Write(Bytes, 0, Bytes.Length)
+        Contexto.Response.ContentLength64 = New FileInfo(Ruta).Length
+        Using Entrada As FileStream = File.OpenRead(Ruta)
+            Entrada.CopyTo(Contexto.Response.OutputStream)
+        End Using
         Contexto.Response.Close()
     End Sub
 
