@@ -35,6 +35,9 @@ Partial Public Class Panel_Opciones
     Private Const DB_Carpeta_Estado As String = "estado"
     Private Const DB_Carpeta_Orientacion As String = "orientacion"
     Private Const DB_Carpeta_Guardiero_ID As String = "guardiero"
+    ' The screen's two addresses, as Carrusel_Conf sends them (rem2, rem3).
+    Private Const DB_Carpeta_Direccion1 As String = "rem2"
+    Private Const DB_Carpeta_Direccion2 As String = "rem3"
     Private Const Searcher_ID As String = "id"
     Private Const Searcher_Carpeta_Nombre As String = "nombre"
     Private Const Searcher_Split As String = "|"
@@ -46,11 +49,12 @@ Partial Public Class Panel_Opciones
     Private Const Actualizar_Web_Carrusel As String = "&actualizar=1"
 
     ' Carpetas locales: DirPath\<número de carpeta>\Presentaciones (la sección del carrusel).
-    Private Const Carpetas_app As String = "\"
-    Private Const Subcarpeta_app As String = "\Presentaciones"
-    Private Const Carpetas_app_index As String = Subcarpeta_app & "\"
-    Private Const Carrusel_HTML As String = "\carrusel.html"
-    Private Const Config_IDcarpeta As String = "\id_carpetas.txt"
+    ' Paths take the system's separator, as Carrusel's s.Barra does.
+    Private Shared ReadOnly Carpetas_app As String = IO.Path.DirectorySeparatorChar
+    Private Shared ReadOnly Subcarpeta_app As String = Carpetas_app & "Presentaciones"
+    Private Shared ReadOnly Carpetas_app_index As String = Subcarpeta_app & Carpetas_app
+    Private Shared ReadOnly Carrusel_HTML As String = Carpetas_app & "carrusel.html"
+    Private Shared ReadOnly Config_IDcarpeta As String = Carpetas_app & "id_carpetas.txt"
     Private Const Semilla_encriptacion_aplicacion As String = "Carrusel"
 
     ' Comillas que el código HTML guardado trae cambiadas: „ “ y &quot; pasan a ".

@@ -13,6 +13,7 @@ Public Class Panel_Opciones
 
     Private Sub Panel_Opciones_Load(sender As Object, e As EventArgs) Handles Me.Load
         Label_Version.Text = Codigo_Version
+        Recargar_Carpetas()
         Solo_Activos = 1
         Select Case Configurado
             Case 0
@@ -262,7 +263,7 @@ Public Class Panel_Opciones
         End If
     End Sub
 
-    ' Reloads the folder list from the server's table, after an add or a modification.
+    ' Reloads the folder list from the server's table, on opening and after an add or a modification.
     Private Sub Recargar_Carpetas()
         Dim dataconfig As String = 웹문자열(ws_url_tablas & Tablas_Configurador)
         id_carpetas = 0
@@ -281,6 +282,8 @@ Public Class Panel_Opciones
                 Carpetas(id_carpetas).Carpeta_ST = 태그값(tabla, DB_Carpeta_Estado, No_Activa)
                 Carpetas(id_carpetas).Carpeta_Orientacion = 태그값(tabla, DB_Carpeta_Orientacion, No_Activa)
                 Carpetas(id_carpetas).Carpeta_Operacion = 태그값(tabla, DB_Carpeta_Guardiero_ID, No_Activa)
+                Carpetas(id_carpetas).문자4 = 태그값(tabla, DB_Carpeta_Direccion1, No_Activa)
+                Carpetas(id_carpetas).문자6 = 태그값(tabla, DB_Carpeta_Direccion2, No_Activa)
 
                 폴더생성(Ruta_app & Carpetas_app & id_carpetas)
                 폴더생성(Ruta_app & Carpetas_app & id_carpetas & Subcarpeta_app)

@@ -1,5 +1,6 @@
 ' Part of the server stand-in (see Servidor.vb): the folders of Panel_Opciones (table "carpetas", one
-' record per folder: id, codigo, nombre, localizador, modo, estado, orientacion, guardiero), the web
+' record per folder: id, codigo, nombre, localizador, modo, estado, orientacion, guardiero, and the
+' screen's two addresses rem2, rem3 that Peticiones_Tablas.Pantalla sets), the web
 ' preview of a folder, and the control panels of Paneles_Control (table "paneles_control", shared with
 ' Carpeta_Form's requests: id, mac, modo, id_carpetas, localizacion, tenant).
 Module Peticiones_Carpetas
@@ -27,7 +28,9 @@ Module Peticiones_Carpetas
             Exit Sub
         End If
         If Modificar Then
-            Carpetas(Actual) = 태그생성("id", 태그값(Carpetas(Actual), "id")) & 태그생성("codigo", Codigo_Datos) & Registro(Datos, Campos_Carpeta)
+            ' The screen's two addresses (rem2, rem3) are Carrusel_Conf's, kept as they were.
+            Carpetas(Actual) = 태그생성("id", 태그값(Carpetas(Actual), "id")) & 태그생성("codigo", Codigo_Datos) & Registro(Datos, Campos_Carpeta) &
+                               태그생성("rem2", 태그값(Carpetas(Actual), "rem2")) & 태그생성("rem3", 태그값(Carpetas(Actual), "rem3"))
         Else
             ' A new folder starts as Carpeta_Form's first option of each toggle, with no guard.
             Carpetas.Add(태그생성("id", CStr(Nuevo_Id(Carpetas, "id"))) & 태그생성("codigo", Codigo_Datos) & Registro(Datos, "nombre", "localizador") &
