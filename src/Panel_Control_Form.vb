@@ -9,6 +9,8 @@ Public Class Panel_Control_Form
 
     Private Sub Panel_Control_Form_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Ver_Datos()
+        ' Cleared each time the dialog opens, so closing it without Guardar reports False.
+        stat = False
     End Sub
 
     Sub Ver_Datos()
