@@ -43,16 +43,13 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
-        <Global.System.Configuration.UserScopedSettingAttribute(),
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8750/")>
-        Public Property Servidor() As String
+        Public ReadOnly Property Servidor() As String
             Get
                 Return CType(Me("Servidor"), String)
             End Get
-            Set
-                Me("Servidor") = value
-            End Set
         End Property
     End Class
 End Namespace
