@@ -53,8 +53,8 @@ Public Class Control_Foto_List
                 Dato_FadeDuration = Leer_Ini(contents, FadeDuration, Nada)
                 PlayList.PlayList_Layout = CInt(Leer_Ini(contents, Layout, Cero))
                 ' The section is split on Dos_puntos with a case-sensitive compare. Element 0 is
-                ' the text before the first separator and is skipped, so entry i comes from chunk
-                ' i.
+                ' the text before the first separator and is skipped; each chunk whose file exists
+                ' fills the next entry.
                 Dim P_Datos() As String = Split(Leer_Seccion(contents, PlayList_Inicial, Play_list_Final), Dos_puntos, , vbBinaryCompare)
 
                 For i = 1 To P_Datos.Count() - 1
@@ -62,35 +62,35 @@ Public Class Control_Foto_List
                     ' Only entries whose file still exists in the directory are counted.
                     If File.Exists(mP_Directorio & Nombre_ficha) Then
                         PlayList.Cuenta_PlayListTotal += 1
-                        PlayList.PlayList_Ficha(i).Nombre_Fichero = Leer_Ini(P_Datos(i), Nombre, Nada)
-                        PlayList.PlayList_Ficha(i).Predeterminada = Leer_Ini(P_Datos(i), Ruta, Nada)
-                        PlayList.PlayList_Ficha(i).Tipo_Fichero = Leer_Ini(P_Datos(i), Tipo, Imagen)
-                        PlayList.PlayList_Ficha(i).Layout = Leer_Ini(P_Datos(i), Carrusel_Web, Cero)
-                        PlayList.PlayList_Ficha(i).Time = Leer_Ini(P_Datos(i), Tiempo, Nada)
-                        PlayList.PlayList_Ficha(i).FadeIn = Leer_Ini(P_Datos(i), Fade_In, Nada)
-                        PlayList.PlayList_Ficha(i).FadeOut = Leer_Ini(P_Datos(i), Fade_Out, Nada)
-                        PlayList.PlayList_Ficha(i).VelFadeIn = Leer_Ini(P_Datos(i), Vel_Fade_In, Nada)
-                        PlayList.PlayList_Ficha(i).Vel_Fade_Out = Leer_Ini(P_Datos(i), Vel_Fade_Out, Nada)
-                        PlayList.PlayList_Ficha(i).RollDown = Leer_Ini(P_Datos(i), RollDown, No)
-                        PlayList.PlayList_Ficha(i).RollUp = Leer_Ini(P_Datos(i), Rollup, Nada)
-                        PlayList.PlayList_Ficha(i).RollRight = Leer_Ini(P_Datos(i), Roll_Right, Nada)
-                        PlayList.PlayList_Ficha(i).BoxRandon = Leer_Ini(P_Datos(i), Box_Randon, Nada)
-                        PlayList.PlayList_Ficha(i).BoxRandonCuad_Siz = Leer_Ini(P_Datos(i), Box_Randon_Cuad, Nada)
-                        PlayList.PlayList_Ficha(i).TxtImg_Texto = Leer_Ini(P_Datos(i), TxtImg_Texto, Nada)
-                        PlayList.PlayList_Ficha(i).TxtImg_Time = Leer_Ini(P_Datos(i), TxtImg_Time, Nada)
-                        PlayList.PlayList_Ficha(i).TxtImg_Color_Letra = Leer_Ini(P_Datos(i), TxtImg_Color_Letra, Nada)
-                        PlayList.PlayList_Ficha(i).TxtImg_fuente_size = Leer_Ini(P_Datos(i), TxtImg_Fuente_Size, Nada)
-                        PlayList.PlayList_Ficha(i).TxtImg_nombre_fuente = Leer_Ini(P_Datos(i), TxtImg_Nombre_Fuente, Nada)
-                        PlayList.PlayList_Ficha(i).TxtImg_Color_Relleno = Leer_Ini(P_Datos(i), TxtImg_Color_Relleno, Nada)
-                        PlayList.PlayList_Ficha(i).TxtImg_Color_Ven_Derecha = Leer_Ini(P_Datos(i), TxtImg_Color_Ven_Derecha, Nada)
-                        PlayList.PlayList_Ficha(i).TxtImg_Color_Ven_Izda = Leer_Ini(P_Datos(i), TxtImg_Color_Ven_Izda, Nada)
-                        PlayList.PlayList_Ficha(i).TxtImg_Color_Ven_Arriba = Leer_Ini(P_Datos(i), TxtImg_Color_Ven_Arriba, Nada)
-                        PlayList.PlayList_Ficha(i).TxtImg_Color_Ven_Abajo = Leer_Ini(P_Datos(i), TxtImg_Color_Ven_Abajo, Nada)
-                        PlayList.PlayList_Ficha(i).TxtImg_Velocidad = Leer_Ini(P_Datos(i), TxtImg_Velocidad, Nada)
-                        PlayList.PlayList_Ficha(i).TxtImg_Layout = Leer_Ini(P_Datos(i), TxtImg_Layout, Nada)
-                        PlayList.PlayList_Ficha(i).TxtImg_Extra1 = Leer_Ini(P_Datos(i), TxtImg_Extra1, Nada)
-                        PlayList.PlayList_Ficha(i).TxtImg_Extra2 = Leer_Ini(P_Datos(i), TxtImg_Extra2, Nada)
-                        PlayList.PlayList_Ficha(i).TxtImg_Extra3 = Leer_Ini(P_Datos(i), TxtImg_Extra3, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).Nombre_Fichero = Leer_Ini(P_Datos(i), Nombre, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).Predeterminada = Leer_Ini(P_Datos(i), Ruta, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).Tipo_Fichero = Leer_Ini(P_Datos(i), Tipo, Imagen)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).Layout = Leer_Ini(P_Datos(i), Carrusel_Web, Cero)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).Time = Leer_Ini(P_Datos(i), Tiempo, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).FadeIn = Leer_Ini(P_Datos(i), Fade_In, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).FadeOut = Leer_Ini(P_Datos(i), Fade_Out, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).VelFadeIn = Leer_Ini(P_Datos(i), Vel_Fade_In, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).Vel_Fade_Out = Leer_Ini(P_Datos(i), Vel_Fade_Out, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).RollDown = Leer_Ini(P_Datos(i), RollDown, No)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).RollUp = Leer_Ini(P_Datos(i), Rollup, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).RollRight = Leer_Ini(P_Datos(i), Roll_Right, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).BoxRandon = Leer_Ini(P_Datos(i), Box_Randon, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).BoxRandonCuad_Siz = Leer_Ini(P_Datos(i), Box_Randon_Cuad, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).TxtImg_Texto = Leer_Ini(P_Datos(i), TxtImg_Texto, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).TxtImg_Time = Leer_Ini(P_Datos(i), TxtImg_Time, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).TxtImg_Color_Letra = Leer_Ini(P_Datos(i), TxtImg_Color_Letra, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).TxtImg_fuente_size = Leer_Ini(P_Datos(i), TxtImg_Fuente_Size, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).TxtImg_nombre_fuente = Leer_Ini(P_Datos(i), TxtImg_Nombre_Fuente, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).TxtImg_Color_Relleno = Leer_Ini(P_Datos(i), TxtImg_Color_Relleno, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).TxtImg_Color_Ven_Derecha = Leer_Ini(P_Datos(i), TxtImg_Color_Ven_Derecha, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).TxtImg_Color_Ven_Izda = Leer_Ini(P_Datos(i), TxtImg_Color_Ven_Izda, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).TxtImg_Color_Ven_Arriba = Leer_Ini(P_Datos(i), TxtImg_Color_Ven_Arriba, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).TxtImg_Color_Ven_Abajo = Leer_Ini(P_Datos(i), TxtImg_Color_Ven_Abajo, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).TxtImg_Velocidad = Leer_Ini(P_Datos(i), TxtImg_Velocidad, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).TxtImg_Layout = Leer_Ini(P_Datos(i), TxtImg_Layout, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).TxtImg_Extra1 = Leer_Ini(P_Datos(i), TxtImg_Extra1, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).TxtImg_Extra2 = Leer_Ini(P_Datos(i), TxtImg_Extra2, Nada)
+                        PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).TxtImg_Extra3 = Leer_Ini(P_Datos(i), TxtImg_Extra3, Nada)
                         PlayList.PlayList_Ficha(PlayList.Cuenta_PlayListTotal).Borrado = False
                     End If
                 Next i
@@ -430,6 +430,8 @@ BucleWhile:
         If Borrar Then
             File.Delete(Foto_Origen)
         End If
+        ' Sent to the server, as every imported picture is.
+        Crear_Visor(Carpetas(Cliente_Visualizado_id).Carpeta_Nombre, Principal.AMAGAT, Foto_Destino, True)
 
         Foto_Origen.Replace(DirPath & PPLL.Lista_multimedia & Cliente_Visualizado_id, Nada)
         fichero.Replace(DirPath & PPLL.Lista_multimedia & Cliente_Visualizado_id, Nada)
