@@ -1,26 +1,30 @@
 ' Back office B against the server stand-in that the test run starts: the folder form with its TV
 ' panels, control panels, guard and logo; the guard search; the web-mode settings (Carrusel_Conf).
-' Data of these tests: user "w2b", folders 9211-9213 and up, guards named "... Zyx", "... Kpw", "... Qwv".
+' Data of these tests: user "w2b" with folders "W2B 9211" to "W2B 9213", users "w2b-…" of one test each,
+' guards named "... Zyx", "... Kpw", "... Qwv".
 Public Class CarpetaFormTests
     Implements IDisposable
 
     Private ReadOnly Yo As New Usuario
 
     Sub New()
-        DirPath = IO.Path.Combine(IO.Path.GetTempPath(), "nordelio-w2b")
+        ' A base folder relative to the working folder, as the program's own is (Inicio).
+        DirPath = "nordelio-w2b-" & Guid.NewGuid.ToString("N")
         ID_USUARIO = "w2b"
         Serial = "1234-5678-9012-3456-7890"
-        ' The user's folders, as Panel_Opciones holds them after reading the server.
-        id_carpetas = 3
+        ' The user's folders, on the server; Panel_Opciones reads them (and makes their local folders)
+        ' as it opens.
         For i As Integer = 1 To 3
-            Carpetas(i) = New 공용모듈.서버정보 With {.Carpeta_ID = 9210 + i, .Carpeta_Nombre = "W2B " & (9210 + i), .Carpeta_Localizador = "Sala " & i}
-            IO.Directory.CreateDirectory(IO.Path.Combine(DirPath, CStr(i)))
+            Carpeta_En_Servidor("W2B " & (9210 + i), "Sala " & i)
         Next
+        Leer_Carpetas()
         Cliente_Visualizado_id = 1
     End Sub
 
     Sub Dispose() Implements IDisposable.Dispose
         Yo.Dispose()
+        ' The folders the program made for the test go with it.
+        If IO.Directory.Exists(DirPath) Then IO.Directory.Delete(DirPath, True)
         ' The program's dialogs (default instances) are owned by this test's closed windows; left to
         ' the finalizer, Mono's Form.Dispose lays out the disposed owner and ends the run with an error.
         With NordeLio.My.MyProject.Forms
@@ -245,10 +249,54 @@ Public Class CarpetaFormTests
     End Sub
 
     <Fact>
+    Sub Panel_Control_Form_Closed_Without_Saving_After_A_Save_Sends_Nothing()
+        Dim Ventana As Carpeta_Form = Editar(3)
+        Yo.Luego(Of Panel_Control_Form)(Sub(Panel)
+                                            Teclear_MAC(Panel, "ABCDEFGHIJKLMNOPQRST")
+                                            Clic(Panel.Button_Act)
+                                        End Sub)
+        Clic(Ventana.Button_Alta_Control)
+        Dim Antes As String() = Lineas(Ventana.ListBox_Paneles_Control)
+        Yo.Luego(Of Panel_Control_Form)(Sub(Panel) Panel.Close())
+        Clic(Ventana.Button_Alta_Control)
+        Assert.Empty(Yo.Mensajes)
+        Ventana.Llenar_Paneles_Control()
+        Assert.Equal(Antes, Lineas(Ventana.ListBox_Paneles_Control))
+        Ventana.Close()
+    End Sub
+
+    <Fact>
+    Sub An_HTML_Folder_Of_The_Server_Opens_Its_Carousel_And_Takes_Its_Logo()
+        ID_USUARIO = "w2b-html"
+        Carpeta_En_Servidor("W2B Html", "Puerto", "HTML")
+        Dim Opciones As New Panel_Opciones
+        Opciones.Show()
+        Application.DoEvents()
+        Dim Directorio As String = Nothing
+        Yo.Luego(Of Carrusel)(Sub(Carrusel)
+                                  Directorio = Carrusel.Control_Foto_List1.P_Directorio
+                                  Carrusel.Close()
+                              End Sub)
+        Clic(Opciones.Boton_Carrusel)
+        Opciones.Close()
+        NordeLio.My.MyProject.Forms.Carrusel = Nothing
+        Assert.Empty(Yo.Mensajes)
+        Assert.True(IO.File.Exists(Directorio & "playlist.txt"))
+
+        Dim Logo As String = IO.Path.Combine(IO.Path.GetTempPath(), "w2b-html-logo.png")
+        Call New Bitmap(16, 16).Save(Logo, Imaging.ImageFormat.Png)
+        Dim Ventana As Carpeta_Form = Editar(1)
+        Yo.Elige(Logo)
+        Clic(Ventana.PictureBox_Logo)
+        Assert.Equal(IO.File.ReadAllBytes(Logo), IO.File.ReadAllBytes(IO.Path.Combine(DirPath, "1", "logo_1.png")))
+        Ventana.Close()
+    End Sub
+
+    <Fact>
     Sub Carrusel_Conf_Saves_The_Screen_Name_And_Addresses_Of_A_Folder_On_The_Server()
         ' The folder is made as a user makes it, in Panel_Opciones (the stand-in's carpetas table is
         ' Peticiones_Carpetas'; pantalla updates that record).
-        id_carpetas = 0
+        ID_USUARIO = "w2b-pantalla"
         Dim Opciones As New Panel_Opciones
         Opciones.Show()
         Application.DoEvents()

@@ -22,14 +22,13 @@ Public Class CarruselTests
 
     Sub New()
         DirPath = Carpeta
-        ID_USUARIO = "carrusel"
+        ' The folder of a user of its own, on the server: Panel_Opciones reads it and makes its folders.
+        ID_USUARIO = Nombre_Carpeta.ToLower
+        Carpeta_En_Servidor(Nombre_Carpeta, "Escaparate", "HTML")
+        Leer_Carpetas()
         Cliente_Visualizado_id = 1
-        Carpetas(1).Carpeta_Nombre = Nombre_Carpeta
-        Carpetas(1).Carpeta_Orientacion = "Vertical"
         Cuenta_PlayListTotal = 0
         PlayList_Layout = 0
-        ' The folder's own folders, as Panel_Opciones makes them.
-        폴더생성(Carpeta & "\1\Presentaciones")
         Reloj.Start()
     End Sub
 
@@ -207,7 +206,7 @@ Public Class CarruselTests
         Importar(Forma.Boton_Añadir_Foto, Foto("a.png", 400, 300))
         Clic(Forma.Control_Boton_Ver)
         Assert.False(Forma.Visible)
-        Dim Enlace As String = NordeLio.My.MySettings.Default.Servidor & "carrusel/" & Nombre_Carpeta & "/Presentaciones/"
+        Dim Enlace As String = NordeLio.My.MySettings.Default.Servidor & ID_USUARIO & "/" & Nombre_Carpeta & "/Presentaciones/"
         Using Cliente As New WebClient
             Assert.Equal(File.ReadAllText(Path.Combine(Seccion, "carrusel.html")), Cliente.DownloadString(Enlace & "carrusel.html"))
             Assert.Equal(File.ReadAllBytes(Path.Combine(Seccion, PlayList_Ficha(1).Nombre_Fichero)), Cliente.DownloadData(Enlace & PlayList_Ficha(1).Nombre_Fichero))
@@ -265,6 +264,36 @@ Public Class CarruselTests
     End Sub
 
     <Fact>
+    Sub A_Playlist_Whose_First_Picture_Is_Gone_Keeps_Its_Other_Entries_Through_A_Reload_And_A_Save()
+        Abrir()
+        Importar(Forma.Boton_Añadir_Foto, Foto("a.png", 400, 300), Foto("b.png", 400, 300))
+        Dim Segunda As String = PlayList_Ficha(2).Nombre_Fichero
+        Forma.Close()
+        File.Delete(Path.Combine(Seccion, PlayList_Ficha(1).Nombre_Fichero))
+        ' A new start of the program: an empty playlist, then the carousel opened again.
+        Array.Clear(PlayList_Ficha, 0, PlayList_Ficha.Length)
+        Cuenta_PlayListTotal = 0
+        Abrir()
+        Assert.Equal({Segunda}, Nombres)
+        Assert.Single(Forma.Control_Foto_List1.Panel_Contenedor.Controls)
+        ' The layout's button saves the list and reads it again from the file.
+        Clic(Forma.Button_C1)
+        Assert.Equal({Segunda}, Nombres)
+        Assert.Empty(Avisos)
+    End Sub
+
+    <Fact>
+    Sub A_Picture_Dropped_On_The_List_Is_Sent_To_The_Server()
+        Abrir()
+        Soltar(Forma.Control_Foto_List1.Panel_Contenedor, Foto("fuera.png", 400, 300))
+        Dim Nombre As String = PlayList_Ficha(Cuenta_PlayListTotal).Nombre_Fichero
+        Using Cliente As New WebClient
+            Assert.Equal(File.ReadAllBytes(Path.Combine(Seccion, Nombre)), Cliente.DownloadData(NordeLio.My.MySettings.Default.Servidor & ID_USUARIO & "/" & Nombre_Carpeta & "/Presentaciones/" & Nombre))
+        End Using
+        Assert.Empty(Avisos)
+    End Sub
+
+    <Fact>
     Sub Editor_Opens_On_The_Entry_And_Its_Changes_Make_The_Slide_Page()
         Abrir()
         Importar(Forma.Boton_Añadir_Foto, Foto("a.png", 400, 300), Foto("b.png", 400, 300))
@@ -287,7 +316,7 @@ Public Class CarruselTests
         Assert.Contains("<div class=""titulo"">Oferta</div><div class=""descripcion"">Solo hoy</div>", Pagina)
         Assert.Contains("border-width:8px;", Pagina)
         Assert.Contains("background-color:rgba(255,255,255,0.6);", Pagina)
-        Assert.Contains("<img src=""" & NordeLio.My.MySettings.Default.Servidor & "carrusel/" & Nombre_Carpeta & "/Presentaciones/" & PlayList_Ficha(2).FadeOut & """", Pagina)
+        Assert.Contains("<img src=""" & NordeLio.My.MySettings.Default.Servidor & ID_USUARIO & "/" & Nombre_Carpeta & "/Presentaciones/" & PlayList_Ficha(2).FadeOut & """", Pagina)
         Assert.Empty(Avisos)
     End Sub
 

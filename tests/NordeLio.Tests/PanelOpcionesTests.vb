@@ -9,8 +9,8 @@ Public Class PanelOpcionesTests
     Private ReadOnly Relojes As New List(Of Timer)
 
     Sub New()
-        DirPath = IO.Path.Combine(IO.Path.GetTempPath(), "nordelio-backA")
-        IO.Directory.CreateDirectory(DirPath)
+        ' A base folder relative to the working folder, as the program's own is (Inicio).
+        DirPath = "nordelio-backA-" & Guid.NewGuid.ToString("N")
         ID_USUARIO = "opciones"
         id_carpetas = 0
         Tabla_paneles_guardieros_num = 1
@@ -20,6 +20,8 @@ Public Class PanelOpcionesTests
     Sub Dispose() Implements IDisposable.Dispose
         Avisos.Dispose()
         Relojes.ForEach(Sub(Reloj) Reloj.Dispose())
+        ' The folders the program made for the test go with it.
+        If IO.Directory.Exists(DirPath) Then IO.Directory.Delete(DirPath, True)
         id_carpetas = 0
         Tabla_paneles_guardieros_num = 0
         ' The dialogs the program opened (its default instances) go with the test: left to the finalizer,
@@ -35,16 +37,13 @@ Public Class PanelOpcionesTests
         End With
     End Sub
 
-    ' Three folders as the program holds them (and their local folders): 3 and 7 active, 5 linked to
-    ' guard "12".
-    Private Sub Carpetas_Locales()
-        id_carpetas = 3
-        For i = 1 To 3
-            IO.Directory.CreateDirectory(IO.Path.Combine(DirPath, CStr(i), "Presentaciones"))
-        Next
-        Carpetas(1) = New 공용모듈.서버정보 With {.Carpeta_ID = 3, .Carpeta_Nombre = "Centro", .Carpeta_Localizador = "Calle Mayor", .Carpeta_Modo = "HTML", .Carpeta_ST = "Publicidad", .Carpeta_Operacion = ""}
-        Carpetas(2) = New 공용모듈.서버정보 With {.Carpeta_ID = 5, .Carpeta_Nombre = "Guardia", .Carpeta_Localizador = "Plaza", .Carpeta_Modo = "HTML", .Carpeta_ST = "ST", .Carpeta_Operacion = "12"}
-        Carpetas(3) = New 공용모듈.서버정보 With {.Carpeta_ID = 7, .Carpeta_Nombre = "Norte", .Carpeta_Localizador = "Avenida", .Carpeta_Modo = "Web", .Carpeta_ST = "ST", .Carpeta_Operacion = ""}
+    ' Three folders of a user of their own on the server, which Panel_Opciones reads as it opens:
+    ' Centro and Norte active, Guardia linked to guard "12".
+    Private Sub Carpetas_En_Servidor(ByVal Usuario As String)
+        ID_USUARIO = Usuario
+        Carpeta_En_Servidor("Centro", "Calle Mayor", "HTML", "Publicidad")
+        Carpeta_En_Servidor("Guardia", "Plaza", "HTML", "ST", "12")
+        Carpeta_En_Servidor("Norte", "Avenida")
     End Sub
 
     Private Function Abrir_Panel(Optional ByVal Configurado As Integer = 0) As Panel_Opciones
@@ -129,8 +128,8 @@ Public Class PanelOpcionesTests
     End Sub
 
     <Fact>
-    Sub Panel_Opciones_Lists_Active_Folders_Then_Informative_Ones_By_Their_Guard()
-        Carpetas_Locales()
+    Sub Panel_Opciones_Lists_At_Open_The_Servers_Active_Folders_Then_Informative_Ones_By_Their_Guard()
+        Carpetas_En_Servidor("opciones-lista")
         Dim Panel As Panel_Opciones = Abrir_Panel()
         Dim Lista As ListView = Panel.ListView_Carpetas
         Assert.Equal({"Centro", "Norte"}, Lista.Items.Cast(Of ListViewItem).Select(Function(F) F.Text))
@@ -158,19 +157,60 @@ Public Class PanelOpcionesTests
     End Sub
 
     <Fact>
-    Sub Panel_Opciones_Previews_An_HTML_Folder_From_Its_Page_File()
-        Carpetas_Locales()
-        ' The folder's page file, as the contents' sync leaves it: the page's name, encrypted.
-        IO.File.WriteAllText(IO.Path.Combine(DirPath, "1", "carrusel.html"), New 공용모듈.암호화도구(Clave_QueryString & "Carrusel").암호화("carrusel.html"))
+    Sub Panel_Opciones_Keeps_The_Screens_Two_Addresses_Through_A_Folder_Edit_And_A_New_Start()
+        ID_USUARIO = "opciones-direcciones"
         Dim Panel As Panel_Opciones = Abrir_Panel()
-        Assert.StartsWith("<html><body style=""background-color: rgb(0, 0, 0);"">file:///" & DirPath & "\1\Presentaciones\carrusel.html<script", Motor_Grabador.Ultimo)
+        Añadir(Panel, "Opc-Pantalla", "Muelle")
+        ' The web-mode folder's content button: its two addresses typed in Carrusel_Conf and saved.
+        Pulsar_Carpeta(Panel, "Opc-Pantalla", MouseButtons.Left)
+        Al_Mostrarse(Of Carrusel_Conf)(Sub(Conf)
+                                           For i = 1 To 5
+                                               Conf.Controls.Find("TextBox_MAC1" & i, True)(0).Text = Mid("AAAABBBBCCCCDDDDEEEE", i * 4 - 3, 4)
+                                               Conf.Controls.Find("TextBox_MAC2" & i, True)(0).Text = Mid("FFFFGGGGHHHHIIIIJJJJ", i * 4 - 3, 4)
+                                           Next
+                                           Clic(Conf.Button_Act)
+                                       End Sub)
+        Clic(Panel.Boton_Carrusel)
+        ' A right click: only the locator changed.
+        Al_Mostrarse(Of Carpeta_Form)(Sub(Dialogo)
+                                          Dialogo.TextBox_Localizador.Text = "Dique"
+                                          Clic(Dialogo.Button_Act)
+                                      End Sub)
+        Pulsar_Carpeta(Panel, "Opc-Pantalla", MouseButtons.Right)
+        Panel.Close()
+
+        ' The program started again, with an empty folder list: Carrusel_Conf shows what the server kept.
+        Array.Clear(Carpetas, 0, Carpetas.Length)
+        id_carpetas = 0
+        Panel = Abrir_Panel()
+        Pulsar_Carpeta(Panel, "Opc-Pantalla", MouseButtons.Left)
+        Dim Vistas As String() = Nothing
+        Al_Mostrarse(Of Carrusel_Conf)(Sub(Conf)
+                                           Vistas = {Conf.TextBox_MAC11.Text & Conf.TextBox_MAC15.Text, Conf.TextBox_MAC21.Text & Conf.TextBox_MAC25.Text}
+                                           Conf.Close()
+                                       End Sub)
+        Clic(Panel.Boton_Carrusel)
+        Assert.Equal({"AAAAEEEE", "FFFFJJJJ"}, Vistas)
+        Assert.Empty(Avisos.Textos)
+        Panel.Close()
+    End Sub
+
+    <Fact>
+    Sub Panel_Opciones_Previews_An_HTML_Folder_From_Its_Page_File()
+        Carpetas_En_Servidor("opciones-html")
+        Dim Panel As Panel_Opciones = Abrir_Panel()
+        ' The folder's page file, as the contents' sync leaves it in the folder the panel made: the
+        ' page's name, encrypted. Then a click on the folder.
+        IO.File.WriteAllText(IO.Path.Combine(DirPath, "1", "carrusel.html"), New 공용모듈.암호화도구(Clave_QueryString & "Carrusel").암호화("carrusel.html"))
+        Pulsar_Carpeta(Panel, "Centro", MouseButtons.Left)
+        Assert.StartsWith("<html><body style=""background-color: rgb(0, 0, 0);"">file:///" & IO.Path.Combine(DirPath, "1", "Presentaciones", "carrusel.html") & "<script", Motor_Grabador.Ultimo)
         Assert.Contains("var width = 378;", Motor_Grabador.Ultimo)
         Panel.Close()
     End Sub
 
     <Fact>
     Sub Panel_Opciones_In_User_Mode_Gives_A_Button_To_Each_Folder()
-        Carpetas_Locales()
+        Carpetas_En_Servidor("opciones-usuario")
         Dim Panel As Panel_Opciones = Abrir_Panel(Configurado:=1)
         Assert.False(Panel.Panel_Admin.Visible)
         Assert.Equal({True, True, True, False, False}, {Panel.Boton_Cliente_1.Visible, Panel.Boton_Cliente_2.Visible, Panel.Boton_Cliente_3.Visible, Panel.Boton_Cliente_4.Visible, Panel.Boton_Cliente_5.Visible})
@@ -186,7 +226,7 @@ Public Class PanelOpcionesTests
 
     <Fact>
     Sub Panel_Opciones_Opens_My_Details_Panels_And_The_Folders_Content_Screen()
-        Carpetas_Locales()
+        Carpetas_En_Servidor("opciones-abrir")
         Dim Panel As Panel_Opciones = Abrir_Panel()
         Dim Abiertas As New List(Of String)
         Al_Mostrarse(Of Mis_Datos_Panel)(Sub(Ventana) Abiertas.Add(Cerrar(Ventana, Ventana.GetType.Name)))
@@ -227,8 +267,8 @@ Public Class PanelOpcionesTests
 
     <Fact>
     Sub Paneles_Control_Adds_Panels_Read_Back_Into_Its_Two_Lists()
-        Carpetas_Locales()
-        ID_USUARIO = "opciones-paneles"
+        Carpetas_En_Servidor("opciones-paneles")
+        Leer_Carpetas()
         Dim Paneles As New Paneles_Control
         Paneles.Show()
         Application.DoEvents()
@@ -249,8 +289,8 @@ Public Class PanelOpcionesTests
 
     <Fact>
     Sub Paneles_Control_Edits_A_Panel_By_Double_Click()
-        Carpetas_Locales()
-        ID_USUARIO = "opciones-editar"
+        Carpetas_En_Servidor("opciones-editar")
+        Leer_Carpetas()
         Dim Paneles As New Paneles_Control
         Paneles.Show()
         Application.DoEvents()
