@@ -220,6 +220,7 @@ Public Class Carrusel
                     ' last, after the previous document has been processed.
                     Dim PDF_Temporal As String = DirPath & s.Word_PDF_Temporal
                     Documento_Word.SaveToFile(PDF_Temporal, Spire.Doc.FileFormat.PDF)
+                    Documento_Word.Close()
                     Subir_PDF_Archivo(PDF_Temporal, Now)
                 Next
             End If
@@ -262,8 +263,8 @@ Public Class Carrusel
     ''' document does not stop the caller's loop. The rest of that document's pages are skipped.
     ''' </summary>
     Public Sub Subir_PDF_Archivo(ByVal PDF_File As String, ByVal hora_inicio As Date)
+        Dim Documento_PDF As New Spire.Pdf.PdfDocument
         Try
-            Dim Documento_PDF As New Spire.Pdf.PdfDocument
             Documento_PDF.LoadFromFile(PDF_File)
             If Documento_PDF.Pages.Count > 0 Then
                 Dim Pagina1 As Image = Documento_PDF.SaveAsImage(0, Spire.Pdf.Graphics.PdfImageType.Bitmap, 300, 300)
@@ -289,9 +290,10 @@ Public Class Carrusel
             Else
                 MsgBox(s.PDF_Sin_Paginas)
             End If
-            Documento_PDF.Close()
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            Documento_PDF.Close()
         End Try
     End Sub
     Private Sub WebBrowser1_DocumentCompleted(sender As System.Object, e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs)

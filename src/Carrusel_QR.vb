@@ -42,6 +42,7 @@ Public Class Carrusel_QR
             System.IO.File.Copy(path_fich_parcial_xm & NOM_img_qr & punto & "png", Path.Combine(My.Computer.FileSystem.SpecialDirectories.Desktop, NOM_img_qr & punto & "png"), True)
             MsgBox("Se ha copiado el" & vbCr & "QR en el escritorio, en formato ""png""")
         Catch ex2 As Exception
+            MsgBox(ex2.Message)
         End Try
     End Sub
 End Class

@@ -101,6 +101,11 @@ Public Class Control_Foto_List
             End Try
         End If
 
+        ' The thumbnails of the last load go with their bitmaps before the new ones are made.
+        For Each Miniatura As PictureBox In Panel_Contenedor.Controls.OfType(Of PictureBox).ToList()
+            Miniatura.Image?.Dispose()
+            Miniatura.Dispose()
+        Next
         Panel_Contenedor.Controls.Clear()
 
         ' Only entries whose Layout matches the playlist layout get a thumbnail and handlers.
@@ -258,19 +263,23 @@ Public Class Control_Foto_List
             End Try
         Next i
         ' The red frame and cross are drawn into the bitmap itself for entries whose menu offers
-        ' "Activar", so only a reload removes them.
+        ' "Activar", so only a reload removes them. An entry whose picture could not be loaded has
+        ' no bitmap to draw on.
         For i = 1 To PlayList.Cuenta_PlayListTotal
-            If PlayList.PlayList_Ficha(i).Layout = PlayList.PlayList_Layout Then
+            If PlayList.PlayList_Ficha(i).Layout = PlayList.PlayList_Layout AndAlso PlayList.PlayList_Ficha(i).PictureBox.Image IsNot Nothing Then
                 Dim thumbnail As Drawing.Graphics = Drawing.Graphics.FromImage(PlayList.PlayList_Ficha(i).PictureBox.Image)
 
                 thumbnail.CompositingQuality = Drawing2D.CompositingQuality.HighQuality
                 thumbnail.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
                 If PlayList.PlayList_Ficha(i).Predeterminada = Yes Then
-                    thumbnail.DrawRectangle(New Pen(Color.Red, 10), 0, 0, PlayList.PlayList_Ficha(i).PictureBox.Image.Width() - 2, PlayList.PlayList_Ficha(i).PictureBox.Image.Height - 2)
-                    thumbnail.DrawLine(New Pen(Color.Red, 5), 0, 0, PlayList.PlayList_Ficha(i).PictureBox.Image.Width() - 2, PlayList.PlayList_Ficha(i).PictureBox.Image.Height - 2)
-                    thumbnail.DrawLine(New Pen(Color.Red, 5), 0, PlayList.PlayList_Ficha(i).PictureBox.Image.Height - 2, PlayList.PlayList_Ficha(i).PictureBox.Image.Width() - 2, 0)
+                    Using Marco As New Pen(Color.Red, 10), Cruz As New Pen(Color.Red, 5)
+                        thumbnail.DrawRectangle(Marco, 0, 0, PlayList.PlayList_Ficha(i).PictureBox.Image.Width() - 2, PlayList.PlayList_Ficha(i).PictureBox.Image.Height - 2)
+                        thumbnail.DrawLine(Cruz, 0, 0, PlayList.PlayList_Ficha(i).PictureBox.Image.Width() - 2, PlayList.PlayList_Ficha(i).PictureBox.Image.Height - 2)
+                        thumbnail.DrawLine(Cruz, 0, PlayList.PlayList_Ficha(i).PictureBox.Image.Height - 2, PlayList.PlayList_Ficha(i).PictureBox.Image.Width() - 2, 0)
+                    End Using
 
                 End If
+                thumbnail.Dispose()
             End If
         Next i
 
@@ -382,7 +391,8 @@ BucleWhile:
             Exit Sub
         End If
         Dim S_Origen As String = mP_Directorio & PlayList.PlayList_Ficha(P_anterior).Nombre_Fichero
-        ' The drag carries the full path as text, and both drop handlers read that same format.
+        ' The drag carries the full path as text, which both drop handlers read; a file dragged in
+        ' from the desktop or a file manager comes to them as a file drop instead.
         sender.dodragdrop(S_Origen, System.Windows.Forms.DragDropEffects.Copy Or System.Windows.Forms.DragDropEffects.Move)
 
     End Sub
@@ -396,7 +406,7 @@ BucleWhile:
     Public Sub Fotos_DragDrop(sender As Object, e As DragEventArgs)
         P_Nueva = CInt(sender.tag)
 
-        Dim foto_origen = e.Data.GetData(DataFormats.Text).ToString
+        Dim foto_origen = If(e.Data.GetDataPresent(DataFormats.FileDrop), e.Data.GetData(DataFormats.FileDrop)(0), e.Data.GetData(DataFormats.Text)).ToString
 
 
         If P_anterior = 0 Then
@@ -547,7 +557,7 @@ BucleWhile:
     ''' </summary>
     Private Sub Control_Foto_List_DragDrop(sender As Object, e As DragEventArgs) Handles Panel_Contenedor.DragDrop
 
-        Dim Foto_Origen = e.Data.GetData(DataFormats.Text).ToString
+        Dim Foto_Origen = If(e.Data.GetDataPresent(DataFormats.FileDrop), e.Data.GetData(DataFormats.FileDrop)(0), e.Data.GetData(DataFormats.Text)).ToString
         If Foto_Origen.StartsWith(mP_Directorio) Then
             P_Nueva = PlayList.Cuenta_PlayListTotal
             Mover_Playlist()

@@ -67,13 +67,13 @@ Public Class Editor_Foto
             If Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Color = Nothing Then Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Color = Principal.Crear_Color_String(Color.White)
             TextBox_Titulo.ForeColor = Principal.Crear_COLOR(Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Color)
             If Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Font = Nothing Then Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Font = "Segoe UI Semibold"
-            If Principal.Lista_Taulells(Posicion).Titulo_Cantillo_FontSize = Nothing Then Principal.Lista_Taulells(Posicion).Titulo_Cantillo_FontSize = "14.25"
+            If Principal.Lista_Taulells(Posicion).Titulo_Cantillo_FontSize = Nothing Then Principal.Lista_Taulells(Posicion).Titulo_Cantillo_FontSize = 14.25
             If Principal.Lista_Taulells(Posicion).Descripcion_Cantillo_Text = Nothing Then Principal.Lista_Taulells(Posicion).Descripcion_Cantillo_Text = "(no data)"
             TextBox_Descripcion.Text = Principal.Lista_Taulells(Posicion).Descripcion_Cantillo_Text
             If Principal.Lista_Taulells(Posicion).Descripcion_Cantillo_Color = Nothing Then Principal.Lista_Taulells(Posicion).Descripcion_Cantillo_Color = Principal.Crear_Color_String(Color.White)
             TextBox_Descripcion.ForeColor = Principal.Crear_COLOR(Principal.Lista_Taulells(Posicion).Descripcion_Cantillo_Color)
             If Principal.Lista_Taulells(Posicion).Descripcion_Cantillo_Font = Nothing Then Principal.Lista_Taulells(Posicion).Descripcion_Cantillo_Font = "Segoe UI Semibold"
-            If Principal.Lista_Taulells(Posicion).Descripcion_Cantillo_FontSize = Nothing Then Principal.Lista_Taulells(Posicion).Descripcion_Cantillo_FontSize = "14.25"
+            If Principal.Lista_Taulells(Posicion).Descripcion_Cantillo_FontSize = Nothing Then Principal.Lista_Taulells(Posicion).Descripcion_Cantillo_FontSize = 14.25
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -102,8 +102,8 @@ Public Class Editor_Foto
     ''' <summary>
     ''' Mostrado guards the preview while the form is filled in. At 0 it does nothing, so handlers
     ''' fired by Posicionar's own control updates do not render. At 1 it renders once without
-    ''' reading the box. At 2 it first reads the box position from the current page, so a re-render
-    ''' keeps where the box was.
+    ''' reading the box. At 2 it first reads the box position from the current page, once that page
+    ''' has finished loading, so a re-render keeps where the box was.
     ''' </summary>
     Sub Montar_HTML()
 
@@ -111,7 +111,7 @@ Public Class Editor_Foto
             Case 1
                 Mostrado = 2
             Case 2
-                Leer_posicion_Cuadro()
+                If Me.WebBrowser1.ReadyState = WebBrowserReadyState.Complete Then Leer_posicion_Cuadro()
             Case 0
                 Exit Sub
         End Select
@@ -214,15 +214,15 @@ Public Class Editor_Foto
         Cadena_HTML.Append(libreria.HTML.Nodo_DIV_Titulo_Style)
         Cadena_HTML.Append(libreria.HTML.Texto_Color & Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Color & libreria.Punto_Coma)
         Cadena_HTML.Append(libreria.HTML.Texto_Font & Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Font & libreria.HTML.Texto_Font_Fin)
-        Cadena_HTML.Append(libreria.HTML.Texto_Font_Size & Principal.Lista_Taulells(Posicion).Titulo_Cantillo_FontSize * Factor & libreria.px)
+        Cadena_HTML.Append(libreria.HTML.Texto_Font_Size & (Principal.Lista_Taulells(Posicion).Titulo_Cantillo_FontSize * Factor).ToString.Replace(libreria.Coma, libreria.Punto) & libreria.px)
         Cadena_HTML.Append(libreria.HTML.Fin_Bloque)
         Cadena_HTML.Append(libreria.HTML.Nodo_DIV_Descripcion_Style)
         Cadena_HTML.Append(libreria.HTML.Texto_Color & Principal.Lista_Taulells(Posicion).Descripcion_Cantillo_Color & libreria.Punto_Coma)
         Cadena_HTML.Append(libreria.HTML.Texto_Font & Principal.Lista_Taulells(Posicion).Descripcion_Cantillo_Font & libreria.HTML.Texto_Font_Fin)
-        Cadena_HTML.Append(libreria.HTML.Texto_Font_Size & Principal.Lista_Taulells(Posicion).Descripcion_Cantillo_FontSize * Factor & libreria.px)
+        Cadena_HTML.Append(libreria.HTML.Texto_Font_Size & (Principal.Lista_Taulells(Posicion).Descripcion_Cantillo_FontSize * Factor).ToString.Replace(libreria.Coma, libreria.Punto) & libreria.px)
         Cadena_HTML.Append(libreria.HTML.Fin_Bloque)
         Cadena_HTML.Append(libreria.HTML.Nodo_Imagen_Style)
-        Cadena_HTML.Append(libreria.HTML.Nodo_Imagen_Alto & Principal.Lista_Taulells(Posicion).P_Alt * 0.5 * Factor & libreria.px)
+        Cadena_HTML.Append(libreria.HTML.Nodo_Imagen_Alto & (Principal.Lista_Taulells(Posicion).P_Alt * 0.5 * Factor).ToString.Replace(libreria.Coma, libreria.Punto) & libreria.px)
         Cadena_HTML.Append(libreria.HTML.Nodo_Imagen_Style2)
         Cadena_HTML.Append(libreria.HTML.Posicion_Absoluta)
         Cadena_HTML.Append(libreria.HTML.Nodo_Imagen_Style3)
@@ -234,10 +234,10 @@ Public Class Editor_Foto
         Cadena_HTML.Append(libreria.HTML.Nodo_Carrusel_Inicio & CADENA & libreria.HTML.Nodo_Carrusel_Final)
         If Principal.Lista_Taulells(Posicion).Mostrar_Titulo = libreria.SI Then
             Cadena_HTML.Append(libreria.HTML.Nodo_Titulo_Cuadrado_Inicio2)
-            ' Double quotes in the user's text are replaced with libreria.Comilla_simple before
-            ' the text goes into the page.
-            Cadena_HTML.Append(libreria.HTML.Nodo_DIV_Titulo & Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Texto.Replace(libreria.Comillas, libreria.Comilla_simple) & libreria.HTML.Nodo_DIV_Fin)
-            Cadena_HTML.Append(libreria.HTML.Nodo_DIV_Descripcion & Principal.Lista_Taulells(Posicion).Descripcion_Cantillo_Text.Replace(libreria.Comillas, libreria.Comilla_simple) & libreria.HTML.Nodo_DIV_Fin)
+            ' Double quotes in the user's text are replaced with libreria.Comilla_simple, and the
+            ' text is HTML-encoded before it goes into the page.
+            Cadena_HTML.Append(libreria.HTML.Nodo_DIV_Titulo & Net.WebUtility.HtmlEncode(Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Texto.Replace(libreria.Comillas, libreria.Comilla_simple)) & libreria.HTML.Nodo_DIV_Fin)
+            Cadena_HTML.Append(libreria.HTML.Nodo_DIV_Descripcion & Net.WebUtility.HtmlEncode(Principal.Lista_Taulells(Posicion).Descripcion_Cantillo_Text.Replace(libreria.Comillas, libreria.Comilla_simple)) & libreria.HTML.Nodo_DIV_Fin)
             Cadena_HTML.Append(libreria.HTML.Nodo_Titulo_Cuadrado_Fin)
             Cadena_HTML.Append(libreria.HTML.Script_Cuadro_Start)
             Cadena_HTML.Append(libreria.HTML.Script_Cuadro)

@@ -70,6 +70,10 @@ Namespace Spire.Doc
             End Try
         End Sub
 
+        ' Nothing is kept open here: the tools have ended by the time a call returns.
+        Public Sub Close()
+        End Sub
+
     End Class
 
 End Namespace

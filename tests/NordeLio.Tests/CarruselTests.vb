@@ -117,9 +117,11 @@ Public Class CarruselTests
         Forma.Control_Foto_List1.MenuStrip.Close()
     End Sub
 
-    ' A drop on a control of the list of what a drag carries: the file's path as text.
-    Private Sub Soltar(ByVal Destino As Control, ByVal Archivo As String)
-        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Destino, {New DragEventArgs(New DataObject(DataFormats.Text, Archivo), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
+    ' A drop on a control of the list of what a drag carries: the file's path as text, or, from a
+    ' file manager, a file drop.
+    Private Sub Soltar(ByVal Destino As Control, ByVal Archivo As String, Optional ByVal Desde_Fuera As Boolean = False)
+        Dim Datos As DataObject = If(Desde_Fuera, New DataObject(DataFormats.FileDrop, {Archivo}), New DataObject(DataFormats.Text, Archivo))
+        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Destino, {New DragEventArgs(Datos, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)})
     End Sub
 
     Private Function Nombres() As String()
@@ -280,13 +282,27 @@ Public Class CarruselTests
         Clic(Forma.Button_C1)
         Assert.Equal({Segunda}, Nombres)
         Assert.Empty(Avisos)
+        ' A picture that can't be read: its error is shown, and the list is still laid out.
+        File.WriteAllText(Path.Combine(Seccion, Segunda), "no es una imagen")
+        Clic(Forma.Button_C1)
+        Assert.Equal({Segunda}, Nombres)
+        Assert.Single(Avisos)
     End Sub
 
     <Fact>
-    Sub A_Picture_Dropped_On_The_List_Is_Sent_To_The_Server()
+    Sub Pictures_Dropped_From_A_File_Manager_Come_In_Where_They_Fall_And_Go_To_The_Server()
         Abrir()
-        Soltar(Forma.Control_Foto_List1.Panel_Contenedor, Foto("fuera.png", 400, 300))
+        Importar(Forma.Boton_Añadir_Foto, Foto("a.png", 400, 300))
+        Dim Importada As String = PlayList_Ficha(1).Nombre_Fichero
+        ' One on the list: the last entry.
+        Soltar(Forma.Control_Foto_List1.Panel_Contenedor, Foto("fuera.png", 400, 300), True)
         Dim Nombre As String = PlayList_Ficha(Cuenta_PlayListTotal).Nombre_Fichero
+        ' One on the first thumbnail, a second later (a dropped file is named by the time): the first.
+        Threading.Thread.Sleep(1000)
+        Dim Otra As String = Foto("otra.png", 400, 300)
+        Soltar(PlayList_Ficha(1).PictureBox, Otra, True)
+        Assert.Equal({Importada, Nombre}, Nombres.Skip(1))
+        Assert.False(File.Exists(Otra))
         Using Cliente As New WebClient
             Assert.Equal(File.ReadAllBytes(Path.Combine(Seccion, Nombre)), Cliente.DownloadData(NordeLio.My.MySettings.Default.Servidor & ID_USUARIO & "/" & Nombre_Carpeta & "/Presentaciones/" & Nombre))
         End Using
@@ -311,9 +327,17 @@ Public Class CarruselTests
                                                                                  Editor.Close()
                                                                              End Sub)
         Clic_Derecho(2)
-        Forma.Control_Foto_List1.EditarToolStripMenuItem1.PerformClick()
+        ' A user whose decimal separator is a comma.
+        Dim Cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+        Try
+            Forma.Control_Foto_List1.EditarToolStripMenuItem1.PerformClick()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Cultura
+        End Try
         Assert.Equal({"2", "...", "(no data)", "False"}, Abierto)
         Assert.Contains("<div class=""titulo"">Oferta</div><div class=""descripcion"">Solo hoy</div>", Pagina)
+        Assert.Contains("font-size:28.5px", Pagina)
         Assert.Contains("border-width:8px;", Pagina)
         Assert.Contains("background-color:rgba(255,255,255,0.6);", Pagina)
         Assert.Contains("<img src=""" & NordeLio.My.MySettings.Default.Servidor & ID_USUARIO & "/" & Nombre_Carpeta & "/Presentaciones/" & PlayList_Ficha(2).FadeOut & """", Pagina)
