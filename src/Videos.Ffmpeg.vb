@@ -32,16 +32,20 @@ Partial Public Class Videos
         Ejecutar_FFMPEG("-y -nostdin -loglevel error -i """ & Video & """ -frames:v 1 -vf scale=320:-2 """ & Foto & """")
     End Sub
 
-    ' Runs the encoder (as Poner_Logo does) and waits until it ends.
+    ' Runs the encoder (as Poner_Logo does) and waits until it ends; when it fails, what it wrote
+    ' is thrown to the caller, so no missing clip is taken as made.
     Private Sub Ejecutar_FFMPEG(ByVal arg As String)
         Dim ejecutar As New ProcessStartInfo With {
             .FileName = conf1.Directorio_App & conf1.FFMPEGN,
             .Arguments = arg,
             .CreateNoWindow = True,
-            .UseShellExecute = False
+            .UseShellExecute = False,
+            .RedirectStandardError = True
         }
         Dim ejecutable As Process = Process.Start(ejecutar)
+        Dim Errores As String = ejecutable.StandardError.ReadToEnd()
         ejecutable.WaitForExit()
+        If ejecutable.ExitCode <> 0 Then Throw New IO.IOException(Errores)
     End Sub
 
 End Class

@@ -128,6 +128,7 @@ Public Class Videos
     ''' </summary>
     Public Sub Reajustar_Foto(ByVal Foto_Origen As String, ByVal Foto_Destino As String)
 
+        Dim E_Img As Image = Nothing
         Try
 
 
@@ -137,9 +138,9 @@ Public Class Videos
             Dim Girar As String = 태그값(linea_info, conf1.Rotaciones, conf1.Val_Boton_Config)
 
             ' Image.FromFile keeps the source file locked until the Dispose at the end of this
-            ' method. The PDF import overwrites the same page files for the next document, so that
-            ' Dispose must stay.
-            Dim E_Img As Image = Image.FromFile(Foto_Origen)
+            ' method, which runs on an error as well. The PDF import overwrites the same page files
+            ' for the next document, so that Dispose must stay.
+            E_Img = Image.FromFile(Foto_Origen)
 
             ' Only Supr and Vertical write Foto_Destino, and any other Tipo_Foto leaves no file.
             ' Within them, a Girar value other than the two cases saves a plain background canvas.
@@ -213,10 +214,10 @@ Public Class Videos
 
             End Select
 
-            E_Img.Dispose()
-
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
+        Finally
+            E_Img?.Dispose()
         End Try
 
     End Sub
@@ -415,9 +416,8 @@ Public Class Videos
     ''' </summary>
     Public Sub Subir_PDF_Archivo(ByVal PDF_File As String)
 
+        Dim pdfDoc As Spire.Pdf.PdfDocument = New Spire.Pdf.PdfDocument()
         Try
-
-            Dim pdfDoc As Spire.Pdf.PdfDocument = New Spire.Pdf.PdfDocument()
 
             pdfDoc.LoadFromFile(PDF_File)
             Dim Image_1 As Image
@@ -527,10 +527,10 @@ Public Class Videos
                 MsgBox(conf1.No_PDF)
             End If
 
-            pdfDoc.Close()
-
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            pdfDoc.Close()
         End Try
     End Sub
 
@@ -577,6 +577,7 @@ Public Class Videos
                     ' so that file only holds the current document of the loop.
                     Dim PDF_Salida As String = conf1.Directorio_App & conf1.Word_PDF
                     Documento.SaveToFile(PDF_Salida, Spire.Doc.FileFormat.PDF)
+                    Documento.Close()
 
                     Subir_PDF_Archivo(PDF_Salida)
 
@@ -611,28 +612,33 @@ Public Class Videos
             ListBox_Proceso.Items.Add(conf1.Load_Descargar)
             ListBox_Proceso.Refresh()
 
-            Dim Input = conf1.httpsDirectorio_Listing & Videos_Servidor.CTV_Modelo_Items(Videos_Servidor.Video_Seleccionado).Item_Familia & conf1.slash & Videos_Servidor.CTV_Modelo_Items(Videos_Servidor.Video_Seleccionado).Item_Categoria & conf1.slash & Videos_Servidor.CTV_Modelo_Items(Videos_Servidor.Video_Seleccionado).Item_Archivo_Low
-            Dim Output_Original = conf1.Directorio_App & conf1.Girar & Videos_Servidor.CTV_Modelo_Items(Videos_Servidor.Video_Seleccionado).Item_Archivo_Low
+            Try
+                Dim Input = conf1.httpsDirectorio_Listing & Videos_Servidor.CTV_Modelo_Items(Videos_Servidor.Video_Seleccionado).Item_Familia & conf1.slash & Videos_Servidor.CTV_Modelo_Items(Videos_Servidor.Video_Seleccionado).Item_Categoria & conf1.slash & Videos_Servidor.CTV_Modelo_Items(Videos_Servidor.Video_Seleccionado).Item_Archivo_Low
+                Dim Output_Original = conf1.Directorio_App & conf1.Girar & Videos_Servidor.CTV_Modelo_Items(Videos_Servidor.Video_Seleccionado).Item_Archivo_Low
 
-            ' My.Computer.Network.DownloadFile without the overwrite flag throws when the target
-            ' exists, so any earlier download of the same name is deleted first.
-            Try : Kill(Output_Original) : Catch : End Try
+                ' My.Computer.Network.DownloadFile without the overwrite flag throws when the target
+                ' exists, so any earlier download of the same name is deleted first.
+                Try : Kill(Output_Original) : Catch : End Try
 
-            My.Computer.Network.DownloadFile(Input, Output_Original)
+                My.Computer.Network.DownloadFile(Input, Output_Original)
 
-            ' Only one file is imported here, so the name needs no one-second step.
-            Dim Directorio_salida = Format(Now, Fecha_Formato)
+                ' Only one file is imported here, so the name needs no one-second step.
+                Dim Directorio_salida = Format(Now, Fecha_Formato)
 
-            ListBox_Proceso.Items.Add(conf1.Load_Copy_Descarga)
-            ListBox_Proceso.Refresh()
+                ListBox_Proceso.Items.Add(conf1.Load_Copy_Descarga)
+                ListBox_Proceso.Refresh()
 
-            FileCopy(Output_Original, conf1.Directorio_App & conf1.Pantalla_Texto & intPantalla & conf1.SubCarpeta_Foto & Directorio_salida & conf1.Video_Original)
-            Poner_Logo(conf1.Directorio_App & conf1.Pantalla_Texto & intPantalla & conf1.Logo_Original, conf1.Directorio_App & conf1.Pantalla_Texto & intPantalla & conf1.SubCarpeta_Foto & Directorio_salida & conf1.Video_Original)
+                FileCopy(Output_Original, conf1.Directorio_App & conf1.Pantalla_Texto & intPantalla & conf1.SubCarpeta_Foto & Directorio_salida & conf1.Video_Original)
+                Poner_Logo(conf1.Directorio_App & conf1.Pantalla_Texto & intPantalla & conf1.Logo_Original, conf1.Directorio_App & conf1.Pantalla_Texto & intPantalla & conf1.SubCarpeta_Foto & Directorio_salida & conf1.Video_Original)
 
-            ListBox_Proceso.Items.Add(conf1.Load_Logo)
-            ListBox_Proceso.Refresh()
+                ListBox_Proceso.Items.Add(conf1.Load_Logo)
+                ListBox_Proceso.Refresh()
 
-            Subir_Video(Directorio_salida & conf1.Video_Original)
+                Subir_Video(Directorio_salida & conf1.Video_Original)
+
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
 
             Panel_Proceso.Visible = False
 
@@ -657,12 +663,12 @@ Public Class Videos
             ListBox_Proceso.Items.Add("Copiando Logos")
             ListBox_Proceso.Refresh()
 
+            ' The clip is moved aside under a temporary name so the encoder reads from it and
+            ' writes the logo version back to the original path. One file cannot be both the
+            ' input and the output of the same run.
+            Dim T_File = Video.Replace(conf1.Video_Original, conf1.Foto_Original)
             Try
 
-                ' The clip is moved aside under a temporary name so the encoder reads from it and
-                ' writes the logo version back to the original path. One file cannot be both the
-                ' input and the output of the same run.
-                Dim T_File = Video.Replace(conf1.Video_Original, conf1.Foto_Original)
                 Rename(Video, T_File)
 
                 Dim arg As String = conf1.Calidad_High & T_File & conf1.Two_Gui & Logo & conf1.Two_Gui_Final & Video
@@ -679,10 +685,14 @@ Public Class Videos
                 ' the output file right after this returns.
                 ejecutable.WaitForExit()
 
-                ' Deletes the temporary input. The logo version now sits under the original name.
+                ' When the encoder fails, the clip goes back under its own name, without the logo.
+                If ejecutable.ExitCode <> 0 Then File.Copy(T_File, Video, True)
+                ' Deletes the temporary input. The clip now sits under the original name.
                 Kill(T_File)
 
             Catch ex As Exception
+                ' A clip moved aside before the error goes back under its own name.
+                If File.Exists(T_File) AndAlso Not File.Exists(Video) Then Rename(T_File, Video)
                 MsgBox(ex.Message)
             End Try
 

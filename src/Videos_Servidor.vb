@@ -53,8 +53,9 @@ Public Class Videos_Servidor
                     flag = False
                 End If
             Next
-            ' Five buttons: a category past the fifth gets none.
-            If flag And Videos_svr_Fam_tot < 5 Then
+            ' Five buttons, for the categories of this screen's model only: a category past the
+            ' fifth gets none.
+            If flag And Videos_svr_Fam_tot < 5 And CTV_Modelo_Items(i).Item_Familia = Carpetas(Cliente_Visualizado_id).Carpeta_Orientacion Then
                 Videos_svr_Fam_tot += 1
                 Videos_svr_Fam_Nom(Videos_svr_Fam_tot) = CTV_Modelo_Items(i).Item_Categoria
             End If
@@ -102,6 +103,11 @@ Public Class Videos_Servidor
         Next
 
         'Rediseñar Espacio
+        ' The thumbnails of the last filter go with their pictures, which frees their files.
+        For Each Miniatura As PictureBox In Panel_Contenedor.Controls.OfType(Of PictureBox).ToList()
+            Miniatura.Image?.Dispose()
+            Miniatura.Dispose()
+        Next
         Panel_Contenedor.Controls.Clear()
         ' Thumbnails from the previous filter are gone, so any earlier index is dropped.
         Video_Seleccionado = 0

@@ -9,9 +9,11 @@ Public Class VideosTests
     ' The address of the server stand-in that tests/run.sh starts.
     Private Shared ReadOnly Servidor As String = NordeLio.My.MySettings.Default.Servidor
     ' A one-second 320x180 clip, and the library: three videos for horizontal screens in two
-    ' categories and one for vertical screens, each with its thumbnail.
+    ' categories, and for vertical screens ten in six categories (five in the last), each with its
+    ' thumbnail.
     Private Shared ReadOnly Clip As String = Path.Combine(Path.GetTempPath(), "nordelio-videos-clip.mp4")
-    Private Shared ReadOnly Biblioteca As String() = {"Horizontal/Farmacia/promo_1", "Horizontal/Farmacia/promo_2", "Horizontal/Salud/consejo", "Vertical/Farmacia/vertical"}
+    Private Shared ReadOnly Biblioteca As String() = {"Horizontal/Farmacia/promo_1", "Horizontal/Farmacia/promo_2", "Horizontal/Salud/consejo", "Vertical/Farmacia/vertical",
+        "Vertical/Clima/clima", "Vertical/Eventos/evento", "Vertical/Noticias/noticia", "Vertical/Ofertas/oferta"}.Concat(Enumerable.Range(1, 5).Select(Function(i) "Vertical/Turnos/turno_" & i)).ToArray
 
     Private ReadOnly Base As String
 
@@ -165,6 +167,22 @@ Public Class VideosTests
             Assert.True(Miniatura.GetPixel(160, 90).R > 200 AndAlso Miniatura.GetPixel(160, 90).G > 100)
             Assert.True(Miniatura.GetPixel(300, 20).R > 200 AndAlso Miniatura.GetPixel(300, 20).G < 60)
         End Using
+
+        ' A file that is no picture: its own error is shown.
+        Dim Falsa As String = Ruta("falsa.png")
+        File.WriteAllText(Falsa, "no es una imagen")
+        Dim Error_Imagen As String = Assert.ThrowsAny(Of Exception)(Function() Image.FromFile(Falsa)).Message
+        Using Usuario As New Usuario With {.Archivos = {Falsa}}
+            Clic(Ventana.Boton_Añadir_Foto)
+            Assert.Equal(Error_Imagen, Usuario.Avisos.First)
+        End Using
+        ' The logo file gone: the photo's clip is still made, without the logo.
+        File.Delete(Ruta("1", "logo.png"))
+        Using Usuario As New Usuario With {.Archivos = {Foto}}
+            Clic(Ventana.Boton_Añadir_Foto)
+        End Using
+        Assert.Equal(2, Cuenta_PlayListTotal)
+        Assert.Equal("1920x1080 2.0", Sondear(Ruta("1", "Videos", PlayList_Ficha(2).Nombre_Fichero)))
         Ventana.Close()
     End Sub
 
@@ -186,6 +204,15 @@ Public Class VideosTests
         Assert.Equal("1080x1920 1.0", Sondear(Ruta("1", "Videos", PlayList_Ficha(1).Nombre_Fichero)))
         Assert.True(File.Exists(Ruta("1", "Videos", PlayList_Ficha(1).FadeOut)))
         Assert.Single(Directory.GetFiles(Ruta("Girar")))
+
+        ' A file ffmpeg can't read: ffmpeg's own error is shown.
+        Dim Roto As String = Ruta("roto.mp4")
+        File.WriteAllText(Roto, "no es un video")
+        Using Usuario As New Usuario With {.Archivos = {Roto}}
+            Clic(Ventana.Boton_Añadir_Video)
+            Assert.Contains("Invalid data found when processing input", Usuario.Avisos.Single)
+        End Using
+        Assert.Equal(1, Cuenta_PlayListTotal)
         Ventana.Close()
     End Sub
 
@@ -210,6 +237,12 @@ Public Class VideosTests
         Pulsar(Miniatura)
         Catalogo.Close()
         Assert.Equal(0, Catalogo.Video_Seleccionado)
+
+        ' A vertical screen: its own categories only, the first five.
+        Carpetas(1).Carpeta_Orientacion = conf1.Vertical
+        Dim Vertical As Videos_Servidor = Abrir(Of Videos_Servidor)()
+        Assert.Equal({"Clima", "Eventos", "Farmacia", "Noticias", "Ofertas"}, {Vertical.Button_Familia_1, Vertical.Button_Familia_2, Vertical.Button_Familia_3, Vertical.Button_Familia_4, Vertical.Button_Familia_5}.Select(Function(Boton) Boton.Text))
+        Vertical.Close()
     End Sub
 
     <Fact>
@@ -227,6 +260,18 @@ Public Class VideosTests
         Assert.Equal(1, Cuenta_PlayListTotal)
         Assert.Equal(File.ReadAllBytes(Clip), File.ReadAllBytes(Ruta("1", "Videos", PlayList_Ficha(1).Nombre_Fichero)))
         Assert.True(File.Exists(Ruta("1", "Videos", PlayList_Ficha(1).FadeOut)))
+        ' A video the server no longer has: the error is shown, and the list is as it was.
+        Using Usuario As New Usuario
+            Usuario.Elegir = Sub(Catalogo)
+                                 Pulsar(Catalogo.Panel_Contenedor.Controls(0))
+                                 Catalogo.DescargarToolStripMenuItem.PerformClick()
+                                 Videos_Servidor.CTV_Modelo_Items(Catalogo.Video_Seleccionado).Item_Archivo_Low = "retirado.mp4"
+                             End Sub
+            Clic(Ventana.Control_Boton1)
+            Assert.Single(Usuario.Avisos)
+        End Using
+        Assert.False(Ventana.Panel_Proceso.Visible)
+        Assert.Equal(1, Cuenta_PlayListTotal)
 
         Clic(Ventana.Boton_Terminar)
         Assert.False(Ventana.Visible)
