@@ -21,17 +21,17 @@ Public Class Carrusel_Conf
             TextBox_MAC25.Text = Param.Desc
 
             'setting
-            TextBox_MAC11.Text = Carpetas(Cliente_Visualizado_id).문자4.Substring(0, 4)
-            TextBox_MAC12.Text = Carpetas(Cliente_Visualizado_id).문자4.Substring(4, 4)
-            TextBox_MAC13.Text = Carpetas(Cliente_Visualizado_id).문자4.Substring(8, 4)
-            TextBox_MAC14.Text = Carpetas(Cliente_Visualizado_id).문자4.Substring(12, 4)
-            TextBox_MAC15.Text = Carpetas(Cliente_Visualizado_id).문자4.Substring(16, 4)
+            TextBox_MAC11.Text = Mid(Carpetas(Cliente_Visualizado_id).문자4, 1, 4)
+            TextBox_MAC12.Text = Mid(Carpetas(Cliente_Visualizado_id).문자4, 5, 4)
+            TextBox_MAC13.Text = Mid(Carpetas(Cliente_Visualizado_id).문자4, 9, 4)
+            TextBox_MAC14.Text = Mid(Carpetas(Cliente_Visualizado_id).문자4, 13, 4)
+            TextBox_MAC15.Text = Mid(Carpetas(Cliente_Visualizado_id).문자4, 17, 4)
 
-            TextBox_MAC21.Text = Carpetas(Cliente_Visualizado_id).문자6.Substring(0, 4)
-            TextBox_MAC22.Text = Carpetas(Cliente_Visualizado_id).문자6.Substring(4, 4)
-            TextBox_MAC23.Text = Carpetas(Cliente_Visualizado_id).문자6.Substring(8, 4)
-            TextBox_MAC24.Text = Carpetas(Cliente_Visualizado_id).문자6.Substring(12, 4)
-            TextBox_MAC25.Text = Carpetas(Cliente_Visualizado_id).문자6.Substring(16, 4)
+            TextBox_MAC21.Text = Mid(Carpetas(Cliente_Visualizado_id).문자6, 1, 4)
+            TextBox_MAC22.Text = Mid(Carpetas(Cliente_Visualizado_id).문자6, 5, 4)
+            TextBox_MAC23.Text = Mid(Carpetas(Cliente_Visualizado_id).문자6, 9, 4)
+            TextBox_MAC24.Text = Mid(Carpetas(Cliente_Visualizado_id).문자6, 13, 4)
+            TextBox_MAC25.Text = Mid(Carpetas(Cliente_Visualizado_id).문자6, 17, 4)
 
         Catch ex As Exception
         End Try

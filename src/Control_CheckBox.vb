@@ -192,7 +192,9 @@ Partial Public Class Control_CheckBox
         oRoundedRect.AddLine(orect_x, orect_y + orect_Alto - oradioEsquina, orect_x, orect_y + oradioEsquina)
         oRoundedRect.AddArc(orect_x, orect_y, oradioEsquina, oradioEsquina, 180, 90)
         oRoundedRect.CloseFigure()
-        oGraphics.FillPath(New SolidBrush(m_Fondo_Color), oRoundedRect)
+        Using oFondoBrush As New SolidBrush(m_Fondo_Color)
+            oGraphics.FillPath(oFondoBrush, oRoundedRect)
+        End Using
 
         'DIBUJAR EL TEXTO
         Dim ostrFormato As StringFormat = New StringFormat()
@@ -206,6 +208,12 @@ Partial Public Class Control_CheckBox
         ' 352, just before the first button at 358.
         Dim ocadRectangle As Rectangle = New Rectangle(10, 0, Me.Width * ((95 - m_Ancho_Opciones_PC) / 100), Me.Height)
         oGraphics.DrawString(m_Texto, m_Texto_Font, oTextBrush, ocadRectangle, ostrFormato)
+        ' What this drawing made is released once it is on the surface.
+        oGraphics.Dispose()
+        oTextBrush.Dispose()
+        ostrFormato.Dispose()
+        oRoundedRect.Dispose()
+        oBitmap.Dispose()
 
         '---------------PARA LAS OPCIONES-----------------
 

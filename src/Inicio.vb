@@ -336,6 +336,7 @@ Public Class Inicio
             data_videos_web = 태그값(_linea, "<CONTENIDO>", "").Split(vbCr)
 
             For Each _VALOR_D_VIDEO In data_videos_web
+                If _VALOR_D_VIDEO.Trim = "" Then Continue For
                 LIS_ELEMENTO = LIS_ELEMENTO + 1
                 LIS_ELEMENTO_LIS(LIS_ELEMENTO).PNG_FICHERO = "SISTEMA"
                 LIS_ELEMENTO_LIS(LIS_ELEMENTO).PNG_ARCHIVO = OTRA_WEB_URL

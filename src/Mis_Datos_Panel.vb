@@ -19,6 +19,7 @@ Public Class Mis_Datos_Panel
             Refresh()
             MsgBox("No hay informacion de mis datos en el servidor. intenta de nuevo.")
             Hide()
+            Exit Sub
         End If
 
         ' Every field is read from the single response above, each by its own key.

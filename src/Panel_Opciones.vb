@@ -152,8 +152,8 @@ Public Class Panel_Opciones
                     Try
                         ' The carousel file is read per folder index, not per Carpeta_ID, so it
                         ' follows the slot number that the reload in Añadir_carpeta and the edit
-                        ' handler assigns. Any failure in this block is swallowed and the previous
-                        ' preview stays on screen.
+                        ' handler assigns. When the file is missing or can't be read, the preview is
+                        ' left blank rather than showing the previous folder.
                         Dim Codigo_web As String = Decodificar(IO.File.ReadAllText(Ruta_app & Carpetas_app & Cliente_Visualizado_id & Carrusel_HTML), clave_encriptacion_aplicacion, Semilla_encriptacion_aplicacion)
                         Codigo_web = Codigo_web.Replace(ComillaBajaHTML, ComillaHTML).Replace(ComillaAltaHTML, ComillaHTML).Replace(Ampersan, ComillaHTML)
                         Dim path_web As String = "file:///" & Ruta_app & Carpetas_app & Cliente_Visualizado_id & Carpetas_app_index & Codigo_web
@@ -172,6 +172,7 @@ Public Class Panel_Opciones
                                                    "</script></body></html>"
                         WebBrowser_Carrusel.DocumentText = html
                     Catch ex As Exception
+                        WebBrowser_Carrusel.DocumentText = String.Empty
                     End Try
             End Select
         Catch ex As Exception

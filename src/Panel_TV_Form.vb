@@ -19,13 +19,13 @@ Public Class Panel_TV_Form
             TextBox_MAC14.Text = ""
             TextBox_MAC15.Text = ""
 
-            ' Needs at least 20 characters. For example, a 10-character MAC fills the first two
-            ' boxes, then Substring(8, 4) throws and the rest stay blank.
-            TextBox_MAC11.Text = MAC.Substring(0, 4)
-            TextBox_MAC12.Text = MAC.Substring(4, 4)
-            TextBox_MAC13.Text = MAC.Substring(8, 4)
-            TextBox_MAC14.Text = MAC.Substring(12, 4)
-            TextBox_MAC15.Text = MAC.Substring(16, 4)
+            ' Four characters a box: a 10-character MAC fills the first two boxes and two
+            ' characters of the third, and the rest stay blank.
+            TextBox_MAC11.Text = Mid(MAC, 1, 4)
+            TextBox_MAC12.Text = Mid(MAC, 5, 4)
+            TextBox_MAC13.Text = Mid(MAC, 9, 4)
+            TextBox_MAC14.Text = Mid(MAC, 13, 4)
+            TextBox_MAC15.Text = Mid(MAC, 17, 4)
         Catch ex As Exception
 
         End Try

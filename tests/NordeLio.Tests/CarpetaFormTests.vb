@@ -57,10 +57,11 @@ Public Class CarpetaFormTests
         Return Lista.Items.Cast(Of String).ToArray
     End Function
 
-    ' A MAC typed into a dialog's five boxes (TextBox_MAC11 to 15), four characters each.
-    Private Shared Sub Teclear_MAC(ByVal Ventana As Form, ByVal Mac As String)
+    ' A MAC typed into a dialog's five boxes (TextBox_MAC11 to 15, or of the second row, 21 to 25),
+    ' four characters each.
+    Private Shared Sub Teclear_MAC(ByVal Ventana As Form, ByVal Mac As String, Optional ByVal Fila As Integer = 1)
         For i As Integer = 1 To 5
-            Ventana.Controls.Find("TextBox_MAC1" & i, True)(0).Text = Mid(Mac, i * 4 - 3, 4)
+            Ventana.Controls.Find("TextBox_MAC" & Fila & i, True)(0).Text = Mid(Mac, i * 4 - 3, 4)
         Next
     End Sub
 
@@ -102,6 +103,13 @@ Public Class CarpetaFormTests
         Assert.Equal({"¿Está seguro de que desea BORRAR este panel_TV?"}, Yo.Mensajes)
         Assert.Empty(Lineas(Ventana.ListBox_Paneles_TV))
         Ventana.Close()
+
+        ' A MAC of another length, as another program may have stored it, shows whole in the boxes.
+        Dim Corta As New Panel_TV_Form With {.MAC = "AAAABBBBCC"}
+        Corta.Show()
+        Application.DoEvents()
+        Assert.Equal("CC", Corta.TextBox_MAC13.Text)
+        Corta.Close()
     End Sub
 
     <Fact>
@@ -319,6 +327,24 @@ Public Class CarpetaFormTests
         Assert.Equal("AAAABBBBCCCCDDDDEEEE", Carpetas(Cliente_Visualizado_id).문자4)
         Assert.False(Ventana.Visible)
         Ventana.Close()
+
+        ' Only a second address: opened again, it is in its boxes, and a new name keeps it.
+        Dim Segunda As New Carrusel_Conf
+        Segunda.Show()
+        Application.DoEvents()
+        Teclear_MAC(Segunda, "")
+        Teclear_MAC(Segunda, "KKKKLLLLMMMMNNNNOOOO", 2)
+        Clic(Segunda.Button_Act)
+        Segunda.Close()
+        Dim Tercera As New Carrusel_Conf
+        Tercera.Show()
+        Application.DoEvents()
+        Assert.Equal("KKKK", Tercera.TextBox_MAC21.Text)
+        Tercera.TextBox_Nombre.Text = "W2B Pantalla Norte"
+        Clic(Tercera.Button_Act)
+        Tercera.Close()
+        Assert.Empty(Yo.Mensajes)
+        Assert.Equal("KKKKLLLLMMMMNNNNOOOO", Carpetas(Cliente_Visualizado_id).문자6)
     End Sub
 
     <Fact>
