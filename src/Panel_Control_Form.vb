@@ -20,13 +20,13 @@ Public Class Panel_Control_Form
             TextBox_MAC13.Text = ""
             TextBox_MAC14.Text = ""
             TextBox_MAC15.Text = ""
-            ' A Mac shorter than 20 characters throws here; boxes before the failing one stay
-            ' filled and the rest stay empty.
-            TextBox_MAC11.Text = Mac.Substring(0, 4)
-            TextBox_MAC12.Text = Mac.Substring(4, 4)
-            TextBox_MAC13.Text = Mac.Substring(8, 4)
-            TextBox_MAC14.Text = Mac.Substring(12, 4)
-            TextBox_MAC15.Text = Mac.Substring(16, 4)
+            ' Four characters a box: a Mac shorter than 20 characters fills the boxes it reaches
+            ' and the rest stay empty.
+            TextBox_MAC11.Text = Mid(Mac, 1, 4)
+            TextBox_MAC12.Text = Mid(Mac, 5, 4)
+            TextBox_MAC13.Text = Mid(Mac, 9, 4)
+            TextBox_MAC14.Text = Mid(Mac, 13, 4)
+            TextBox_MAC15.Text = Mid(Mac, 17, 4)
         Catch ex As Exception
 
         End Try

@@ -162,6 +162,13 @@ Public Class CarpetaFormTests
         Assert.Equal({"LLLLMMMMNNNNOOOOPPPP - Caja 2"}, Lineas(Ventana.ListBox_Paneles_Control))
         Assert.Empty(Yo.Mensajes)
         Ventana.Close()
+
+        ' A MAC of another length shows whole in the boxes, as in Panel_TV_Form.
+        Dim Corta As New Panel_Control_Form With {.Mac = "LLLLMMMMNN"}
+        Corta.Show()
+        Application.DoEvents()
+        Assert.Equal("NN", Corta.TextBox_MAC13.Text)
+        Corta.Close()
     End Sub
 
     <Fact>
