@@ -12,6 +12,8 @@ Public Class PanelOpcionesTests
         ' A base folder relative to the working folder, as the program's own is (Inicio).
         DirPath = "nordelio-backA-" & Guid.NewGuid.ToString("N")
         ID_USUARIO = "opciones"
+        ' The machine's serial, which the start sets and Carrusel_Conf sends.
+        Serial = "1234-5678-9012-3456-7890"
         id_carpetas = 0
         Tabla_paneles_guardieros_num = 1
         Tabla_paneles_guardieros(1) = New 공용모듈.항목정보 With {.ID = "12", .Nombre = "Farmacia Sol", .Zona = "Centro histórico"}
