@@ -7,7 +7,7 @@ Imports QRCoder
 Imports System.Net.Http
 
 
-Namespace Global.컌
+Namespace Global.공용
 Module 공용모듈
 
     Public NotInheritable Class 암호화도구

@@ -1,4 +1,4 @@
-' Buscar_Farmacias' part of Principal: its name for the guard table that 공용모듈 holds (GAPS §4.2).
+' Buscar_Farmacias' part of Principal: its name for the guard table that 공용모듈 holds.
 Partial Friend NotInheritable Class Principal
 
     Friend NotInheritable Class Listado_Farmacias
