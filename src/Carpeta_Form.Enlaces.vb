@@ -1,6 +1,6 @@
 Partial Public Class Carpeta_Form
 
-    ' The names this form gives to other forms and to 공용모듈's helpers and data (GAPS §4): thin
+    ' The names this form gives to other forms and to 공용모듈's helpers and data: thin
     ' members that point at the one definition, so the many call sites stay as they are.
 
     Private ReadOnly Property Buscar_Localizacion_pss As Panel_TV_Form
