@@ -21,17 +21,17 @@ Public Class Carrusel_Conf
             TextBox_MAC25.Text = Param.Desc
 
             'setting
-            TextBox_MAC11.Text = Mid(Carpetas(Cliente_Visualizado_id).문자4, 1, 4)
-            TextBox_MAC12.Text = Mid(Carpetas(Cliente_Visualizado_id).문자4, 5, 4)
-            TextBox_MAC13.Text = Mid(Carpetas(Cliente_Visualizado_id).문자4, 9, 4)
-            TextBox_MAC14.Text = Mid(Carpetas(Cliente_Visualizado_id).문자4, 13, 4)
-            TextBox_MAC15.Text = Mid(Carpetas(Cliente_Visualizado_id).문자4, 17, 4)
+            TextBox_MAC11.Text = Mid(Carpetas(Cliente_Visualizado_id).Carpeta_Direccion1, 1, 4)
+            TextBox_MAC12.Text = Mid(Carpetas(Cliente_Visualizado_id).Carpeta_Direccion1, 5, 4)
+            TextBox_MAC13.Text = Mid(Carpetas(Cliente_Visualizado_id).Carpeta_Direccion1, 9, 4)
+            TextBox_MAC14.Text = Mid(Carpetas(Cliente_Visualizado_id).Carpeta_Direccion1, 13, 4)
+            TextBox_MAC15.Text = Mid(Carpetas(Cliente_Visualizado_id).Carpeta_Direccion1, 17, 4)
 
-            TextBox_MAC21.Text = Mid(Carpetas(Cliente_Visualizado_id).문자6, 1, 4)
-            TextBox_MAC22.Text = Mid(Carpetas(Cliente_Visualizado_id).문자6, 5, 4)
-            TextBox_MAC23.Text = Mid(Carpetas(Cliente_Visualizado_id).문자6, 9, 4)
-            TextBox_MAC24.Text = Mid(Carpetas(Cliente_Visualizado_id).문자6, 13, 4)
-            TextBox_MAC25.Text = Mid(Carpetas(Cliente_Visualizado_id).문자6, 17, 4)
+            TextBox_MAC21.Text = Mid(Carpetas(Cliente_Visualizado_id).Carpeta_Direccion2, 1, 4)
+            TextBox_MAC22.Text = Mid(Carpetas(Cliente_Visualizado_id).Carpeta_Direccion2, 5, 4)
+            TextBox_MAC23.Text = Mid(Carpetas(Cliente_Visualizado_id).Carpeta_Direccion2, 9, 4)
+            TextBox_MAC24.Text = Mid(Carpetas(Cliente_Visualizado_id).Carpeta_Direccion2, 13, 4)
+            TextBox_MAC25.Text = Mid(Carpetas(Cliente_Visualizado_id).Carpeta_Direccion2, 17, 4)
 
         Catch ex As Exception
         End Try
@@ -43,7 +43,7 @@ Public Class Carrusel_Conf
             Dim mac2 = TextBox_MAC21.Text + TextBox_MAC22.Text + TextBox_MAC23.Text + TextBox_MAC24.Text + TextBox_MAC25.Text
             ' Nothing is validated or sent unless the trimmed name or either address differs from
             ' the record.
-            If TextBox_Nombre.Text.Trim <> Carpetas(Cliente_Visualizado_id).Carpeta_Nombre Or mac1 <> Carpetas(Cliente_Visualizado_id).문자4 Or mac2 <> Carpetas(Cliente_Visualizado_id).문자6 Then
+            If TextBox_Nombre.Text.Trim <> Carpetas(Cliente_Visualizado_id).Carpeta_Nombre Or mac1 <> Carpetas(Cliente_Visualizado_id).Carpeta_Direccion1 Or mac2 <> Carpetas(Cliente_Visualizado_id).Carpeta_Direccion2 Then
                 ' Only the total length is checked, so groups of uneven length that add up to 20
                 ' are accepted, as is Param.Desc.
                 If mac1.Length <> 20 And mac1 <> Param.Desc Then
@@ -57,14 +57,14 @@ Public Class Carrusel_Conf
                 ' The record is updated before the request, so it keeps the new values even if the
                 ' request fails or the server reports an error.
                 Carpetas(Cliente_Visualizado_id).Carpeta_Nombre = TextBox_Nombre.Text.Trim
-                Carpetas(Cliente_Visualizado_id).문자4 = mac1
-                Carpetas(Cliente_Visualizado_id).문자6 = mac2
+                Carpetas(Cliente_Visualizado_id).Carpeta_Direccion1 = mac1
+                Carpetas(Cliente_Visualizado_id).Carpeta_Direccion2 = mac2
                 Dim Hash As New 암호화도구(Clave_QueryString)
                 Dim clave As String = Net.WebUtility.UrlEncode(Hash.암호화(CStr(Carpetas(Cliente_Visualizado_id).Carpeta_ID)))
                 '1ro
                 Dim wc As New Net.WebClient
                 ' The name is URL-encoded; both addresses are sent as typed.
-                Dim szURL As String = CTV_VARS.IP_HTTP & clave & "&rem1=" & Net.WebUtility.UrlEncode(Carpetas(Cliente_Visualizado_id).Carpeta_Nombre) & "&rem2=" & Carpetas(Cliente_Visualizado_id).문자4 & "&rem3=" & Carpetas(Cliente_Visualizado_id).문자6 & Mac_Key & Serial.Replace(Mac_Add, Param.Desc)
+                Dim szURL As String = CTV_VARS.IP_HTTP & clave & "&rem1=" & Net.WebUtility.UrlEncode(Carpetas(Cliente_Visualizado_id).Carpeta_Nombre) & "&rem2=" & Carpetas(Cliente_Visualizado_id).Carpeta_Direccion1 & "&rem3=" & Carpetas(Cliente_Visualizado_id).Carpeta_Direccion2 & Mac_Key & Serial.Replace(Mac_Add, Param.Desc)
                 Dim result As String = wc.DownloadString(szURL)
                 wc.Dispose()
 

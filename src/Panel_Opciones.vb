@@ -283,8 +283,8 @@ Public Class Panel_Opciones
                 Carpetas(id_carpetas).Carpeta_ST = 태그값(tabla, DB_Carpeta_Estado, No_Activa)
                 Carpetas(id_carpetas).Carpeta_Orientacion = 태그값(tabla, DB_Carpeta_Orientacion, No_Activa)
                 Carpetas(id_carpetas).Carpeta_Operacion = 태그값(tabla, DB_Carpeta_Guardiero_ID, No_Activa)
-                Carpetas(id_carpetas).문자4 = 태그값(tabla, DB_Carpeta_Direccion1, No_Activa)
-                Carpetas(id_carpetas).문자6 = 태그값(tabla, DB_Carpeta_Direccion2, No_Activa)
+                Carpetas(id_carpetas).Carpeta_Direccion1 = 태그값(tabla, DB_Carpeta_Direccion1, No_Activa)
+                Carpetas(id_carpetas).Carpeta_Direccion2 = 태그값(tabla, DB_Carpeta_Direccion2, No_Activa)
 
                 폴더생성(Ruta_app & Carpetas_app & id_carpetas)
                 폴더생성(Ruta_app & Carpetas_app & id_carpetas & Subcarpeta_app)

@@ -83,15 +83,15 @@ Module 공용모듈
     Public Structure 서버정보
         Public Carpeta_ID As Integer
         Public Carpeta_Nombre As String
-        Public Cuenta_PlayListTotal As Integer
+        Public 정수2 As Integer
         Public Carpeta_Localizador As String
         Public Carpeta_Modo As String
         Public Carpeta_ST As String
-        Public 문자4 As String
+        Public Carpeta_Direccion1 As String
         Public Carpeta_Operacion As String
         Public Carpeta_Orientacion As String
-        Public 문자6 As String
-        Public PlayList_Layout As Integer
+        Public Carpeta_Direccion2 As String
+        Public 정수3 As Integer
         Public 정수4 As Integer
         Public 정수5 As Integer
         Public 정수6 As Integer

@@ -331,7 +331,7 @@ Public Class CarpetaFormTests
         Clic(Ventana.Button_Act)
         Assert.Empty(Yo.Mensajes)
         Assert.Equal("W2B Pantalla Sur", Carpetas(Cliente_Visualizado_id).Carpeta_Nombre)
-        Assert.Equal("AAAABBBBCCCCDDDDEEEE", Carpetas(Cliente_Visualizado_id).문자4)
+        Assert.Equal("AAAABBBBCCCCDDDDEEEE", Carpetas(Cliente_Visualizado_id).Carpeta_Direccion1)
         Assert.False(Ventana.Visible)
         Ventana.Close()
 
@@ -351,15 +351,15 @@ Public Class CarpetaFormTests
         Clic(Tercera.Button_Act)
         Tercera.Close()
         Assert.Empty(Yo.Mensajes)
-        Assert.Equal("KKKKLLLLMMMMNNNNOOOO", Carpetas(Cliente_Visualizado_id).문자6)
+        Assert.Equal("KKKKLLLLMMMMNNNNOOOO", Carpetas(Cliente_Visualizado_id).Carpeta_Direccion2)
     End Sub
 
     <Fact>
     Sub Carrusel_Conf_Sends_Nothing_Unchanged_Refuses_A_Short_Address_And_Shows_The_Server_Refusal()
         ' A folder the server does not have: any request would be answered with an error.
         Carpetas(1).Carpeta_ID = 9299
-        Carpetas(1).문자4 = ""
-        Carpetas(1).문자6 = ""
+        Carpetas(1).Carpeta_Direccion1 = ""
+        Carpetas(1).Carpeta_Direccion2 = ""
         Dim Ventana As New Carrusel_Conf
         Ventana.Show()
         Application.DoEvents()
@@ -370,7 +370,7 @@ Public Class CarpetaFormTests
         Ventana.TextBox_MAC21.Text = "ABCD"
         Clic(Ventana.Button_Act)
         Assert.Equal({"ERROR. La Dirección 2 debe tener 20 caracteres."}, Yo.Mensajes)
-        Assert.Equal("", Carpetas(1).문자6)
+        Assert.Equal("", Carpetas(1).Carpeta_Direccion2)
 
         Ventana.TextBox_MAC21.Text = ""
         Ventana.TextBox_Nombre.Text = "W2B Otra"
