@@ -10,11 +10,11 @@ Partial Public Class Carpeta_Form
         parametros.Append(Conxion_SQL.Dom(Cons.Txt_Accion, Cons.Txt_Buscar))
         parametros.Append(Conxion_SQL.Dom(Cons.Txt_General_Tenant, CStr(Conxion_SQL.Tenant)))
 
-        Dim aa As String = Conxion_SQL.Buscar_Datos(Cons.Txt_Buscar_Mysql_PHP & System.Net.WebUtility.UrlEncode(Conxion_SQL.EnComodin(parametros.ToString)))
-        If Conxion_SQL.Tiene_Data(aa, Cons.Txt_DB_Error, Cons.Txt_Vacio) <> Cons.Txt_Si Then Exit Sub
+        Dim Respuesta As String = Conxion_SQL.Buscar_Datos(Cons.Txt_Buscar_Mysql_PHP & System.Net.WebUtility.UrlEncode(Conxion_SQL.EnComodin(parametros.ToString)))
+        If Conxion_SQL.Tiene_Data(Respuesta, Cons.Txt_DB_Error, Cons.Txt_Vacio) <> Cons.Txt_Si Then Exit Sub
 
         공용모듈.Tabla_paneles_guardieros_num = 0
-        For Each s As String In Split(Conxion_SQL.Tiene_Data(aa, Cons.Txt_Tabla_Guardieros, Cons.Txt_Vacio), Cons.Txt_SR)
+        For Each s As String In Split(Conxion_SQL.Tiene_Data(Respuesta, Cons.Txt_Tabla_Guardieros, Cons.Txt_Vacio), Cons.Txt_SR)
             If s <> Cons.Txt_Vacio Then
                 공용모듈.Tabla_paneles_guardieros_num += 1
                 공용모듈.Tabla_paneles_guardieros(공용모듈.Tabla_paneles_guardieros_num) = New 공용모듈.항목정보 With {

@@ -91,14 +91,14 @@ Public Class Carpeta_Form
         parametros.Append(Conxion_SQL.Dom(Cons.Txt_Accion, Cons.Txt_Buscar))
         parametros.Append(Conxion_SQL.Dom(Cons.Txt_Carpeta_ID, CStr(ID_Carpeta)))
 
-        Dim aa As String
-        aa = Conxion_SQL.Buscar_Datos(Cons.Txt_Buscar_Mysql_PHP & System.Net.WebUtility.UrlEncode(Conxion_SQL.EnComodin(parametros.ToString)))
+        Dim Respuesta As String
+        Respuesta = Conxion_SQL.Buscar_Datos(Cons.Txt_Buscar_Mysql_PHP & System.Net.WebUtility.UrlEncode(Conxion_SQL.EnComodin(parametros.ToString)))
 
-        If Conxion_SQL.Tiene_Data(aa, Cons.Txt_DB_Error, Cons.Txt_Vacio) = Cons.Txt_Si Then
+        If Conxion_SQL.Tiene_Data(Respuesta, Cons.Txt_DB_Error, Cons.Txt_Vacio) = Cons.Txt_Si Then
             ' The list and the array are rebuilt only when the request succeeds. On failure, both
             ' keep their previous contents.
             ListBox_Paneles_TV.Items.Clear()
-            Dim separadores As String() = Split(Conxion_SQL.Tiene_Data(aa, Cons.Txt_Buscar_Carpeta_Tabla_Paneles_TV, Cons.Txt_Vacio), Cons.Txt_SR)
+            Dim separadores As String() = Split(Conxion_SQL.Tiene_Data(Respuesta, Cons.Txt_Buscar_Carpeta_Tabla_Paneles_TV, Cons.Txt_Vacio), Cons.Txt_SR)
             Paneles_TV_num = 0
             ' Each list item is added in the same pass as its array slot. This keeps SelectedIndex
             ' + 1 pointing at the matching slot.
@@ -123,12 +123,12 @@ Public Class Carpeta_Form
         ' whose Modo is 1 and whose ID_Carpetas list, split on Txt_OR, contains this folder's ID.
         parametros.Append(Conxion_SQL.Dom(Cons.Txt_General_Tenant, CStr(Conxion_SQL.Tenant)))
 
-        Dim aa As String
-        aa = Conxion_SQL.Buscar_Datos(Cons.Txt_Buscar_Mysql_PHP & System.Net.WebUtility.UrlEncode(Conxion_SQL.EnComodin(parametros.ToString)))
+        Dim Respuesta As String
+        Respuesta = Conxion_SQL.Buscar_Datos(Cons.Txt_Buscar_Mysql_PHP & System.Net.WebUtility.UrlEncode(Conxion_SQL.EnComodin(parametros.ToString)))
 
-        If Conxion_SQL.Tiene_Data(aa, Cons.Txt_DB_Error, Cons.Txt_Vacio) = Cons.Txt_Si Then
+        If Conxion_SQL.Tiene_Data(Respuesta, Cons.Txt_DB_Error, Cons.Txt_Vacio) = Cons.Txt_Si Then
             ListBox_Paneles_Control.Items.Clear()
-            Dim separadores As String() = Split(Conxion_SQL.Tiene_Data(aa, Cons.Txt_Buscar_Carpeta_Tabla_Paneles_Control, Cons.Txt_Vacio), Cons.Txt_SR_Control)
+            Dim separadores As String() = Split(Conxion_SQL.Tiene_Data(Respuesta, Cons.Txt_Buscar_Carpeta_Tabla_Paneles_Control, Cons.Txt_Vacio), Cons.Txt_SR_Control)
             Paneles_Control_num = 0
             For Each s As String In separadores
                 If s <> Cons.Txt_Vacio Then
@@ -178,10 +178,10 @@ Public Class Carpeta_Form
                 cadena.Append(Conxion_SQL.Dom(Cons.Txt_Localizador, Buscar_Localizacion_pss.Localizacion))
                 cadena.Append(Conxion_SQL.Dom(Cons.Txt_Mac, Buscar_Localizacion_pss.MAC))
 
-                Dim aa As String
-                aa = Conxion_SQL.Buscar_Datos(Cons.Txt_Buscar_Mysql_PHP & System.Net.WebUtility.UrlEncode(Conxion_SQL.EnComodin(cadena.ToString)))
+                Dim Respuesta As String
+                Respuesta = Conxion_SQL.Buscar_Datos(Cons.Txt_Buscar_Mysql_PHP & System.Net.WebUtility.UrlEncode(Conxion_SQL.EnComodin(cadena.ToString)))
 
-                If Conxion_SQL.Tiene_Data(aa, Cons.Txt_DB_Error, Cons.Txt_Vacio) = Cons.Txt_Si Then
+                If Conxion_SQL.Tiene_Data(Respuesta, Cons.Txt_DB_Error, Cons.Txt_Vacio) = Cons.Txt_Si Then
                     ' Reloading after the insert keeps the array and the list in step.
                     Llenar_Paneles()
                 Else
@@ -217,12 +217,12 @@ Public Class Carpeta_Form
                     cadena.Append(Conxion_SQL.Dom(Cons.Txt_Localizador, Buscar_Localizacion_pss.Localizacion))
                     cadena.Append(Conxion_SQL.Dom(Cons.Txt_Mac, Buscar_Localizacion_pss.MAC))
 
-                    Dim aa As String
-                    aa = Conxion_SQL.Buscar_Datos(Cons.Txt_Buscar_Mysql_PHP & System.Net.WebUtility.UrlEncode(Conxion_SQL.EnComodin(cadena.ToString)))
+                    Dim Respuesta As String
+                    Respuesta = Conxion_SQL.Buscar_Datos(Cons.Txt_Buscar_Mysql_PHP & System.Net.WebUtility.UrlEncode(Conxion_SQL.EnComodin(cadena.ToString)))
 
                     ' Exit Sub on failure skips the reload, so the list still shows the earlier
                     ' data.
-                    If Conxion_SQL.Tiene_Data(aa, Cons.Txt_DB_Error, Cons.Txt_Vacio) <> Cons.Txt_Si Then
+                    If Conxion_SQL.Tiene_Data(Respuesta, Cons.Txt_DB_Error, Cons.Txt_Vacio) <> Cons.Txt_Si Then
                         MsgBox(Cons.Msj_DB)
                         Exit Sub
                     End If
@@ -233,10 +233,10 @@ Public Class Carpeta_Form
                     cadena.Append(Conxion_SQL.Dom(Cons.Txt_Id, CStr(Paneles_TV(Num_Paneles_TV).Id)))
                     cadena.Append(Conxion_SQL.Dom(Cons.Txt_General_Tenant, CStr(Conxion_SQL.Tenant)))
 
-                    Dim aa As String
-                    aa = Conxion_SQL.Buscar_Datos(Cons.Txt_Buscar_Mysql_PHP & System.Net.WebUtility.UrlEncode(Conxion_SQL.EnComodin(cadena.ToString)))
+                    Dim Respuesta As String
+                    Respuesta = Conxion_SQL.Buscar_Datos(Cons.Txt_Buscar_Mysql_PHP & System.Net.WebUtility.UrlEncode(Conxion_SQL.EnComodin(cadena.ToString)))
 
-                    If Conxion_SQL.Tiene_Data(aa, Cons.Txt_DB_Error, Cons.Txt_Vacio) <> Cons.Txt_Si Then
+                    If Conxion_SQL.Tiene_Data(Respuesta, Cons.Txt_DB_Error, Cons.Txt_Vacio) <> Cons.Txt_Si Then
                         MsgBox(Cons.Msj_DB)
                         Exit Sub
                     End If
@@ -265,10 +265,10 @@ Public Class Carpeta_Form
                 parametros.Append(Conxion_SQL.Dom(Cons.Txt_Gral_ID_Carpetas, Panel_Nuevo_Conenido.ID_Carpetas))
                 parametros.Append(Conxion_SQL.Dom(Cons.Txt_Mac, Panel_Nuevo_Conenido.Mac))
 
-                Dim aa As String
-                aa = Conxion_SQL.Buscar_Datos(Cons.Txt_Buscar_Mysql_PHP & System.Net.WebUtility.UrlEncode(Conxion_SQL.EnComodin(parametros.ToString)))
+                Dim Respuesta As String
+                Respuesta = Conxion_SQL.Buscar_Datos(Cons.Txt_Buscar_Mysql_PHP & System.Net.WebUtility.UrlEncode(Conxion_SQL.EnComodin(parametros.ToString)))
 
-                If Conxion_SQL.Tiene_Data(aa, Cons.Txt_DB_Error, Cons.Txt_Vacio) <> Cons.Txt_Si Then
+                If Conxion_SQL.Tiene_Data(Respuesta, Cons.Txt_DB_Error, Cons.Txt_Vacio) <> Cons.Txt_Si Then
                     MsgBox(Cons.Msj_DB_Control)
                 Else
                     Llenar_Paneles()
@@ -276,22 +276,16 @@ Public Class Carpeta_Form
             End If
         End If
     End Sub
-    ''' <summary>
-    ''' Bound to SelectedIndexChanged by its Handles clause, whatever its name says.
-    ''' </summary>
-    Private Sub ListBox_Paneles_Control_DoubleClick(sender As Object, e As EventArgs) Handles ListBox_Paneles_Control.SelectedIndexChanged
+    Private Sub ListBox_Paneles_Control_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBox_Paneles_Control.SelectedIndexChanged
     End Sub
-    ''' <summary>
-    ''' Runs on MouseDoubleClick. The Handles clause, not the name, sets the event.
-    ''' </summary>
-    Private Sub ListBox_Paneles_Control_SelectedIndexChanged(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles ListBox_Paneles_Control.MouseDoubleClick
+    Private Sub ListBox_Paneles_Control_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles ListBox_Paneles_Control.MouseDoubleClick
         If Me.ListBox_Paneles_Control.SelectedIndex <> -1 Then
-            Dim Num_Paneles_TV As Integer = ListBox_Paneles_Control.SelectedIndex + 1
+            Dim Num_Paneles_Control As Integer = ListBox_Paneles_Control.SelectedIndex + 1
 
-            Panel_Nuevo_Conenido.Mac = Paneles_Control(Num_Paneles_TV).Mac
-            Panel_Nuevo_Conenido.Modo = Paneles_Control(Num_Paneles_TV).Modo
-            Panel_Nuevo_Conenido.ID_Carpetas = Paneles_Control(Num_Paneles_TV).ID_Carpetas
-            Panel_Nuevo_Conenido.Localizacion = Paneles_Control(Num_Paneles_TV).Localizacion
+            Panel_Nuevo_Conenido.Mac = Paneles_Control(Num_Paneles_Control).Mac
+            Panel_Nuevo_Conenido.Modo = Paneles_Control(Num_Paneles_Control).Modo
+            Panel_Nuevo_Conenido.ID_Carpetas = Paneles_Control(Num_Paneles_Control).ID_Carpetas
+            Panel_Nuevo_Conenido.Localizacion = Paneles_Control(Num_Paneles_Control).Localizacion
             Panel_Nuevo_Conenido.ShowDialog()
             If Panel_Nuevo_Conenido.stat Then
                 If Panel_Nuevo_Conenido.Mac.Length <> 20 Then
@@ -302,17 +296,17 @@ Public Class Carpeta_Form
                     ' Txt_Id.
                     parametros.Append(Conxion_SQL.Dom(Cons.Txt_Tabla, Cons.Txt_Buscar_Carpeta_Tabla_Paneles_Control))
                     parametros.Append(Conxion_SQL.Dom(Cons.Txt_Accion, Cons.Txt_Baja_Modificar))
-                    parametros.Append(Conxion_SQL.Dom(Cons.Txt_Id_Control, CStr(Paneles_Control(Num_Paneles_TV).Id)))
+                    parametros.Append(Conxion_SQL.Dom(Cons.Txt_Id_Control, CStr(Paneles_Control(Num_Paneles_Control).Id)))
                     parametros.Append(Conxion_SQL.Dom(Cons.Txt_General_Tenant, CStr(Conxion_SQL.Tenant)))
                     parametros.Append(Conxion_SQL.Dom(Cons.Txt_General_Modo, Panel_Nuevo_Conenido.Modo))
                     parametros.Append(Conxion_SQL.Dom(Cons.Txt_Localizador, Panel_Nuevo_Conenido.Localizacion))
                     parametros.Append(Conxion_SQL.Dom(Cons.Txt_Gral_ID_Carpetas, Panel_Nuevo_Conenido.ID_Carpetas))
                     parametros.Append(Conxion_SQL.Dom(Cons.Txt_Mac, Panel_Nuevo_Conenido.Mac))
 
-                    Dim aa As String
-                    aa = Conxion_SQL.Buscar_Datos(Cons.Txt_Buscar_Mysql_PHP & System.Net.WebUtility.UrlEncode(Conxion_SQL.EnComodin(parametros.ToString)))
+                    Dim Respuesta As String
+                    Respuesta = Conxion_SQL.Buscar_Datos(Cons.Txt_Buscar_Mysql_PHP & System.Net.WebUtility.UrlEncode(Conxion_SQL.EnComodin(parametros.ToString)))
 
-                    If Conxion_SQL.Tiene_Data(aa, Cons.Txt_DB_Error, Cons.Txt_Vacio) <> Cons.Txt_Si Then
+                    If Conxion_SQL.Tiene_Data(Respuesta, Cons.Txt_DB_Error, Cons.Txt_Vacio) <> Cons.Txt_Si Then
                         MsgBox(Cons.Msj_DB_Control)
                     Else
                         Llenar_Paneles()
@@ -445,10 +439,10 @@ Public Class Carpeta_Form
             ' of passing through EnComodin.
             Dim cadena As String = Cifrado.암호화(parametros.ToString)
 
-            Dim aa As String
-            aa = Conxion_SQL.Buscar_Datos(Cons.Txt_Buscar_Mysql_PHP & System.Net.WebUtility.UrlEncode(cadena))
+            Dim Respuesta As String
+            Respuesta = Conxion_SQL.Buscar_Datos(Cons.Txt_Buscar_Mysql_PHP & System.Net.WebUtility.UrlEncode(cadena))
 
-            If Conxion_SQL.Tiene_Data(aa, Cons.Txt_DB_Error, Cons.Txt_Vacio) <> Cons.Txt_Si Then
+            If Conxion_SQL.Tiene_Data(Respuesta, Cons.Txt_DB_Error, Cons.Txt_Vacio) <> Cons.Txt_Si Then
                 MsgBox(Cons.Msj_Borrar_Error)
             End If
         End If

@@ -41,7 +41,7 @@ Public Class Panel_Control_Form
         TextBox_Nombre.Text = Localizacion
 
 
-        Dim Carpetas() As String = Split(ID_Carpetas, "/")
+        Dim ID_Carpeta_Dividido() As String = Split(ID_Carpetas, "/")
         ListView_Carpetas.Items.Clear()
         ListView_Carpetas.CheckBoxes = True
         ListView_Carpetas.View = View.Details
@@ -58,7 +58,7 @@ Public Class Panel_Control_Form
             Item.SubItems.Add(공용모듈.Carpetas(i).Carpeta_ID)
             Item.SubItems.Add(공용모듈.Carpetas(i).Carpeta_Nombre & " \ " & 공용모듈.Carpetas(i).Carpeta_Localizador)
 
-            For Each c In Carpetas
+            For Each c In ID_Carpeta_Dividido
                 If Val(c) = 공용모듈.Carpetas(i).Carpeta_ID Then
                     Item.Checked = True
                 End If

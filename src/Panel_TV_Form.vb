@@ -91,9 +91,9 @@ Public Class Panel_TV_Form
 
     Private Sub Button_Borrar_Click(sender As Object, e As EventArgs) Handles Button_Borrar.Click
 
-        Dim Button_preguntar_borrar = MsgBox("¿Está seguro de que desea BORRAR este panel_TV?", vbOKCancel)
+        Dim Respuesta = MsgBox("¿Está seguro de que desea BORRAR este panel_TV?", vbOKCancel)
 
-        If Button_preguntar_borrar = vbOK Then
+        If Respuesta = vbOK Then
             Estado = -1
             Me.Hide()
             ' Under Mono a dialog ended by Hide alone leaves its caller disabled: the result ends it.

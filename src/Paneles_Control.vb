@@ -50,7 +50,7 @@ Public Class Paneles_Control
         'Fin de creacion de LIstview
         Dim tmp2() As String = Split(Functions.Split(tmp, Language.Language.Paneles, Language.Language.Return), Language.Language.Delimeter_Split)
         Dim cont As Integer = 0
-        Dim Qty_Carps_Aux As Object
+        Dim Num_Carpeta As Integer
         For Each Str3 As String In tmp2
             ' Entries equal to Language.Return are skipped without advancing cont. For example,
             ' three entries where the second is skipped get Tags 1 and 2.
@@ -74,9 +74,9 @@ Public Class Paneles_Control
                     ' Each folder id is matched against Carpetas(1..id_carpetas). Val turns a
                     ' non-numeric id into 0. Every match appends that folder's location plus
                     ' RestOfDirectory, so ids 3 and 7 give two location segments.
-                    For Qty_Carps_Aux = 1 To id_carpetas
-                        If Val(CarpetsAdd) = Carpetas(Qty_Carps_Aux).Carpeta_ID Then
-                            CarpetData += Carpetas(Qty_Carps_Aux).Carpeta_Localizador + Language.Language.RestOfDirectory
+                    For Num_Carpeta = 1 To id_carpetas
+                        If Val(CarpetsAdd) = Carpetas(Num_Carpeta).Carpeta_ID Then
+                            CarpetData += Carpetas(Num_Carpeta).Carpeta_Localizador + Language.Language.RestOfDirectory
                         End If
                     Next
                 Next
