@@ -10,12 +10,12 @@ Public Class Mis_Datos_Panel
         Dim consulta As New Text.StringBuilder
         consulta.Append(태그생성(a.p.켭(), a.p.켞()))
         consulta.Append(태그생성(a.p.컵(), a.p.켌켿()))
-        consulta.Append(태그생성(a.p.켉(), CStr(ID_USUARIO)))
+        consulta.Append(태그생성(a.p.켉(), ID_USUARIO))
 
-        Dim consulta_Encriptada As String = CStr(문자열다운로드(a.p.컧() & URLENCODE(암호화(consulta.ToString))))
+        Dim Respuesta As String = CStr(문자열다운로드(a.p.컧() & URLENCODE(암호화(consulta.ToString))))
 
         ' The server's status field decides whether the stored details exist.
-        If 태그값(consulta_Encriptada, a.p.켘(), a.p.켢()) <> a.p.컝() Then
+        If 태그값(Respuesta, a.p.켘(), a.p.켢()) <> a.p.컝() Then
             Refresh()
             MsgBox("No hay informacion de mis datos en el servidor. intenta de nuevo.")
             Hide()
@@ -23,22 +23,22 @@ Public Class Mis_Datos_Panel
         End If
 
         ' Every field is read from the single response above, each by its own key.
-        TextBox_Nombre.Text = 태그값(consulta_Encriptada, a.p.켌컭(), a.p.켢())
-        TextBox_Contacto.Text = 태그값(consulta_Encriptada, a.p.켌컒(), a.p.켢())
-        TextBox_Direccion.Text = 태그값(consulta_Encriptada, a.p.컚(), a.p.켢())
-        TextBox_Poblacion.Text = 태그값(consulta_Encriptada, a.p.컯(), a.p.켢())
-        TextBox_Provincia.Text = 태그값(consulta_Encriptada, a.p.켌켆(), a.p.켢())
-        TextBox_COD_POS.Text = 태그값(consulta_Encriptada, a.p.켌컸(), a.p.켢())
-        TextBox_NIF.Text = 태그값(consulta_Encriptada, a.p.켌켵(), a.p.켢())
-        TextBox_Telefono.Text = 태그값(consulta_Encriptada, a.p.켌켑(), a.p.켢())
-        TextBox_Email.Text = 태그값(consulta_Encriptada, a.p.켌켮(), a.p.켢())
+        TextBox_Nombre.Text = 태그값(Respuesta, a.p.켌컭(), a.p.켢())
+        TextBox_Contacto.Text = 태그값(Respuesta, a.p.켌컒(), a.p.켢())
+        TextBox_Direccion.Text = 태그값(Respuesta, a.p.컚(), a.p.켢())
+        TextBox_Poblacion.Text = 태그값(Respuesta, a.p.컯(), a.p.켢())
+        TextBox_Provincia.Text = 태그값(Respuesta, a.p.켌켆(), a.p.켢())
+        TextBox_COD_POS.Text = 태그값(Respuesta, a.p.켌컸(), a.p.켢())
+        TextBox_NIF.Text = 태그값(Respuesta, a.p.켌켵(), a.p.켢())
+        TextBox_Telefono.Text = 태그값(Respuesta, a.p.켌켑(), a.p.켢())
+        TextBox_Email.Text = 태그값(Respuesta, a.p.켌켮(), a.p.켢())
     End Sub
 
     Private Sub Button_Actualizar_Click(sender As Object, e As EventArgs) Handles Button_Actualizar.Click
         Dim consulta As New Text.StringBuilder
         consulta.Append(태그생성(a.p.컵(), a.p.켌켿()))
         consulta.Append(태그생성(a.p.켭(), a.p.콅()))
-        consulta.Append(태그생성(a.p.켉(), CStr(ID_USUARIO)))
+        consulta.Append(태그생성(a.p.켉(), ID_USUARIO))
         ' Each field is sent under the same key the Load handler reads it back with, so keys must
         ' change in both places together.
         consulta.Append(태그생성(a.p.켌컭(), TextBox_Nombre.Text))
