@@ -41,7 +41,7 @@ Partial Public Class Panel_Opciones
     Private Const Searcher_ID As String = "id"
     Private Const Searcher_Carpeta_Nombre As String = "nombre"
     Private Const Searcher_Split As String = "|"
-    Private Const ValorVACIO As String = "resultado"
+    Private Const DB_Resultado As String = "resultado"
     Private Const ValorOK As String = "OK"
 
     ' Vista web de la carpeta: Web_Carrusel & id_configurador & web_Carrusel_id & nombre & Actualizar_Web_Carrusel.

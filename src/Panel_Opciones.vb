@@ -252,7 +252,7 @@ Public Class Panel_Opciones
             datos.Append(태그생성(DB_Codigo_Configurador, Codigo_Configurador))
             datos.Append(태그생성(DB_Carpeta_Nombre, Carpeta_nombre))
             datos.Append(태그생성(DB_Carpeta_Local, Panel_Carpetas.Localizador))
-            Dim resultado_conexion As String = 태그값(웹문자열(ws_url & System.Net.WebUtility.UrlEncode(암호화(datos.ToString))), ValorVACIO, No_Activa)
+            Dim resultado_conexion As String = 태그값(웹문자열(ws_url & System.Net.WebUtility.UrlEncode(암호화(datos.ToString))), DB_Resultado, No_Activa)
             ' Any answer other than ValorOK stops here, before the local list is touched.
             If resultado_conexion <> ValorOK Then
                 MsgBox(Conexion_Error)
@@ -389,7 +389,7 @@ Public Class Panel_Opciones
                         ' same key that 암호화 uses in Añadir_carpeta.
                         Dim cifrado As New 공용모듈.암호화도구(Clave_QueryString)
                         Dim consulta As String = cifrado.암호화(datos.ToString)
-                        Dim resultado_conexion As String = 태그값(웹문자열(ws_url & System.Net.WebUtility.UrlEncode(consulta)), ValorVACIO, No_Activa)
+                        Dim resultado_conexion As String = 태그값(웹문자열(ws_url & System.Net.WebUtility.UrlEncode(consulta)), DB_Resultado, No_Activa)
                         If resultado_conexion <> ValorOK Then
                             MsgBox(Conexion_Error_Modificar)
                             Exit Sub
