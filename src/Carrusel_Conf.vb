@@ -59,8 +59,8 @@ Public Class Carrusel_Conf
                 Carpetas(Cliente_Visualizado_id).Carpeta_Nombre = TextBox_Nombre.Text.Trim
                 Carpetas(Cliente_Visualizado_id).Carpeta_Direccion1 = mac1
                 Carpetas(Cliente_Visualizado_id).Carpeta_Direccion2 = mac2
-                Dim Hash As New 암호화도구(Clave_QueryString)
-                Dim clave As String = Net.WebUtility.UrlEncode(Hash.암호화(CStr(Carpetas(Cliente_Visualizado_id).Carpeta_ID)))
+                Dim cifrado As New 암호화도구(Clave_QueryString)
+                Dim clave As String = Net.WebUtility.UrlEncode(cifrado.암호화(CStr(Carpetas(Cliente_Visualizado_id).Carpeta_ID)))
                 '1ro
                 Dim wc As New Net.WebClient
                 ' The name is URL-encoded; both addresses are sent as typed.
