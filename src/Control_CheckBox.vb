@@ -165,7 +165,6 @@ Partial Public Class Control_CheckBox
         ' pixels. Setting Height raises Resize, which calls this routine again.
         Me.Height = m_Texto_Font.Size * 3
 
-        Dim oBitmap As Bitmap = New Bitmap(Me.Width, Me.Height, Imaging.PixelFormat.Format32bppArgb)
         ' This draws straight onto the control's surface and keeps nothing, so the whole
         ' routine must run again on every Paint.
         Dim oGraphics As Graphics = CreateGraphics()
@@ -213,7 +212,6 @@ Partial Public Class Control_CheckBox
         oTextBrush.Dispose()
         ostrFormato.Dispose()
         oRoundedRect.Dispose()
-        oBitmap.Dispose()
 
         '---------------PARA LAS OPCIONES-----------------
 
