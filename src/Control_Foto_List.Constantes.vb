@@ -19,7 +19,6 @@ Partial Class Control_Foto_List
     Private Const Desea_eliminar As String = "¿Desea eliminar este elemento?"
     Private Const Formato_FechaC As String = "yyyyMMddHHmmss"
     Private Const ArchivoPlaylist As String = "playlist.txt"
-    Private Const Archivoplaylistdou As String = ArchivoPlaylist
     Private Const Color_Fondo_Defecto As String = "000000"
 
     ' Header keys (Layout hides the control's Layout event).
@@ -83,11 +82,6 @@ Partial Class Control_Foto_List
             Return Carrusel
         End Get
     End Property
-
-    ' Folder of the playlist's media, after the base folder and before the folder index.
-    Private NotInheritable Class PPLL
-        Public Shared ReadOnly Lista_multimedia As String = IO.Path.DirectorySeparatorChar
-    End Class
 
     ' The tag helpers of 공용모듈 under this control's names.
     Private Shared Function Leer_Ini(ByVal Texto As String, ByVal Clave As String, ByVal Defecto As String) As String

@@ -211,7 +211,7 @@ Public Class Control_Foto_List
             End If
         Next i
         NuevoDatos.Append(Play_list_Final)
-        File.WriteAllText(mP_Directorio & Archivoplaylistdou, NuevoDatos.ToString)
+        File.WriteAllText(mP_Directorio & ArchivoPlaylist, NuevoDatos.ToString)
     End Sub
 
     ''' <summary>
@@ -443,8 +443,8 @@ BucleWhile:
         ' Sent to the server, as every imported picture is.
         Crear_Visor(Carpetas(Cliente_Visualizado_id).Carpeta_Nombre, Principal.AMAGAT, Foto_Destino, True)
 
-        Foto_Origen.Replace(DirPath & PPLL.Lista_multimedia & Cliente_Visualizado_id, Nada)
-        fichero.Replace(DirPath & PPLL.Lista_multimedia & Cliente_Visualizado_id, Nada)
+        Foto_Origen.Replace(DirPath & Barra & Cliente_Visualizado_id, Nada)
+        fichero.Replace(DirPath & Barra & Cliente_Visualizado_id, Nada)
 
         ' The copy becomes the last entry, in the layout shown, and is saved before the reload.
         PlayList.Cuenta_PlayListTotal += 1
@@ -501,10 +501,9 @@ BucleWhile:
     ''' Bound to Activar, this toggles Predeterminada between Yes and No for the entry last
     ''' right-clicked.
     ''' </summary>
-    Private Sub EditarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ActivarToolStripMenuItem.Click
+    Private Sub ActivarToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ActivarToolStripMenuItem.Click
 
-        Dim Datoxx As String = PlayList.PlayList_Ficha(P_anterior).Predeterminada
-        If Datoxx = No Then
+        If PlayList.PlayList_Ficha(P_anterior).Predeterminada = No Then
             PlayList.PlayList_Ficha(P_anterior).Predeterminada = Yes
         Else
             PlayList.PlayList_Ficha(P_anterior).Predeterminada = No
@@ -528,7 +527,7 @@ BucleWhile:
             L_Archivo = PlayList.PlayList_Ficha(P_anterior).Nombre_Fichero
             ' This path is built from the playlist folders and the button index, not from
             ' mP_Directorio. Process.Start does not wait, so the save below runs right away.
-            Process.Start(DirPath & PPLL.Lista_multimedia & Cliente_Visualizado_id & Barra & L_Archivo)
+            Process.Start(DirPath & Barra & Cliente_Visualizado_id & Barra & L_Archivo)
 
         End If
         Grabar_PlayList()
