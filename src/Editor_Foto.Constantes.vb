@@ -4,11 +4,11 @@ Partial Class Editor_Foto
     ' fetches nothing but the slide's own picture.
     Private NotInheritable Class libreria
 
-        Public Const text As String = ""
+        Public Const Vacio As String = ""
         Public Const SI As String = "SI"
         Public Const NO As String = "NO"
         ' Carrusel_Tipo: "Ajustado" stretches the slide (Val = 1), otherwise not.
-        Public Const ixnorio As String = "1"
+        Public Const Ajustado As String = "1"
         Public Const antic As String = "0"
         ' Id of the title box, read back from the preview.
         Public Const imagen_central As String = "imagen_central"
@@ -38,7 +38,7 @@ Partial Class Editor_Foto
             Public Const Link_Slick_CSS As String = ""
             Public Const Link_Slick_THEMA_CSS As String = ""
             Public Const Script_Slick_Start As String = "<script>"
-            Public Const Script_Skick As String = ""
+            Public Const Script_Slick As String = ""
             Public Const Script_Slick_End As String = "</script>"
             Public Const Script_Javascript_Start As String = "<script>"
             Public Const Script_Javascript_Manage As String = "window.onload=function(){"

@@ -15,8 +15,8 @@ Public Class Editor_Foto
     ''' </summary>
     Sub Posicionar()
         Try
-            If CStr(Principal.Lista_Taulells(Posicion).P_Ample) = libreria.text Then Principal.Lista_Taulells(Posicion).P_Ample = 960
-            If CStr(Principal.Lista_Taulells(Posicion).P_Alt) = libreria.text Then Principal.Lista_Taulells(Posicion).P_Alt = 1080
+            If Principal.Lista_Taulells(Posicion).P_Ample = libreria.Vacio Then Principal.Lista_Taulells(Posicion).P_Ample = 960
+            If Principal.Lista_Taulells(Posicion).P_Alt = libreria.Vacio Then Principal.Lista_Taulells(Posicion).P_Alt = 1080
 
             WebBrowser1.Width = CInt(Principal.Lista_Taulells(Posicion).P_Ample * 0.5)
             WebBrowser1.Height = CInt(Principal.Lista_Taulells(Posicion).P_Alt * 0.5)
@@ -46,7 +46,7 @@ Public Class Editor_Foto
             TextBox_Descripcion.BackColor = Button_Color_Fondo.BackColor
 
 
-            If CStr(Principal.Lista_Taulells(Posicion).Titulo_Fondo_Borde_Grosor) = libreria.text Then Principal.Lista_Taulells(Posicion).Titulo_Fondo_Borde_Grosor = 10
+            If Principal.Lista_Taulells(Posicion).Titulo_Fondo_Borde_Grosor = libreria.Vacio Then Principal.Lista_Taulells(Posicion).Titulo_Fondo_Borde_Grosor = 10
             ' A stored value outside the trackbar range 1 to 10 throws. The Catch shows it, and
             ' the defaults after this line in the block are then skipped.
             TrackBar_Fondo_Opacidad.Value = Principal.Lista_Taulells(Posicion).Titulo_Fondo_Borde_Grosor
@@ -54,15 +54,15 @@ Public Class Editor_Foto
             If Principal.Lista_Taulells(Posicion).Titulo_Borde_Color = Nothing Then Principal.Lista_Taulells(Posicion).Titulo_Borde_Color = Principal.Crear_Color_String(Color.White)
             Button_Color_Borde.BackColor = Principal.Crear_COLOR(Principal.Lista_Taulells(Posicion).Titulo_Borde_Color)
 
-            If CStr(Principal.Lista_Taulells(Posicion).Titulo_Borde_Grosor) = libreria.text Then Principal.Lista_Taulells(Posicion).Titulo_Borde_Grosor = 1
+            If Principal.Lista_Taulells(Posicion).Titulo_Borde_Grosor = libreria.Vacio Then Principal.Lista_Taulells(Posicion).Titulo_Borde_Grosor = 1
             ' Same range rule as the opacity trackbar: 1 to 10.
             TrackBar_Borde.Value = Principal.Lista_Taulells(Posicion).Titulo_Borde_Grosor
 
             ' The default position of 100,100 is in preview pixels, which is 200,200 in the saved
             ' image.
-            If CStr(Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Posicion_X_60) = Nothing Then Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Posicion_X_60 = 100
-            If CStr(Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Posicion_Y_60) = Nothing Then Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Posicion_Y_60 = 100
-            If CStr(Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Texto) = Nothing Then Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Texto = "..."
+            If Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Posicion_X_60 = Nothing Then Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Posicion_X_60 = 100
+            If Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Posicion_Y_60 = Nothing Then Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Posicion_Y_60 = 100
+            If Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Texto = Nothing Then Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Texto = "..."
             TextBox_Titulo.Text = Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Texto
             If Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Color = Nothing Then Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Color = Principal.Crear_Color_String(Color.White)
             TextBox_Titulo.ForeColor = Principal.Crear_COLOR(Principal.Lista_Taulells(Posicion).Titulo_Cantillo_Color)
@@ -89,7 +89,7 @@ Public Class Editor_Foto
             CheckBox_Cuadro.Checked = False
         End If
 
-        If Principal.Lista_Taulells(Posicion).Carrusel_Tipo = libreria.ixnorio Then
+        If Principal.Lista_Taulells(Posicion).Carrusel_Tipo = libreria.Ajustado Then
             CheckBox_Foto_Ajuste.Checked = True
         Else
             CheckBox_Foto_Ajuste.Checked = False
@@ -146,14 +146,14 @@ Public Class Editor_Foto
     ''' and font sizes are multiplied by the same factor.
     ''' </summary>
     Function Montar_HTML_Cadena(ByVal Factor As Integer) As String
-        Dim CADENA As String = libreria.HTML.Directorio_Trabajo & ID_USUARIO & libreria.HTML.Directorio & Carpetas(Cliente_Visualizado_id).Carpeta_Nombre & libreria.HTML.Directorio & Principal.AMAGAT & libreria.HTML.Directorio & Principal.Lista_Taulells(Posicion).P_Title
+        Dim Url_Imagen As String = libreria.HTML.Directorio_Trabajo & ID_USUARIO & libreria.HTML.Directorio & Carpetas(Cliente_Visualizado_id).Carpeta_Nombre & libreria.HTML.Directorio & Principal.AMAGAT & libreria.HTML.Directorio & Principal.Lista_Taulells(Posicion).P_Title
         Dim Cadena_HTML As New StringBuilder
         Cadena_HTML.Append(libreria.HTML.Doc_Html_Begin)
         Cadena_HTML.Append(libreria.HTML.Head_Start)
         Cadena_HTML.Append(libreria.HTML.Link_Slick_CSS)
         Cadena_HTML.Append(libreria.HTML.Link_Slick_THEMA_CSS)
         Cadena_HTML.Append(libreria.HTML.Script_Slick_Start)
-        Cadena_HTML.Append(libreria.HTML.Script_Skick)
+        Cadena_HTML.Append(libreria.HTML.Script_Slick)
         Cadena_HTML.Append(libreria.HTML.Script_Slick_End)
         Cadena_HTML.Append(libreria.HTML.Script_Javascript_Start)
         Cadena_HTML.Append(libreria.HTML.Script_Javascript_Manage)
@@ -231,7 +231,7 @@ Public Class Editor_Foto
         Cadena_HTML.Append(libreria.HTML.Style_End)
         Cadena_HTML.Append(libreria.HTML.Head_End)
         Cadena_HTML.Append(libreria.HTML.Body_Start)
-        Cadena_HTML.Append(libreria.HTML.Nodo_Carrusel_Inicio & CADENA & libreria.HTML.Nodo_Carrusel_Final)
+        Cadena_HTML.Append(libreria.HTML.Nodo_Carrusel_Inicio & Url_Imagen & libreria.HTML.Nodo_Carrusel_Final)
         If Principal.Lista_Taulells(Posicion).Mostrar_Titulo = libreria.SI Then
             Cadena_HTML.Append(libreria.HTML.Nodo_Titulo_Cuadrado_Inicio2)
             ' Double quotes in the user's text are replaced with libreria.Comilla_simple, and the
@@ -279,21 +279,21 @@ Public Class Editor_Foto
     ''' </summary>
     Sub Ver_Carrusel(ByVal Valor As String)
         Principal.Lista_Taulells(Posicion).Carrusel_Imagen_Actual = Valor
-        Dim Verde = Color.Blue
-        Dim rojo = Color.Gray
+        Dim color_A = Color.Blue
+        Dim color_D = Color.Gray
         Select Case Valor
             Case 1
-                Button_C1.BackColor = Verde
-                Button_C2.BackColor = rojo
-                Button_C3.BackColor = rojo
+                Button_C1.BackColor = color_A
+                Button_C2.BackColor = color_D
+                Button_C3.BackColor = color_D
             Case 2
-                Button_C1.BackColor = rojo
-                Button_C2.BackColor = Verde
-                Button_C3.BackColor = rojo
+                Button_C1.BackColor = color_D
+                Button_C2.BackColor = color_A
+                Button_C3.BackColor = color_D
             Case 3
-                Button_C1.BackColor = rojo
-                Button_C2.BackColor = rojo
-                Button_C3.BackColor = Verde
+                Button_C1.BackColor = color_D
+                Button_C2.BackColor = color_D
+                Button_C3.BackColor = color_A
         End Select
     End Sub
 
@@ -503,11 +503,11 @@ Public Class Editor_Foto
     End Sub
 
     ''' <summary>
-    ''' Carrusel_Tipo is set to libreria.ixnorio when checked and libreria.antic otherwise.
+    ''' Carrusel_Tipo is set to libreria.Ajustado when checked and libreria.antic otherwise.
     ''' </summary>
     Private Sub CheckBox_Foto_Ajuste_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_Foto_Ajuste.CheckedChanged
         If CheckBox_Foto_Ajuste.Checked = True Then
-            Principal.Lista_Taulells(Posicion).Carrusel_Tipo = libreria.ixnorio
+            Principal.Lista_Taulells(Posicion).Carrusel_Tipo = libreria.Ajustado
         Else
             Principal.Lista_Taulells(Posicion).Carrusel_Tipo = libreria.antic
         End If
