@@ -76,7 +76,7 @@ Partial Class Carrusel
         Public Const Carrusel_Get_Final As String = De & Presentaciones & De & Carrusel_HTML
 
         ' A new entry: its type (= Control_Foto_List's Imagen, lower case) and its other fields.
-        Public Const Carrusel As String = "imagen"
+        Public Const Tipo_Imagen As String = "imagen"
         Public Const Carrusel_Titulo As String = ""
         Public Const Carrusel_Texto As String = ""
         Public Const Carrusel_Fuente As String = "Segoe UI"

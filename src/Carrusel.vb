@@ -173,7 +173,7 @@ Public Class Carrusel
         Cuenta_PlayListTotal += 1
         PlayList_Ficha(Cuenta_PlayListTotal).Nombre_Fichero = Archivo_Tmp2
         PlayList_Ficha(Cuenta_PlayListTotal).Predeterminada = s.Aqui_Cartelera
-        PlayList_Ficha(Cuenta_PlayListTotal).Tipo_Fichero = s.Carrusel
+        PlayList_Ficha(Cuenta_PlayListTotal).Tipo_Fichero = s.Tipo_Imagen
         ' The entry is tied to the mode active when it was imported. Crear_Carrusel only lists
         ' entries for the current mode, so each mode keeps its own set of images.
         PlayList_Ficha(Cuenta_PlayListTotal).Layout = PlayList_Layout
@@ -392,7 +392,7 @@ Public Class Carrusel
         For a = 1 To Cuenta_PlayListTotal
             ' The type is lowercased before the comparison. An empty match gives a page with no
             ' items.
-            If PlayList_Ficha(a).Layout = PlayList_Layout AndAlso PlayList_Ficha(a).Tipo_Fichero.ToLower = s.Carrusel Then
+            If PlayList_Ficha(a).Layout = PlayList_Layout AndAlso PlayList_Ficha(a).Tipo_Fichero.ToLower = s.Tipo_Imagen Then
                 ficheroHTML.Append(s.Items)
                 ficheroHTML.Append(s.Items_2I & PlayList_Ficha(a).Nombre_Fichero & s.Items_2F)
                 ficheroHTML.Append(s.Items_1F)
