@@ -17,7 +17,7 @@ Partial Public Class Videos
     Public Sub Copy_From_U_To(ByVal Origen As String, ByVal Destino As String)
         Dim Ajuste As String = ""
         Select Case Carpetas(intPantalla).Carpeta_Orientacion
-            Case conf1.Supr
+            Case conf1.Horizontal
                 Ajuste = "-vf ""scale=1920:1080:force_original_aspect_ratio=decrease,pad=1920:1080:(ow-iw)/2:(oh-ih)/2"" "
             Case conf1.Vertical
                 Ajuste = "-vf ""scale=1080:1920:force_original_aspect_ratio=decrease,pad=1080:1920:(ow-iw)/2:(oh-ih)/2"" "
@@ -36,7 +36,7 @@ Partial Public Class Videos
     ' is thrown to the caller, so no missing clip is taken as made.
     Private Sub Ejecutar_FFMPEG(ByVal arg As String)
         Dim ejecutar As New ProcessStartInfo With {
-            .FileName = conf1.Directorio_App & conf1.FFMPEGN,
+            .FileName = conf1.Directorio_App & conf1.FFMPEG,
             .Arguments = arg,
             .CreateNoWindow = True,
             .UseShellExecute = False,

@@ -122,7 +122,7 @@ Public Class Videos
 #Region "Reajustar"
 
     ''' <summary>
-    ''' Draws Foto_Origen onto a 1920x1080 (Supr) or 1080x1920 (Vertical) canvas filled with the
+    ''' Draws Foto_Origen onto a 1920x1080 (Horizontal) or 1080x1920 (Vertical) canvas filled with the
     ''' screen's background colour and saves it as JPEG at Foto_Destino. Errors are shown in a
     ''' message and not passed on.
     ''' </summary>
@@ -142,11 +142,11 @@ Public Class Videos
             ' for the next document, so that Dispose must stay.
             E_Img = Image.FromFile(Foto_Origen)
 
-            ' Only Supr and Vertical write Foto_Destino, and any other Tipo_Foto leaves no file.
+            ' Only Horizontal and Vertical write Foto_Destino, and any other Carpeta_Orientacion leaves no file.
             ' Within them, a Girar value other than the two cases saves a plain background canvas.
             Select Case Carpetas(intPantalla).Carpeta_Orientacion
 
-                Case conf1.Supr
+                Case conf1.Horizontal
 
                     Dim Alto = 1080
                     Dim Ancho = 1920
@@ -254,7 +254,7 @@ Public Class Videos
 
                     Dim Directorio_salida = Format(Fecha_Inicio, Fecha_Formato)
 
-                    Dim Logo_Siguiente As String = conf1.Directorio_App & conf1.Pantalla_Texto & intPantalla & conf1.SubCarpeta_Foto & Directorio_salida & conf1.Img_Extension
+                    Dim Foto_Reajustada As String = conf1.Directorio_App & conf1.Pantalla_Texto & intPantalla & conf1.SubCarpeta_Foto & Directorio_salida & conf1.Img_Extension
 
                     ListBox_Proceso.Items.Add(conf1.Load_Ajustar & Contador & conf1.slash & Input.Count)
                     ListBox_Proceso.Refresh()
@@ -262,12 +262,12 @@ Public Class Videos
                     ' Order matters here. The fitted JPEG feeds the clip encoder, the logo is
                     ' stamped onto that clip in place, and only then is the finished clip
                     ' registered.
-                    Reajustar_Foto(foundFile, Logo_Siguiente)
+                    Reajustar_Foto(foundFile, Foto_Reajustada)
 
                     ListBox_Proceso.Items.Add(conf1.Load_Add & Contador & conf1.slash & Input.Count)
                     ListBox_Proceso.Refresh()
 
-                    Subir_Multiple_Video_Sin_Logo(Logo_Siguiente, conf1.Directorio_App & conf1.Pantalla_Texto & intPantalla & conf1.SubCarpeta_Foto & Directorio_salida & conf1.Video_Original)
+                    Subir_Multiple_Video_Sin_Logo(Foto_Reajustada, conf1.Directorio_App & conf1.Pantalla_Texto & intPantalla & conf1.SubCarpeta_Foto & Directorio_salida & conf1.Video_Original)
                     Poner_Logo(conf1.Directorio_App & conf1.Pantalla_Texto & intPantalla & conf1.Logo_Original, conf1.Directorio_App & conf1.Pantalla_Texto & intPantalla & conf1.SubCarpeta_Foto & Directorio_salida & conf1.Video_Original)
 
                     ListBox_Proceso.Items.Add(conf1.Load_Add_Logo & Contador & conf1.slash & Input.Count)
@@ -317,7 +317,6 @@ Public Class Videos
                 For Each foundFile As String In Input
 
                     Contador = Contador + 1
-                    FileLen(foundFile)
 
                     ' A file over 200,000,000 bytes stops the rest of the batch, not just this
                     ' file. Files earlier in the batch have already been added.
@@ -673,7 +672,7 @@ Public Class Videos
 
                 Dim arg As String = conf1.Calidad_High & T_File & conf1.Two_Gui & Logo & conf1.Two_Gui_Final & Video
                 Dim ejecutar As New ProcessStartInfo()
-                ejecutar.FileName = conf1.Directorio_App & conf1.FFMPEGN
+                ejecutar.FileName = conf1.Directorio_App & conf1.FFMPEG
                 ejecutar.Arguments = arg
                 ejecutar.CreateNoWindow = True
                 ejecutar.UseShellExecute = False

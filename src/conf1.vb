@@ -31,7 +31,7 @@ Public NotInheritable Class conf1
 
     ' ffmpeg: en Windows el ejecutable junto a la aplicación; en los demás sistemas el de Debian
     ' (/usr/bin/ffmpeg), alcanzado subiendo desde Directorio_App hasta la raíz.
-    Public Shared ReadOnly Property FFMPEGN As String
+    Public Shared ReadOnly Property FFMPEG As String
         Get
             If Barra = "\" Then Return "\ffmpeg.exe"
             Return String.Concat(Enumerable.Repeat("/..", IO.Path.GetFullPath(Directorio_App).Split("/"c).Length)) & "/usr/bin/ffmpeg"
@@ -64,7 +64,7 @@ Public NotInheritable Class conf1
     Public Shared ReadOnly Val_Boton_Config As String = My.Resources.CONTROL
 
     ' Orientación de la pantalla (Carpetas().Carpeta_Orientacion): lienzo 1920x1080 o 1080x1920.
-    Public Const Supr As String = "Horizontal"
+    Public Const Horizontal As String = "Horizontal"
     Public Const Vertical As String = "Vertical"
 
     ' Filtros de los diálogos de archivos (el segundo par es el que se muestra).

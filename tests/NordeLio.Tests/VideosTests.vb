@@ -35,7 +35,7 @@ Public Class VideosTests
         ID_USUARIO = "pruebasvideos"
         Cliente_Visualizado_id = 1
         Carpetas(1).Carpeta_Nombre = "Pantalla " & Guid.NewGuid.ToString("N")
-        Carpetas(1).Carpeta_Orientacion = conf1.Supr
+        Carpetas(1).Carpeta_Orientacion = conf1.Horizontal
     End Sub
 
     Sub Dispose() Implements IDisposable.Dispose
